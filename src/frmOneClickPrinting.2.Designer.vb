@@ -1,0 +1,56 @@
+Partial Class frmOneClickPrinting
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtEValue As TextBox
+    Friend WithEvents txtDValue As TextBox
+    Friend WithEvents txtCValue As TextBox
+    Friend WithEvents txtBValue As TextBox
+    Friend WithEvents txtAValueP As TextBox
+    Friend WithEvents txtAValueL As TextBox
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents obESW As RadioButton
+    Friend WithEvents obEFarbe As RadioButton
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents obDSW As RadioButton
+    Friend WithEvents obDFarbe As RadioButton
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents obCSW As RadioButton
+    Friend WithEvents obCFarbe As RadioButton
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents obBSW As RadioButton
+    Friend WithEvents obBFarbe As RadioButton
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents obASWP As RadioButton
+    Friend WithEvents obAFarbeP As RadioButton
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents obASWL As RadioButton
+    Friend WithEvents obAFarbeL As RadioButton
+    Friend WithEvents Label2 As Label
+    Friend WithEvents cmbEFormat As ComboBox
+    Friend WithEvents cmbEPrinter As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents cmbDFormat As ComboBox
+    Friend WithEvents cmbDPrinter As ComboBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents cmbCFormat As ComboBox
+    Friend WithEvents cmbCPrinter As ComboBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents cmbBFormat As ComboBox
+    Friend WithEvents cmbBPrinter As ComboBox
+    Friend WithEvents lblDesAPort As Label
+    Friend WithEvents cmbAFormatP As ComboBox
+    Friend WithEvents cmbAPrinterP As ComboBox
+    Friend WithEvents lblDesALand As Label
+    Friend WithEvents cmbAFormatL As ComboBox
+    Friend WithEvents cmbAPrinterL As ComboBox
+    Friend WithEvents txtUValue As TextBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents obUSW As RadioButton
+    Friend WithEvents obUFarbe As RadioButton
+    Friend WithEvents lblDesUserDef As Label
+    Friend WithEvents cmbUFormat As ComboBox
+    Friend WithEvents cmbUPrinter As ComboBox
+    Friend WithEvents btnCurrentSheet As Button
+    Friend WithEvents pnlBottomFrame As Panel
+    Friend WithEvents btnBackToMenu As Button
+End Class
