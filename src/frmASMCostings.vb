@@ -609,6 +609,22 @@ Public Class frmASMCostings
     End Function
 
     ''' <summary>
+    ''' While the dimension box has the focus, a dimension picked in the model lands in it; the
+    ''' dimensions are shown for the pick and the user's toggle is restored afterwards.
+    ''' </summary>
+    Private Sub txtSelectedDimension_GotFocus(sender As Object, e As EventArgs)
+        swEventAssembly = swModelDoc
+        AddHandler swEventAssembly.NewSelectionNotify, AddressOf swEventAssembly_NewSelectionNotify
+        UserToggleValue = swModelDoc.GetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions)
+        swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions, True)
+    End Sub
+
+    Private Sub txtSelectedDimension_LostFocus(sender As Object, e As EventArgs)
+        RemoveHandler swEventAssembly.NewSelectionNotify, AddressOf swEventAssembly_NewSelectionNotify
+        swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions, UserToggleValue)
+    End Sub
+
+    ''' <summary>
     ''' The selection manager is fetched again on each notification, before HandleSelection reads
     ''' it.
     ''' </summary>

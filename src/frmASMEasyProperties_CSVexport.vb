@@ -18,11 +18,11 @@ Public Class frmASMEasyProperties_CSVexport
 
         ' Needs a saved document whose path contains a backslash. For example, "C:\Work\A.x" gives
         ' "C:\Work\". An empty path makes InStrRev return 0, and Left(…, -1) throws.
-        txtFolderPath.Text = Left(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") - 1) + "\"
+        txtFolderPath.Text = Strings.Left(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") - 1) + "\"
         ' Keeps the text after the last backslash and drops its last 7 characters. For example, a
         ' 12-character name part leaves its first 5. A name part shorter than 7 characters makes
         ' the length negative, and Left then throws.
-        txtFileName.Text = Left(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName)), Len(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName))) - 7)
+        txtFileName.Text = Strings.Left(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName)), Len(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName))) - 7)
 
         ' This must run before any button can be used, because the save messages read msgtext,
         ' which is only filled here.
@@ -79,7 +79,7 @@ Public Class frmASMEasyProperties_CSVexport
         lst.Items.Clear() 'Clear the Listview before load
 
         lst.CheckBoxes = True  ' Set CheckBoxes
-        lst.View = View.Details  ' Set View more details
+        lst.View = System.Windows.Forms.View.Details  ' Set View more details
         lst.FullRowSelect = True  ' Set RowMarking
         ' Cell 2 is read below, so a grid with fewer than 3 columns loads no rows at all.
         If targetDGV.Columns.Count >= 3 Then
@@ -188,11 +188,11 @@ Public Class frmASMEasyProperties_CSVexport
     End Function
 
     Private Sub cmdGetOldName_Click(sender As Object, e As EventArgs) Handles cmdGetOldName.Click
-        txtFileName.Text = Left(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName)), Len(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName))) - 7)
+        txtFileName.Text = Strings.Left(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName)), Len(Mid(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") + 1, Len(myCurrentChildModelDoc.GetPathName))) - 7)
     End Sub
 
     Private Sub btnGetPartLocation_Click(sender As Object, e As EventArgs) Handles btnGetPartLocation.Click
-        txtFolderPath.Text = Left(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") - 1) + "\"
+        txtFolderPath.Text = Strings.Left(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") - 1) + "\"
     End Sub
 
     Private Sub btnSetSavingPath_Click(sender As Object, e As EventArgs) Handles btnSetSavingPath.Click
@@ -201,7 +201,7 @@ Public Class frmASMEasyProperties_CSVexport
         Using folderDialog As New FolderBrowserDialog()
             folderDialog.Description = msgtext(4)
             ' The dialog starts in the document's folder, without a trailing backslash.
-            folderDialog.SelectedPath = Left(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") - 1)
+            folderDialog.SelectedPath = Strings.Left(myCurrentChildModelDoc.GetPathName, InStrRev(myCurrentChildModelDoc.GetPathName, "\") - 1)
             If folderDialog.ShowDialog() = DialogResult.OK Then
                 selectedPath = folderDialog.SelectedPath
             End If

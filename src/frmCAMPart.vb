@@ -116,7 +116,7 @@ Public Class frmCAMPart
         Dim nPart As ModelDoc2 = swApp.NewDocument(tmpTemplate, 0, 0.0#, 0.0#)
         ' The new part is saved under its target name first; the Save below then stores it again
         ' with the inserted part.
-        nPart.SaveAs3(strPath & strPartFileName & ".sldprt", swSaveAsCurrentVersion, swSaveAsOptions_Silent)
+        nPart.SaveAs3(strPath & strPartFileName & ".sldprt", SolidWorks.Interop.swconst.swSaveAsVersion_e.swSaveAsCurrentVersion, SolidWorks.Interop.swconst.swSaveAsOptions_e.swSaveAsOptions_Silent)
         Dim pPart As PartDoc = nPart
 
         pPart.InsertPart2(strPartPath, 1)

@@ -320,7 +320,7 @@ Public Class frmDrawing
         Me.Hide()
         ' Recorded before the settings form is created, so the value is in place when that form
         ' opens.
-        LastUsedForm = frmList.frmDrawing
+        LastUsedForm = eUsedForm.DrawingForm
         Dim rSettingsFrm As New frmSettings
         rSettingsFrm.ShowDialog()
     End Sub

@@ -93,175 +93,27 @@ Partial Public Class frmOneClickPrinting
         CheckPaperSize()
     End Sub
 
-    Private Sub cmdDrucken_Click() Handles cmdDrucken.Click
-        Dim CheckedIs As Boolean
-
-        'Check if any of the sheets are checked
-        For i = 0 To Me.lstSheetnames.Items.Count - 1
-            If Me.lstSheetnames.Items(i).Checked Then CheckedIs = True
+    ''' <summary>
+    ''' Sets every view of the checked sheets to high quality (not facetted) before printing,
+    ''' keeping each view's display mode and edges, then goes back to the sheet that was active.
+    ''' </summary>
+    Private Sub HighQuality()
+        ActiveSheet = swModelDoc.GetCurrentSheet
+        For i = 0 To lstSheetnames.Items.Count - 1
+            ' List position equals sheet position, as filled by InitializeSheetListbox.
+            If lstSheetnames.Items(i).Checked = True Then
+                swModelDoc.ActivateSheet(SheetNames(i))
+                view = swModelDoc.GetFirstView
+                Do Until view Is Nothing
+                    displayUseParentDisplayMode = view.GetUseParentDisplayMode
+                    DisplayMode = view.GetDisplayMode
+                    displayEdgesInShadedMode = view.GetDisplayEdgesInShadedMode
+                    view.SetDisplayMode3(displayUseParentDisplayMode, DisplayMode, False, displayEdgesInShadedMode)
+                    view = view.GetNextView
+                Loop
+            End If
         Next
-        If CheckedIs = False Then
-            MsgBox(msgtext(3))
-            Exit Sub
-        End If
-
-        'Check that a printer and a format were chosen
-
-        If cmbA4PrinterL.SelectedIndex = 0 And cmbA4PrinterL.Enabled = True Then
-            MsgBox(msgtext(0))
-            Exit Sub
-        End If
-
-        If cmbA4FormatL.SelectedIndex = 0 And cmbA4FormatL.Enabled = True Then
-            MsgBox(msgtext(1))
-            Exit Sub
-        End If
-
-        If cmbA4PrinterP.SelectedIndex = 0 And cmbA4PrinterP.Enabled = True Then
-            MsgBox(msgtext(0))
-            Exit Sub
-        End If
-
-        If cmbA4FormatP.SelectedIndex = 0 And cmbA4FormatP.Enabled = True Then
-            MsgBox(msgtext(1))
-            Exit Sub
-        End If
-
-        If cmbA3Printer.SelectedIndex = 0 And cmbA3Printer.Enabled = True Then
-            MsgBox(msgtext(0))
-            Exit Sub
-        End If
-
-        If cmbA3Format.SelectedIndex = 0 And cmbA3Format.Enabled = True Then
-            MsgBox(msgtext(1))
-            Exit Sub
-        End If
-
-        If cmbA2Printer.SelectedIndex = 0 And cmbA2Printer.Enabled = True Then
-            MsgBox(msgtext(0))
-            Exit Sub
-        End If
-
-        If cmbA2Format.SelectedIndex = 0 And cmbA2Format.Enabled = True Then
-            MsgBox(msgtext(1))
-            Exit Sub
-        End If
-
-        If cmbA1Printer.SelectedIndex = 0 And cmbA1Printer.Enabled = True Then
-            MsgBox(msgtext(0))
-            Exit Sub
-        End If
-
-        If cmbA1Format.SelectedIndex = 0 And cmbA1Format.Enabled = True Then
-            MsgBox(msgtext(1))
-            Exit Sub
-        End If
-
-        If cmbA0Printer.SelectedIndex = 0 And cmbA0Printer.Enabled = True Then
-            MsgBox(msgtext(0))
-            Exit Sub
-        End If
-
-        If cmbA0Format.SelectedIndex = 0 And cmbA0Format.Enabled = True Then
-            MsgBox(msgtext(1))
-            Exit Sub
-        End If
-
-        ' Settings are saved before any group prints, so they persist even if printing fails
-        ' partway.
-        Me.Hide()
-        Call SaveUserSettings(Me, Me.Name)
-
-        If chkHighQuality.Checked = True Then
-            HighQuality()
-        End If
-
-        ' Groups print in this order: A0, A1, A2, A3, A4 portrait, then A4 landscape. Within a
-        ' group, sheets keep list order.
-        If IntA0LandCount > 0 Then
-            ' Each checked sheet takes two slots, a from/to pair with the same 1-based sheet
-            ' number, so the array holds count*2 entries. For example, A0 sheets at list positions
-            ' 0 and 3 give {1,1,4,4}. The count must match the checked A0 items, which holds only
-            ' if CheckPaperSize ran after the last check change.
-            ReDim IntArrPrintA0(0 To IntA0LandCount * 2 - 1)
-            j = 0
-            For i = 0 To Me.lstSheetnames.Items.Count - 1
-                ' lngArrPapersize is indexed by list position, so it needs one entry per list item
-                ' in the same order. Code 11 is the group counted as A0 in CheckPaperSize.
-                If Me.lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 11 Then
-                    Me.IntArrPrintA0(j) = i + 1
-                    Me.IntArrPrintA0(j + 1) = i + 1
-                    j = j + 2
-                End If
-            Next
-            AllesDrucken(cmbA0Printer.Text, txtA0Value.Text, "2", Me.IntArrPrintA0, obA0Farbe.Checked, chkPaperScale.Checked)
-        End If
-
-        If IntA1LandCount > 0 Then
-            ReDim IntArrPrintA1(0 To IntA1LandCount * 2 - 1)
-            j = 0
-            For i = 0 To Me.lstSheetnames.Items.Count - 1
-                If Me.lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 10 Then
-                    Me.IntArrPrintA1(j) = i + 1
-                    Me.IntArrPrintA1(j + 1) = i + 1
-                    j = j + 2
-                End If
-            Next
-            AllesDrucken(cmbA1Printer.Text, txtA1Value.Text, "2", Me.IntArrPrintA1, obA1Farbe.Checked, chkPaperScale.Checked)
-        End If
-
-        If IntA2LandCount > 0 Then
-            ReDim IntArrPrintA2(0 To IntA2LandCount * 2 - 1)
-            j = 0
-            For i = 0 To Me.lstSheetnames.Items.Count - 1
-                If Me.lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 9 Then
-                    Me.IntArrPrintA2(j) = i + 1
-                    Me.IntArrPrintA2(j + 1) = i + 1
-                    j = j + 2
-                End If
-            Next
-            AllesDrucken(cmbA2Printer.Text, txtA2Value.Text, "2", Me.IntArrPrintA2, obA2Farbe.Checked, chkPaperScale.Checked)
-        End If
-
-        If IntA3LandCount > 0 Then
-            ReDim IntArrPrintA3(0 To IntA3LandCount * 2 - 1)
-            j = 0
-            For i = 0 To Me.lstSheetnames.Items.Count - 1
-                If Me.lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 8 Then
-                    Me.IntArrPrintA3(j) = i + 1
-                    Me.IntArrPrintA3(j + 1) = i + 1
-                    j = j + 2
-                End If
-            Next
-            AllesDrucken(cmbA3Printer.Text, txtA3Value.Text, "2", Me.IntArrPrintA3, obA3Farbe.Checked, chkPaperScale.Checked)
-        End If
-
-        If IntA4PortCount > 0 Then
-            ReDim IntArrPrintA4P(0 To IntA4PortCount * 2 - 1)
-            j = 0
-            For i = 0 To Me.lstSheetnames.Items.Count - 1
-                If Me.lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 7 Then
-                    Me.IntArrPrintA4P(j) = i + 1
-                    Me.IntArrPrintA4P(j + 1) = i + 1
-                    j = j + 2
-                End If
-            Next
-            ' This is the only group passed orientation "1". Every landscape group passes "2".
-            AllesDrucken(cmbA4PrinterP.Text, txtA4ValueP.Text, "1", Me.IntArrPrintA4P, obA4FarbeP.Checked, chkPaperScale.Checked)
-        End If
-
-        If IntA4LandCount > 0 Then
-            ReDim IntArrPrintA4L(0 To IntA4LandCount * 2 - 1)
-            j = 0
-            For i = 0 To Me.lstSheetnames.Items.Count - 1
-                If Me.lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 6 Then
-                    Me.IntArrPrintA4L(j) = i + 1
-                    Me.IntArrPrintA4L(j + 1) = i + 1
-                    j = j + 2
-                End If
-            Next
-            AllesDrucken(cmbA4PrinterL.Text, txtA4ValueL.Text, "2", Me.IntArrPrintA4L, obA4FarbeL.Checked, chkPaperScale.Checked)
-        End If
+        swModelDoc.ActivateSheet(ActiveSheet.GetName)
     End Sub
 
     ''' <summary>
@@ -324,10 +176,6 @@ Partial Public Class frmOneClickPrinting
 
     End Sub
 
-    Private Sub cmdEnde_Click()
-        Me.Hide()
-        Call GlobalCloseRoutine()
-    End Sub
     ''' <summary>
     ''' Recounts the checked sheets per paper-size code and enables each size's printer and format
     ''' boxes only when that size has checked sheets. The checks in cmdDrucken_Click skip disabled

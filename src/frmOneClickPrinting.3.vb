@@ -127,7 +127,14 @@ Partial Public Class frmOneClickPrinting
         ' sheet.
         swModelDoc.ActivateSheet(ActiveSheetName)
         modView.EnableGraphicsUpdate = True
-        Me.Invoke(New Action(AddressOf PostProcessSheetInitialization))
+        Me.Invoke(New Action(AddressOf CheckAll))
+    End Sub
+    ''' <summary>
+    ''' Adds the sheet at index i as a row of lstSheetnames. Called through Invoke from
+    ''' InitializeSheetListbox, so it runs on the UI thread while the worker waits.
+    ''' </summary>
+    Private Sub AddSheetToListview()
+        lstSheetnames.Items.Add(CStr(SheetNames(i)))
     End Sub
     Private Sub cmdDrucken_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDrucken.Click
 
@@ -187,6 +194,10 @@ Partial Public Class frmOneClickPrinting
         ' call fails.
         SaveUserSettings(Me, Me.Name)
 
+        If chkHighQuality.Checked = True Then
+            HighQuality()
+        End If
+
         ' Groups with a count of 0 are skipped, so no print call is made for a paper size without
         ' checked sheets.
         If IntUserLandCount > 0 Then
@@ -194,62 +205,62 @@ Partial Public Class frmOneClickPrinting
             ' the group count. The count must equal the number of checked sheets with paper size
             ' 12. Otherwise pairs are missing or the fill loop runs past the end.
             ReDim IntArrPrintUser(IntUserLandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 12 Then
                     ' Sheet numbers passed to AllesDrucken are 1-based, while list indexes start
                     ' at 0. If sheets 2 and 5 of this size are checked, the array is {2, 2, 5, 5}.
-                    IntArrPrintUser(intX) = i + 1
-                    IntArrPrintUser(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintUser(j) = i + 1
+                    IntArrPrintUser(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbUPrinter.Text, txtUValue.Text, "2", IntArrPrintUser, obUFarbe.Checked, chkPaperScale.Checked)
         End If
         If IntA0LandCount > 0 Then
             ReDim IntArrPrintA0(IntA0LandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 11 Then
-                    IntArrPrintA0(intX) = i + 1
-                    IntArrPrintA0(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintA0(j) = i + 1
+                    IntArrPrintA0(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbA0Printer.Text, txtA0Value.Text, "2", IntArrPrintA0, obA0Farbe.Checked, chkPaperScale.Checked)
         End If
         If IntA1LandCount > 0 Then
             ReDim IntArrPrintA1(IntA1LandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 10 Then
-                    IntArrPrintA1(intX) = i + 1
-                    IntArrPrintA1(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintA1(j) = i + 1
+                    IntArrPrintA1(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbA1Printer.Text, txtA1Value.Text, "2", IntArrPrintA1, obA1Farbe.Checked, chkPaperScale.Checked)
         End If
         If IntA2LandCount > 0 Then
             ReDim IntArrPrintA2(IntA2LandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 9 Then
-                    IntArrPrintA2(intX) = i + 1
-                    IntArrPrintA2(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintA2(j) = i + 1
+                    IntArrPrintA2(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbA2Printer.Text, txtA2Value.Text, "2", IntArrPrintA2, obA2Farbe.Checked, chkPaperScale.Checked)
         End If
         If IntA3LandCount > 0 Then
             ReDim IntArrPrintA3(IntA3LandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 8 Then
-                    IntArrPrintA3(intX) = i + 1
-                    IntArrPrintA3(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintA3(j) = i + 1
+                    IntArrPrintA3(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
 
@@ -257,12 +268,12 @@ Partial Public Class frmOneClickPrinting
         End If
         If IntA4PortCount > 0 Then
             ReDim IntArrPrintA4P(IntA4PortCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 7 Then
-                    IntArrPrintA4P(intX) = i + 1
-                    IntArrPrintA4P(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintA4P(j) = i + 1
+                    IntArrPrintA4P(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             ' The A4 portrait group passes "1" here, like the A portrait group. All other groups
@@ -271,72 +282,72 @@ Partial Public Class frmOneClickPrinting
         End If
         If IntA4LandCount > 0 Then
             ReDim IntArrPrintA4L(IntA4LandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 6 Then
-                    IntArrPrintA4L(intX) = i + 1
-                    IntArrPrintA4L(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintA4L(j) = i + 1
+                    IntArrPrintA4L(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbA4PrinterL.Text, txtA4ValueL.Text, "2", IntArrPrintA4L, obA4FarbeL.Checked, chkPaperScale.Checked)
         End If
         If IntELandCount > 0 Then
             ReDim IntArrPrintE(IntELandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 5 Then
-                    IntArrPrintE(intX) = i + 1
-                    IntArrPrintE(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintE(j) = i + 1
+                    IntArrPrintE(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbEPrinter.Text, txtEValue.Text, "2", IntArrPrintE, obEFarbe.Checked, chkPaperScale.Checked)
         End If
         If IntDLandCount > 0 Then
             ReDim IntArrPrintD(IntDLandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 4 Then
-                    IntArrPrintD(intX) = i + 1
-                    IntArrPrintD(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintD(j) = i + 1
+                    IntArrPrintD(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbDPrinter.Text, txtDValue.Text, "2", IntArrPrintD, obDFarbe.Checked, chkPaperScale.Checked)
         End If
         If IntCLandCount > 0 Then
             ReDim IntArrPrintC(IntCLandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 3 Then
-                    IntArrPrintC(intX) = i + 1
-                    IntArrPrintC(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintC(j) = i + 1
+                    IntArrPrintC(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbCPrinter.Text, txtCValue.Text, "2", IntArrPrintC, obCFarbe.Checked, chkPaperScale.Checked)
         End If
         If IntBLandCount > 0 Then
             ReDim IntArrPrintB(IntBLandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 2 Then
-                    IntArrPrintB(intX) = i + 1
-                    IntArrPrintB(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintB(j) = i + 1
+                    IntArrPrintB(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbBPrinter.Text, txtBValue.Text, "2", IntArrPrintB, obBFarbe.Checked, chkPaperScale.Checked)
         End If
         If IntAPortCount > 0 Then
             ReDim IntArrPrintAP(IntAPortCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 1 Then
-                    IntArrPrintAP(intX) = i + 1
-                    IntArrPrintAP(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintAP(j) = i + 1
+                    IntArrPrintAP(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
 
@@ -344,12 +355,12 @@ Partial Public Class frmOneClickPrinting
         End If
         If IntALandCount > 0 Then
             ReDim IntArrPrintAL(IntALandCount * 2 - 1)
-            intX = 0
+            j = 0
             For i = 0 To lstSheetnames.Items.Count - 1
                 If lstSheetnames.Items(i).Checked = True And lngArrPapersize(i) = 0 Then
-                    IntArrPrintAL(intX) = i + 1
-                    IntArrPrintAL(intX + 1) = i + 1
-                    intX = intX + 2
+                    IntArrPrintAL(j) = i + 1
+                    IntArrPrintAL(j + 1) = i + 1
+                    j = j + 2
                 End If
             Next i
             AllesDrucken(cmbAPrinterL.Text, txtAValueL.Text, "2", IntArrPrintAL, obAFarbeL.Checked, chkPaperScale.Checked)

@@ -225,7 +225,7 @@ Public Class frmPart
         Me.Hide()
         ' LastUsedForm is set before frmSettings opens, so it already holds the parts form while
         ' the settings dialog runs.
-        LastUsedForm = FormName.PartsForm
+        LastUsedForm = eUsedForm.PartForm
         Dim a As New frmSettings
         a.ShowDialog()
     End Sub

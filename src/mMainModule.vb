@@ -37,6 +37,14 @@ Module mMainModule
     Public ExceptionMessage As String
     Public LastException As Exception
     Public LastUsedForm As Integer
+    ''' <summary>
+    ''' The menu that opened the settings dialog, so it can be reopened.
+    ''' </summary>
+    Public Enum eUsedForm
+        PartForm = 1
+        AssemblyForm = 2
+        DrawingForm = 3
+    End Enum
     Public bRet As Boolean
     Public scaleFactor As Single
 

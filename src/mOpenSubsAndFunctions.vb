@@ -33,7 +33,7 @@ Module mOpenSubsAndFunctions
     Public Const SW_NORMAL As Long = &H1
     'Delare Windows functions
 
-    Public Declare Function FindWindow Lib "user32.dll" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Long
+    Public Declare Function FindWindow Lib "user32.dll" Alias "FindWindowA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpWindowName As String) As Long
     Public Declare Function ShowWindow _
             Lib "user32.dll" _
              (ByVal hwnd As Long,

@@ -1,6 +1,5 @@
 Imports SWXHelper
-Namespace Global._
-SWXHelper
+Namespace Global.SWXHelper
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmInspectionDimensions
     Inherits System.Windows.Forms.Form

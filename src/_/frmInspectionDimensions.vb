@@ -6,8 +6,7 @@ Imports System.Math
 Imports System.ComponentModel
 Imports SolidWorks.Interop
 
-Namespace Global._
-SWXHelper
+Namespace Global.SWXHelper
 Public Class frmInspectionDimensions
     ''' <summary>
     ''' Builds the preview window: a square whose side is the main form's height, placed at the main

@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Starts SWXHelper beside the stand-in SolidWorks on a copy of a sample document (default: the
+# sample part). Usage: ./start.sh [Bracket.SLDPRT|Frame.SLDASM|Bracket.SLDDRW|a path] [switch]
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build src/SWXHelper.vbproj -c Debug -v q -nologo
+doc=${1:-Bracket.SLDPRT}; shift || true
+work=${SWXHELPER_WORK:-$HOME/SWXHelper-documents}
+mkdir -p "$work"
+cp -n stubs/SolidWorks/samples/* "$work"/
+[ -f "$doc" ] || doc="$work/$doc"
+export SLDWORKS_OPEN=${SLDWORKS_OPEN:-$doc} MONO_IOMAP=all
+cd src/bin/Debug/net48
+if [ -n "${DISPLAY:-}" ]; then exec mono SWXHelper.exe "$@"; fi
+exec xvfb-run -a -s "-screen 0 1280x1024x24" mono SWXHelper.exe "$@"

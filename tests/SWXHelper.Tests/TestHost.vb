@@ -1,0 +1,65 @@
+Imports System.Reflection
+
+''' <summary>
+''' What the tests share: a copy of a sample document opened in the stand-in SolidWorks, the
+''' program's own attach and setup calls, and a driver for the modal forms it shows.
+''' </summary>
+Module TestHost
+
+    ''' <summary>
+    ''' Copies the samples into a new folder, opens the named one as the active document and runs
+    ''' the program's start calls up to the menu, the EULA aside (under the test runner
+    ''' Application.ProductVersion is the runner's).
+    ''' </summary>
+    Function StartOn(sample As String) As ModelDoc2
+        Dim folder = Path.Combine(Path.GetTempPath(), "SWXHelperTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        For Each f In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "samples"))
+            File.Copy(f, Path.Combine(folder, Path.GetFileName(f)))
+        Next
+        swApp = GetTheCurrentSolidworksInstance()
+        swApp.Open(Path.Combine(folder, sample))
+        swModelDoc = swApp.ActiveDoc
+        swModelDoc.Lock()
+        CheckUserRegistry()
+        CheckIfFileWasSaved()
+        SetUserINIPath()
+        Return swModelDoc
+    End Function
+
+    ''' <summary>
+    ''' Runs code that shows a modal form and hands each form that opens to the given handler,
+    ''' which acts on it (clicks, reads) and hides it to let the code go on. Returns the forms seen.
+    ''' </summary>
+    Function DriveModal(code As Action, handler As Action(Of Form)) As List(Of Form)
+        Dim seen As New List(Of Form)
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                    If f.Visible AndAlso Not seen.Contains(f) Then
+                        seen.Add(f)
+                        handler(f)
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            code()
+        Finally
+            timer.Stop()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>
+    ''' Closes a form without its FormClosing handlers: the menus' handlers end the process.
+    ''' </summary>
+    Sub CloseQuietly(f As Form)
+        Dim key = GetType(Form).GetField("FormClosingEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim handlers = CType(GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ComponentModel.EventHandlerList)
+        handlers.RemoveHandler(key, handlers(key))
+        f.Close()
+    End Sub
+
+End Module
