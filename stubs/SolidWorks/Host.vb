@@ -32,7 +32,19 @@ Namespace SolidWorks.Interop.sldworks
         ''' Reads a document file and makes the document object of its type.
         ''' </summary>
         Friend Function LoadDocument(path As String) As ModelDoc2
-            Dim xml = XDocument.Load(NativePath(path))
+            Return MakeDocument(XDocument.Load(NativePath(path)), WindowsPath(IO.Path.GetFullPath(NativePath(path))))
+        End Function
+
+        ''' <summary>
+        ''' A new document that was never saved (no path), as File, New makes it; the type is
+        ''' given by a document extension such as ".SLDPRT".
+        ''' </summary>
+        Friend Function NewDocument(extension As String) As ModelDoc2
+            Dim type = {"part", "assembly", "drawing"}(Array.IndexOf({".sldprt", ".sldasm", ".slddrw"}, extension.ToLower))
+            Return MakeDocument(New XDocument(<document type=<%= type %>><configuration name="Default" active="1"/></document>), "")
+        End Function
+
+        Private Function MakeDocument(xml As XDocument, path As String) As ModelDoc2
             Dim doc As ModelDoc2
             Select Case CStr(xml.Root.Attribute("type"))
                 Case "part" : doc = New PartDoc
@@ -41,7 +53,7 @@ Namespace SolidWorks.Interop.sldworks
                 Case Else : Throw New InvalidDataException("Unknown document type in " & path)
             End Select
             doc.Xml = xml
-            doc.PathName = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
+            doc.PathName = path
             Return doc
         End Function
 

@@ -3,13 +3,18 @@ Namespace SolidWorks.Interop.sldworks
     Public Class SldWorks
         Implements ISldWorks
         ''' <summary>The running stand-in, made on first use with the documents that
-        ''' SLDWORKS_OPEN names (paths separated by ";", the last one active).</summary>
+        ''' SLDWORKS_OPEN names (paths separated by ";", the last one active; an extension alone,
+        ''' such as ".SLDPRT", is a new document never saved).</summary>
         Public Shared ReadOnly Property Running As SldWorks
             Get
                 If _running Is Nothing Then
                     _running = New SldWorks
                     For Each path In (If(Environment.GetEnvironmentVariable("SLDWORKS_OPEN"), "")).Split(";"c)
-                        If path.Trim <> "" Then _running.Open(path.Trim)
+                        If path.Trim.StartsWith(".") Then
+                            _running.Documents.Add(Host.NewDocument(path.Trim))
+                        ElseIf path.Trim <> "" Then
+                            _running.Open(path.Trim)
+                        End If
                     Next
                 End If
                 Return _running
