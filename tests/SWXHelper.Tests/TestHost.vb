@@ -39,7 +39,9 @@ Module TestHost
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                     If f.Visible AndAlso Not seen.Contains(f) Then
                         seen.Add(f)
-                        handler(f)
+                        ' Outside the tick, so that the timer keeps ticking in a modal loop the
+                        ' handler starts.
+                        f.BeginInvoke(Sub() handler(f))
                     End If
                 Next
             End Sub
@@ -53,13 +55,22 @@ Module TestHost
     End Function
 
     ''' <summary>
-    ''' Closes a form without its FormClosing handlers: the menus' handlers end the process.
+    ''' Closes and disposes a form without its FormClosing handlers: the menus' handlers end the
+    ''' process.
     ''' </summary>
     Sub CloseQuietly(f As Form)
         Dim key = GetType(Form).GetField("FormClosingEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim handlers = CType(GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ComponentModel.EventHandlerList)
         handlers.RemoveHandler(key, handlers(key))
         f.Close()
+        f.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' The text of a message box the program shows (Mono's message box form keeps it in a field).
+    ''' </summary>
+    Function MessageText(box As Form) As String
+        Return box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+    End Function
 
 End Module

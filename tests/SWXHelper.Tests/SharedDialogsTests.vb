@@ -1,0 +1,109 @@
+''' <summary>
+''' The settings dialog, the language choice and the update check, from the menus.
+''' </summary>
+Public Class SharedDialogsTests
+
+    <Fact>
+    Sub SettingsHideAMenuButtonInTheReopenedMenu()
+        StartOn("Bracket.SLDPRT")
+        Dim menus As New List(Of frmPart)
+        Dim destroyShown, camShown As Boolean
+        DriveModal(AddressOf OpenMenuForCurrentFileType,
+            Sub(f)
+                If TypeOf f Is frmPart Then
+                    menus.Add(f)
+                    If menus.Count = 1 Then
+                        CType(f, frmPart).btnSettings.PerformClick()
+                        CloseQuietly(f)
+                    Else
+                        destroyShown = menus(1).btnDestroyPart.Visible
+                        camShown = menus(1).btnCAMPart.Visible
+                        CloseQuietly(f)
+                    End If
+                ElseIf TypeOf f Is frmSettings Then
+                    Dim settings = CType(f, frmSettings)
+                    CType(settings.TabPagePart.Controls("chkDestroyPart"), CheckBox).Checked = False
+                    settings.btnApply.PerformClick()
+                    CloseQuietly(f)
+                End If
+            End Sub)
+        Assert.Equal("0", ReadSingleUserSettings("frmSettings", "chkDestroyPart"))
+        Assert.Equal("1", ReadSingleUserSettings("frmSettings", "chkCAMPart"))
+        Assert.False(destroyShown)
+        Assert.True(camShown)
+        WriteSingleUserSettings("frmSettings", "chkDestroyPart", "1")
+    End Sub
+
+    <Fact>
+    Sub TheLanguageBoxListsTheLanguageFilesAndStoresTheChoice()
+        StartOn("Frame.SLDASM")
+        Dim languages As New List(Of String)
+        DriveModal(AddressOf OpenMenuForCurrentFileType,
+            Sub(f)
+                Dim box = CType(f.Controls.Find("cmbLanguage", True).Single, ComboBox)
+                languages.AddRange(box.Items.Cast(Of String))
+                box.SelectedIndex = 0
+                CloseQuietly(f)
+            End Sub)
+        Assert.Equal({"EN"}, languages)
+        Assert.Equal("EN", RegistryLesen("HKCU\Software\SWXHelper\General\strLanguage"))
+    End Sub
+
+    ''' <summary>
+    ''' The vendor server's version file (stubs/VendorServer, started by .ci/run).
+    ''' </summary>
+    Private ReadOnly VersionFile As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "VendorServer", "www", "SWXHelper-Updates", "Version"))
+
+    ''' <summary>
+    ''' Opens the part menu with the vendor's version set, clicks its update button and answers
+    ''' each message box with Yes until the given number have come; returns the label's state and
+    ''' the messages.
+    ''' </summary>
+    Private Function CheckForUpdate(onlineVersion As String, messages As Integer) As (LabelShown As Boolean, Texts As List(Of String))
+        Dim kept = File.ReadAllText(VersionFile)
+        If onlineVersion Is Nothing Then File.Delete(VersionFile) Else File.WriteAllText(VersionFile, onlineVersion)
+        Dim labelShown As Boolean
+        Dim texts As New List(Of String)
+        Dim menu As frmPart = Nothing
+        Try
+            DriveModal(AddressOf OpenMenuForCurrentFileType,
+                Sub(f)
+                    If TypeOf f Is frmPart Then
+                        menu = f
+                        labelShown = menu.lblUpdateVerfuegbar.Visible
+                        menu.btnCheckForUpdate.PerformClick()
+                        ' The check runs on; the menu is closed from its own loop once it is done.
+                        Do While texts.Count < messages
+                            Application.DoEvents()
+                        Loop
+                        CloseQuietly(menu)
+                    Else
+                        texts.Add(MessageText(f))
+                        f.DialogResult = DialogResult.Yes
+                    End If
+                End Sub)
+        Finally
+            File.WriteAllText(VersionFile, kept)
+        End Try
+        Return (labelShown, texts)
+    End Function
+
+    <Fact>
+    Sub AHigherOnlineVersionShowsTheLabelAndOffersTheUpdater()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim result = CheckForUpdate("9.0.0.0", 2)
+        Assert.True(result.LabelShown)
+        Assert.Equal({ReadFromLanguageFile("General", "*1002"), ReadFromLanguageFile("General", "*1010")}, result.Texts)
+        Assert.False(doc.Locked)
+    End Sub
+
+    <Fact>
+    Sub NoUpdateAndNoAnswerGetTheirMessages()
+        StartOn("Bracket.SLDPRT")
+        Dim same = CheckForUpdate("1.0.0.0", 1)
+        Assert.False(same.LabelShown)
+        Assert.Equal({ReadFromLanguageFile("General", "*1004")}, same.Texts)
+        Assert.Equal({ReadFromLanguageFile("General", "*1003")}, CheckForUpdate(Nothing, 1).Texts)
+    End Sub
+
+End Class
