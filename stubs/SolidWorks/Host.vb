@@ -7,6 +7,19 @@
 '     <configuration name="Default" active="1">                   (type: swCustomInfoType_e)
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
 '     </configuration>
+'     <configuration name="Flat" parent="Default"/>                derived configuration (parent);
+'       attributes alternate, usealternate, bompartno, suppressnew, rebuildmark: its BOM and
+'       advanced options
+'     <feature name="Front Plane" type="RefPlane" normal="0 0 1"/> features in tree order, sub-
+'     <feature name="Cut-List-Item1" type="CutListFolder">        features nested; a cut-list item
+'       <property .../>                                           holds its properties;
+'     </feature>                                                  suppressed="A;B": configurations
+'                                                                 in which a feature is suppressed
+'     <feature type="BoundingBoxProfileFeat" hidden="0" surfaces="0" reference="1" plane="Top Plane"/>
+'     <property ... source="Bounding Box"/>                        written by that feature, not editable
+'     <body name="B1" min="0 0 0" max="0.1 0.05 0.01"/>           extents in metres; hidden="1",
+'                                                                 surface="1", sheetmetal="1"
+'     <preference id="684" value="1"/>                             a document user preference toggle
 '     ...
 '   </document>
 '
@@ -44,6 +57,40 @@ Namespace SolidWorks.Interop.sldworks
             doc.PathName = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
             Return doc
         End Function
+
+        ''' <summary>
+        ''' Replaces each $PRP:"name" in a value by the resolved value of that property, looked up
+        ''' first among the owner's properties, then among the file's.
+        ''' </summary>
+        Friend Function ResolveLinks(owner As XElement, value As String, Optional depth As Integer = 0) As String
+            Return Text.RegularExpressions.Regex.Replace(If(value, ""), "\$PRP:""([^""]*)""",
+                Function(m)
+                    Dim p = FindProperty(owner, m.Groups(1).Value)
+                    If p Is Nothing Then p = FindProperty(owner.Document.Root, m.Groups(1).Value)
+                    If p Is Nothing OrElse depth > 10 Then Return ""
+                    Return ResolveLinks(p.Parent, CStr(p.@value), depth + 1)
+                End Function)
+        End Function
+
+        ''' <summary>The named property among the owner's children (name without regard to case).</summary>
+        Friend Function FindProperty(owner As XElement, name As String) As XElement
+            Return owner.Elements("property").FirstOrDefault(Function(p) String.Equals(CStr(p.@name), name, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        ''' <summary>The numbers of an attribute such as min="0 0 0.01".</summary>
+        Friend Function Numbers(text As String) As Double()
+            Return text.Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(t) Double.Parse(t, Globalization.CultureInfo.InvariantCulture)).ToArray
+        End Function
+
+        ''' <summary>An attribute read as a flag: "1" is set.</summary>
+        Friend Function Flag(e As XElement, name As String) As Boolean
+            Return CStr(e.Attribute(name)) = "1"
+        End Function
+
+        ''' <summary>Sets or clears a flag attribute.</summary>
+        Friend Sub SetFlag(e As XElement, name As String, value As Object)
+            e.SetAttributeValue(name, If(CBool(value), "1", "0"))
+        End Sub
 
     End Module
 End Namespace

@@ -1,17 +1,70 @@
 ' Stand-in for the SolidWorks API type Configuration: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Configuration
-        Public Property [Name] As Object
-        Public Function CustomPropertyManager() As Object
-            Throw New NotImplementedException("Configuration.CustomPropertyManager")
+        ''' <summary>The configuration element of the document (Host.vb).</summary>
+        Friend ReadOnly Element As XElement
+
+        Friend Sub New(element As XElement)
+            Me.Element = element
+        End Sub
+
+        Public Property [Name] As String
+            Get
+                Return CStr(Element.@name)
+            End Get
+            Set(value As String)
+                Element.SetAttributeValue("name", value)
+            End Set
+        End Property
+        Public Function CustomPropertyManager() As CustomPropertyManager
+            Return New CustomPropertyManager(Element)
         End Function
-        Public Function IsDerived() As Object
-            Throw New NotImplementedException("Configuration.IsDerived")
+        ''' <summary>A derived configuration names its parent (attribute parent).</summary>
+        Public Function IsDerived() As Boolean
+            Return Element.Attribute("parent") IsNot Nothing
         End Function
-        Public Property AlternateName As Object
-        Public Property BOMPartNoSource As Object
-        Public Property UseAlternateNameInBOM As Object
-        Public Property SuppressNewFeatures As Object
-        Public Property AddRebuildSaveMark As Object
+        ''' <summary>The user-specified part number for the BOM (attribute alternate).</summary>
+        Public Property AlternateName As String
+            Get
+                Return If(CStr(Element.@alternate), "")
+            End Get
+            Set(value As String)
+                Element.SetAttributeValue("alternate", value)
+            End Set
+        End Property
+        ''' <summary>swBOMPartNumberSource_e (attribute bompartno): 1 document name, 2 configuration
+        ''' name, 8 user-specified name; 1 when not set.</summary>
+        Public Property BOMPartNoSource As Integer
+            Get
+                Return If(CType(Element.Attribute("bompartno"), Integer?), 1)
+            End Get
+            Set(value As Integer)
+                Element.SetAttributeValue("bompartno", value)
+            End Set
+        End Property
+        Public Property UseAlternateNameInBOM As Boolean
+            Get
+                Return Flag(Element, "usealternate")
+            End Get
+            Set(value As Boolean)
+                SetFlag(Element, "usealternate", value)
+            End Set
+        End Property
+        Public Property SuppressNewFeatures As Boolean
+            Get
+                Return Flag(Element, "suppressnew")
+            End Get
+            Set(value As Boolean)
+                SetFlag(Element, "suppressnew", value)
+            End Set
+        End Property
+        Public Property AddRebuildSaveMark As Boolean
+            Get
+                Return Flag(Element, "rebuildmark")
+            End Get
+            Set(value As Boolean)
+                SetFlag(Element, "rebuildmark", value)
+            End Set
+        End Property
     End Class
 End Namespace

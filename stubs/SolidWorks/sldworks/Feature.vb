@@ -1,15 +1,40 @@
 ' Stand-in for the SolidWorks API type Feature: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Feature
-        Public Function GetTypeName() As Object
-            Throw New NotImplementedException("Feature.GetTypeName")
+        ''' <summary>The feature element (Host.vb) and its document.</summary>
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly Doc As ModelDoc2
+
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            Me.Doc = doc
+            Me.Element = element
+        End Sub
+
+        ''' <summary>The configurations in which the feature is suppressed (attribute suppressed).</summary>
+        Friend Function SuppressedIn() As List(Of String)
+            Return If(CStr(Element.@suppressed), "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries).ToList
         End Function
-        Public Property [Name] As Object
+
+        Public Function GetTypeName() As String
+            Return CStr(Element.@type)
+        End Function
+        Public Property [Name] As String
+            Get
+                Return CStr(Element.@name)
+            End Get
+            Set(value As String)
+                Element.SetAttributeValue("name", value)
+            End Set
+        End Property
+        ''' <summary>The reference plane of a RefPlane feature.</summary>
         Public Function GetSpecificFeature2() As Object
-            Throw New NotImplementedException("Feature.GetSpecificFeature2")
+            If GetTypeName() = "RefPlane" Then Return New RefPlane(Element)
+            Throw New NotImplementedException("Feature.GetSpecificFeature2 of " & GetTypeName())
         End Function
-        Public Function GetNextFeature() As Object
-            Throw New NotImplementedException("Feature.GetNextFeature")
+        ''' <summary>The next feature on the same level of the tree, or Nothing.</summary>
+        Public Function GetNextFeature() As Feature
+            Dim nxt = Element.ElementsAfterSelf("feature").FirstOrDefault
+            Return If(nxt Is Nothing, Nothing, New Feature(Doc, nxt))
         End Function
         Public Function RemoveMaterialProperty2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("Feature.RemoveMaterialProperty2")
@@ -17,23 +42,46 @@ Namespace SolidWorks.Interop.sldworks
         Public Function IGetSpecificFeature() As Object
             Throw New NotImplementedException("Feature.IGetSpecificFeature")
         End Function
+        ''' <summary>The definition data of a bounding box feature.</summary>
         Public Function GetDefinition() As Object
-            Throw New NotImplementedException("Feature.GetDefinition")
+            If GetTypeName() = "BoundingBoxProfileFeat" Then Return BoundingBoxFeatureData.Read(Doc, Element)
+            Throw New NotImplementedException("Feature.GetDefinition of " & GetTypeName())
         End Function
-        Public Function Select2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("Feature.Select2")
+        Public Function Select2(Append As Boolean, Mark As Integer) As Boolean
+            If Not Append Then Doc.Selection.Clear()
+            Doc.Selection.Add(Me)
+            Return True
         End Function
-        Public Function SetSuppression2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("Feature.SetSuppression2")
+        ''' <summary>
+        ''' Suppresses (0) or unsuppresses (1) the feature in the active configuration
+        ''' (Config_opt 1), in all (2) or in the named ones (3); a bounding box writes its
+        ''' properties into each configuration where it is then unsuppressed.
+        ''' </summary>
+        Public Function SetSuppression2(SuppressionState As Integer, Config_opt As Integer, Config_names As Object) As Boolean
+            Dim names As IEnumerable(Of String)
+            Select Case Config_opt
+                Case swInConfigurationOpts_e.swAllConfiguration : names = CType(Doc.GetConfigurationNames, String())
+                Case 3 : names = CType(Config_names, IEnumerable).Cast(Of Object).Select(Function(n) CStr(n))
+                Case Else : names = {Doc.ActiveConfigurationElement.@name}
+            End Select
+            Dim suppressed = SuppressedIn()
+            For Each n In names
+                suppressed.Remove(n)
+                If SuppressionState = 0 Then suppressed.Add(n)
+            Next
+            Element.SetAttributeValue("suppressed", If(suppressed.Count = 0, Nothing, String.Join(";", suppressed)))
+            If GetTypeName() = "BoundingBoxProfileFeat" Then BoundingBoxFeatureData.WriteProperties(Doc, Element)
+            Return True
         End Function
-        Public Function GetTypeName2() As Object
-            Throw New NotImplementedException("Feature.GetTypeName2")
+        Public Function GetTypeName2() As String
+            Return GetTypeName()
         End Function
         Public Function ModifyDefinition(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
             Throw New NotImplementedException("Feature.ModifyDefinition")
         End Function
-        Public Function CustomPropertyManager() As Object
-            Throw New NotImplementedException("Feature.CustomPropertyManager")
+        ''' <summary>The properties of a cut-list item.</summary>
+        Public Function CustomPropertyManager() As CustomPropertyManager
+            Return New CustomPropertyManager(Element)
         End Function
     End Class
 End Namespace

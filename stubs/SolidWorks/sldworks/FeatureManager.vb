@@ -1,11 +1,23 @@
 ' Stand-in for the SolidWorks API type FeatureManager: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class FeatureManager
-        Public Function CreateDefinition(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("FeatureManager.CreateDefinition")
+        Friend ReadOnly Doc As ModelDoc2
+
+        Friend Sub New(doc As ModelDoc2)
+            Me.Doc = doc
+        End Sub
+
+        ''' <summary>Whether the FeatureManager tree updates: the stand-in has no tree to draw.</summary>
+        Public Property EnableFeatureTree As Boolean = True
+        ''' <summary>The data for a new feature: 114 (swFmBoundingBox) a bounding box.</summary>
+        Public Function CreateDefinition(Type As Integer) As Object
+            If Type = 114 Then Return New BoundingBoxFeatureData With {.Doc = Doc}
+            Throw New NotImplementedException("FeatureManager.CreateDefinition " & Type)
         End Function
-        Public Function CreateFeature(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("FeatureManager.CreateFeature")
+        ''' <summary>Makes the feature the data describe; Nothing when it cannot.</summary>
+        Public Function CreateFeature(FeatureData As Object) As Feature
+            If TypeOf FeatureData Is BoundingBoxFeatureData Then Return CType(FeatureData, BoundingBoxFeatureData).Create(Doc)
+            Throw New NotImplementedException("FeatureManager.CreateFeature " & FeatureData.GetType.Name)
         End Function
     End Class
 End Namespace

@@ -5,6 +5,24 @@ Namespace SolidWorks.Interop.sldworks
         Friend Xml As XDocument
         ''' <summary>The full path, with backslashes; empty for a document never saved.</summary>
         Friend PathName As String = ""
+        ''' <summary>The selected objects, in the order selected.</summary>
+        Friend ReadOnly Selection As New List(Of Object)
+
+        ''' <summary>All features in tree order, sub-features after their parent.</summary>
+        Friend Function FeatureElements() As List(Of XElement)
+            Return Xml.Root.Descendants("feature").ToList
+        End Function
+
+        ''' <summary>The configuration element of that name (without regard to case), or Nothing.</summary>
+        Friend Function ConfigurationElement(name As String) As XElement
+            Return Xml.Root.Elements("configuration").FirstOrDefault(Function(c) String.Equals(CStr(c.@name), name, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        ''' <summary>The active configuration (active="1"), else the first.</summary>
+        Friend Function ActiveConfigurationElement() As XElement
+            Dim all = Xml.Root.Elements("configuration")
+            Return If(all.FirstOrDefault(Function(c) Flag(c, "active")), all.FirstOrDefault)
+        End Function
 
         Public Function GetPathName() As String
             Return PathName
@@ -16,7 +34,7 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDoc.ShowConfiguration")
         End Function
         Public Function SelectionManager() As Object
-            Throw New NotImplementedException("ModelDoc.SelectionManager")
+            Return New SelectionMgr(Me)
         End Function
         Public Function EditRebuild3() As Object
             Throw New NotImplementedException("ModelDoc.EditRebuild3")
@@ -24,11 +42,11 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ForceRebuild3(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc.ForceRebuild3")
         End Function
-        Public Function GetConfigurationCount() As Object
-            Throw New NotImplementedException("ModelDoc.GetConfigurationCount")
+        Public Function GetConfigurationCount() As Integer
+            Return Xml.Root.Elements("configuration").Count
         End Function
         Public Function GetConfigurationNames() As Object
-            Throw New NotImplementedException("ModelDoc.GetConfigurationNames")
+            Return Xml.Root.Elements("configuration").Select(Function(c) CStr(c.@name)).ToArray
         End Function
         Public Function SelectedFaceProperties(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing, Optional arg8 As Object = Nothing, Optional arg9 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc.SelectedFaceProperties")
@@ -36,11 +54,17 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ClearSelection() As Object
             Throw New NotImplementedException("ModelDoc.ClearSelection")
         End Function
-        Public Function GetBodies2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.GetBodies2")
+        ''' <summary>
+        ''' The bodies of a type (swBodyType_e: 0 solid, 1 sheet i.e. surface="1", -1 all), without
+        ''' hidden ones when BVisibleOnly; Nothing when there are none.
+        ''' </summary>
+        Public Function GetBodies2(BodyType As Integer, BVisibleOnly As Boolean) As Object
+            Dim bodies = Xml.Root.Elements("body").Where(Function(b) (BodyType = -1 OrElse Flag(b, "surface") = (BodyType = 1)) AndAlso
+                                                             Not (BVisibleOnly AndAlso Flag(b, "hidden"))).Select(Function(b) CObj(New Body2(b))).ToArray
+            Return If(bodies.Length = 0, Nothing, bodies)
         End Function
         Public Function FeatureManager() As Object
-            Throw New NotImplementedException("ModelDoc.FeatureManager")
+            Return New FeatureManager(CType(Me, ModelDoc2))
         End Function
         Public Function Body() As Object
             Throw New NotImplementedException("ModelDoc.Body")

@@ -15,7 +15,7 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
         End Function
         Public Function Extension() As Object
-            Throw New NotImplementedException("ModelDoc2.Extension")
+            Return New ModelDocExtension(Me)
         End Function
         Public Function DeleteSelection(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.DeleteSelection")
@@ -54,8 +54,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetTitle() As String
             Return IO.Path.GetFileName(NativePath(PathName))
         End Function
-        Public Function GetConfigurationByName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.GetConfigurationByName")
+        Public Function GetConfigurationByName(Name As String) As Object
+            Dim conf = ConfigurationElement(Name)
+            Return If(conf Is Nothing, Nothing, New Configuration(conf))
         End Function
         Public Function ConfigurationManager() As Object
             Throw New NotImplementedException("ModelDoc2.ConfigurationManager")
@@ -87,29 +88,53 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetSheetNames() As Object
             Throw New NotImplementedException("ModelDoc2.GetSheetNames")
         End Function
-        Public Function GetFeatureCount() As Object
-            Throw New NotImplementedException("ModelDoc2.GetFeatureCount")
+        ''' <summary>The number of features, sub-features included.</summary>
+        Public Function GetFeatureCount() As Integer
+            Return FeatureElements.Count
         End Function
-        Public Function FeatureByPositionReverse(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.FeatureByPositionReverse")
+        ''' <summary>The feature at that position counted from the last (0), or Nothing.</summary>
+        Public Function FeatureByPositionReverse(Position As Integer) As Object
+            Dim all = FeatureElements()
+            Dim index = all.Count - 1 - Position
+            Return If(index >= 0 AndAlso index < all.Count, New Feature(Me, all(index)), Nothing)
         End Function
-        Public Function GetUserPreferenceToggle(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.GetUserPreferenceToggle")
+        ''' <summary>A document preference toggle (element preference, id and value); False when unset.</summary>
+        Public Function GetUserPreferenceToggle(UserPreferenceValue As Integer) As Boolean
+            Dim p = Xml.Root.Elements("preference").FirstOrDefault(Function(e) CInt(e.@id) = UserPreferenceValue)
+            Return p IsNot Nothing AndAlso Flag(p, "value")
         End Function
-        Public Function GetEntityName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.GetEntityName")
+        Public Function GetEntityName(Entity As Object) As String
+            Return CStr(CType(Entity, Entity).Element.@name)
         End Function
-        Public Function ClearSelection2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.ClearSelection2")
+        Public Function ClearSelection2(All As Boolean) As Boolean
+            Selection.Clear()
+            Return True
         End Function
         Public Function FirstFeature() As Object
-            Throw New NotImplementedException("ModelDoc2.FirstFeature")
+            Dim first = Xml.Root.Elements("feature").FirstOrDefault
+            Return If(first Is Nothing, Nothing, New Feature(Me, first))
         End Function
-        Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SetUserPreferenceToggle")
+        Public Function SetUserPreferenceToggle(UserPreferenceValue As Integer, OnFlag As Boolean) As Boolean
+            Dim p = Xml.Root.Elements("preference").FirstOrDefault(Function(e) CInt(e.@id) = UserPreferenceValue)
+            If p Is Nothing Then
+                p = New XElement("preference", New XAttribute("id", UserPreferenceValue))
+                Xml.Root.Add(p)
+            End If
+            SetFlag(p, "value", OnFlag)
+            Return True
         End Function
-        Public Function DeleteConfiguration2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.DeleteConfiguration2")
+        ''' <summary>
+        ''' Deletes a configuration with the configurations derived from it; the active one and an
+        ''' unknown name give False.
+        ''' </summary>
+        Public Function DeleteConfiguration2(ConfigName As String) As Boolean
+            Dim conf = ConfigurationElement(ConfigName)
+            If conf Is Nothing OrElse conf Is ActiveConfigurationElement() Then Return False
+            For Each child In Xml.Root.Elements("configuration").Where(Function(c) CStr(c.@parent) = CStr(conf.@name)).ToList
+                DeleteConfiguration2(CStr(child.@name))
+            Next
+            conf.Remove()
+            Return True
         End Function
         Public Function CustomInfo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.CustomInfo2")

@@ -31,8 +31,11 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ActiveDoc() As ModelDoc2
             Return Documents.LastOrDefault
         End Function
-        Public Function GetActiveConfigurationName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetActiveConfigurationName")
+        ''' <summary>The active configuration of the open document with that path or title; "" if none.</summary>
+        Public Function GetActiveConfigurationName(FilePathName As String) As String
+            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, FilePathName, StringComparison.OrdinalIgnoreCase) OrElse
+                                                 String.Equals(d.GetTitle, FilePathName, StringComparison.OrdinalIgnoreCase))
+            Return If(CStr(doc?.ActiveConfigurationElement?.@name), "")
         End Function
         Public Function OpenDoc6(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.OpenDoc6")
@@ -52,8 +55,11 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.SetUserPreferenceToggle")
         End Function
-        Public Function SetUserPreferenceIntegerValue(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.SetUserPreferenceIntegerValue")
+        ''' <summary>The program's integer preferences (swUserPreferenceIntegerValue_e), e.g. 75 the STEP AP.</summary>
+        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Integer)
+        Public Function SetUserPreferenceIntegerValue(UserPreferenceValue As Integer, Value As Integer) As Boolean
+            IntegerPreferences(UserPreferenceValue) = Value
+            Return True
         End Function
         Public Function GetUserPreferenceToggle(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.GetUserPreferenceToggle")
