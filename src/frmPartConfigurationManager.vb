@@ -504,7 +504,7 @@ Public Class frmPartConfigurationManager
         waitForm.Close()
         Me.Show()
 
-        MessageBox.Show(msgtext(7), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(msgtext(8), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Private Sub rbNewProperty_CheckedChanged(sender As Object, e As EventArgs) Handles rbNewProperty.CheckedChanged
         If rbNewProperty.Checked = True Then
@@ -666,7 +666,7 @@ Public Class frmPartConfigurationManager
         waitForm.Close()
         Me.Show()
 
-        MessageBox.Show(msgtext(8), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(msgtext(7), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Private Sub btnBackToMenu_Click(sender As Object, e As EventArgs) Handles btnBackToMenu.Click
         Me.Hide()
