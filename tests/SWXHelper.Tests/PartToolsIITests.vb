@@ -18,6 +18,14 @@ Public Class PartToolsIITests
         f.Close()
     End Sub
 
+    Private Shared Function NativePath(p As String) As String
+        Return p.Replace("\"c, "/"c)
+    End Function
+
+    Private Shared Function WindowsPath(p As String) As String
+        Return p.Replace("/"c, "\"c)
+    End Function
+
     ''' <summary>A property of a configuration of the document model, or Nothing.</summary>
     Private Shared Function ConfigProperty(doc As ModelDoc2, config As String, name As String) As String
         Dim conf = doc.Xml.Root.Elements("configuration").Single(Function(c) CStr(c.@name) = config)
@@ -131,6 +139,153 @@ Public Class PartToolsIITests
         Assert.Equal({"The property was created / updated in the selected configurations.",
                       "The property was deleted from the selected configurations.",
                       "Deleted 1 of 1 selected configurations."}, messages)
+    End Sub
+
+    ''' <summary>
+    ''' Part3DPrint: the slicer path, the model's folder with 3DPrintModels\, then the export and start
+    ''' of the slicer that the Bambu Studio button runs before it ends the program (End would end the
+    ''' test run, so the test calls that step itself); the second export asks and takes a new name.
+    ''' </summary>
+    <Fact>
+    Sub Part3DPrintExportsStepIntoTheSubfolderAndStartsTheSlicerWithIt()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.GetPathName))
+        Dim slicer = Path.Combine(folder, "bambu-studio.exe")
+        File.WriteAllText(slicer, "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" >> """ & folder & "/slicer-args.txt""" & vbLf)
+        Process.Start("chmod", "+x " & slicer).WaitForExit()
+        Dim messages As New List(Of String)
+        DriveModal(Sub() Call New frmPart3DPrint().ShowDialog(),
+            Sub(f)
+                Dim print = TryCast(f, frmPart3DPrint)
+                If print Is Nothing Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.No)
+                    Exit Sub
+                End If
+                print.BeginInvoke(New Action(
+                    Sub()
+                        print.btnUseModelPath.PerformClick()
+                        print.chkUsePart3DPrintFolder.Checked = True
+                        print.chkSaveSettings.Checked = True
+                        print.txtPathToBambu.Text = slicer
+                        Dim export = GetType(frmPart3DPrint).GetMethod("ExportFileAndOpenSlicer", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        Dim savingPath = print.txtFolderPath.Text & "3DPrintModels\"
+                        GetType(frmPart3DPrint).GetField("sSavingPath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(print, savingPath)
+                        export.Invoke(print, {"step", savingPath, slicer})
+                        export.Invoke(print, {"step", savingPath, slicer})
+                        CloseQuietly(print)
+                    End Sub))
+            End Sub)
+        Dim models = Path.Combine(folder, "3DPrintModels")
+        Assert.Contains("Format: STEP", File.ReadAllText(Path.Combine(models, "Bracket.step")))
+        Assert.True(File.Exists(Path.Combine(models, "Bracket(1).step")))
+        Assert.Equal({"The file already exists."}, messages.Select(Function(m) m.Split({vbCr, vbLf}, StringSplitOptions.None)(0)))
+        For i = 1 To 50
+            If File.Exists(Path.Combine(folder, "slicer-args.txt")) AndAlso File.ReadAllLines(Path.Combine(folder, "slicer-args.txt")).Length = 2 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal({WindowsPath(models) & "\Bracket.step", WindowsPath(models) & "\Bracket(1).step"}, File.ReadAllLines(Path.Combine(folder, "slicer-args.txt")))
+        Assert.Equal(slicer, ReadSingleUserSettings("frmPart3DPrint", "txtPathToBambu"))
+        Assert.Equal(WindowsPath(folder) & "\", ReadSingleUserSettings("frmPart3DPrint", "txtFolderPath"))
+    End Sub
+
+    ' Rules the jobs rest on.
+
+    <Fact>
+    Sub PartBoundingBoxBeforeSolidWorks2018ShowsItsMessageInsteadOfTheDialog()
+        StartOn("Bracket.SLDPRT")
+        Environment.SetEnvironmentVariable("SLDWORKS_REVISION", "25.0.0")
+        Try
+            Dim forms = DriveModal(AddressOf OpenPartBoundingBox, Sub(f) Answer(f, DialogResult.OK))
+            Assert.Equal({"This function is not available: the start option is unknown or the CAD version is older than 2018."},
+                         forms.Select(AddressOf MessageText))
+        Finally
+            Environment.SetEnvironmentVariable("SLDWORKS_REVISION", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Sub PartBoundingBoxWithAnEmptyNewNameWritesNothing()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim messages As New List(Of String)
+        DriveModal(AddressOf OpenPartBoundingBox,
+            Sub(f)
+                Dim box = TryCast(f, frmPartBoundingBox)
+                If box Is Nothing Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.OK)
+                    Exit Sub
+                End If
+                box.BeginInvoke(New Action(
+                    Sub()
+                        box.rbOptimal.Checked = True
+                        box.btnCreateBoundingBox.PerformClick()
+                        box.rbNewProperty.Checked = True
+                        box.txtNewProperty.Text = "  "
+                        box.btnCreateProperty.PerformClick()
+                        CloseQuietly(box)
+                    End Sub))
+            End Sub)
+        Assert.Equal({"Please enter a property name."}, messages)
+        ' The optimal box sorts the extents: 100 x 50 x 10 mm.
+        Assert.Equal({"100", "50", "10", "50000"}, {"Length", "Width", "Thickness", "Volume"}.Select(Function(n) ConfigProperty(doc, "Default", "Total Bounding Box " & n)))
+        Assert.Equal(4, doc.Xml.Root.Elements("configuration").First.Elements("property").Count(Function(p) p.@source IsNot Nothing))
+    End Sub
+
+    <Fact>
+    Sub PartConfigurationManagerChecksNumbersDatesAndTheChoiceOfConfigurations()
+        StartOn("Bracket.SLDPRT")
+        Dim messages As New List(Of String), dateText As String = Nothing
+        DriveModal(Sub() Call New frmPartConfigurationManager().ShowDialog(),
+            Sub(f)
+                Dim pcm = TryCast(f, frmPartConfigurationManager)
+                If pcm Is Nothing Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.OK)
+                    Exit Sub
+                End If
+                pcm.BeginInvoke(New Action(
+                    Sub()
+                        pcm.tbConfigOptions.SelectedTab = pcm.tcpProperties
+                        Dim leave = GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        pcm.cbType.SelectedIndex = 2
+                        pcm.gbValue.Controls("undefValue").Text = "1.5"
+                        leave.Invoke(pcm.gbValue.Controls("undefValue"), {EventArgs.Empty})
+                        pcm.cbType.SelectedIndex = 1
+                        pcm.gbValue.Controls("undefValue").Text = "3/2/2026"
+                        leave.Invoke(pcm.gbValue.Controls("undefValue"), {EventArgs.Empty})
+                        dateText = pcm.gbValue.Controls("undefValue").Text
+                        pcm.txtNewProperty.Text = "Checked"
+                        pcm.btnGenerateOrUpdateProperties.PerformClick()
+                        CloseQuietly(pcm)
+                    End Sub))
+            End Sub)
+        Assert.Equal("03.02.2026", dateText)
+        Assert.Equal({"Only whole numbers are allowed for a value of type Number!", "Please select at least one configuration."}, messages)
+    End Sub
+
+    <Fact>
+    Sub Part3DPrintAsksForTheSlicerPathThenForAnExistingSlicer()
+        StartOn("Bracket.SLDPRT")
+        Dim messages As New List(Of String)
+        DriveModal(Sub() Call New frmPart3DPrint().ShowDialog(),
+            Sub(f)
+                Dim print = TryCast(f, frmPart3DPrint)
+                If print Is Nothing Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.OK)
+                    Exit Sub
+                End If
+                print.BeginInvoke(New Action(
+                    Sub()
+                        print.txtPathToCura.Text = ""
+                        print.btnUseCura.PerformClick()
+                        print.txtPathToCura.Text = "C:\Program Files\Cura\Ultimaker-Cura.exe"
+                        print.btnUseCura.PerformClick()
+                        CloseQuietly(print)
+                    End Sub))
+            End Sub)
+        Assert.Equal({"Please enter the path to the slicer application.", "The slicer application was not found at the given path."}, messages)
     End Sub
 
 End Class
