@@ -41,6 +41,10 @@ Public Class PartToolsIITests
                 Dim box = TryCast(f, frmPartBoundingBox)
                 If box Is Nothing Then Exit Sub
                 Assert.False(box.gbProperty.Enabled)
+                box.rbShown.Checked = True
+                box.rbOptimal.Checked = True
+                box.btnCreateBoundingBox.PerformClick()
+                ' The second box replaces the first.
                 box.rbHauptebenen.Checked = True
                 box.rbTopPlane.Checked = True
                 box.chkAllConfigurationsFrame.Checked = True
@@ -54,6 +58,7 @@ Public Class PartToolsIITests
             End Sub)
         Dim feature = doc.Xml.Root.Elements("feature").Single(Function(e) CStr(e.@type) = "BoundingBoxProfileFeat")
         Assert.Equal("Origin", CStr(CType(feature.PreviousNode, XElement).@name))
+        Assert.True(doc.GetUserPreferenceToggle(684))
         Assert.Equal("Top Plane", CStr(feature.@plane))
         ' On the top plane the thickness is the extent along Y (50 mm).
         Assert.Equal("50", ConfigProperty(doc, "Long", "Total Bounding Box Thickness"))
