@@ -60,15 +60,23 @@ Namespace SolidWorks.Interop.sldworks
 
         ''' <summary>
         ''' Replaces each $PRP:"name" in a value by the resolved value of that property, looked up
-        ''' first among the owner's properties, then among the file's.
+        ''' first among the owner's properties, then among the file's; and each
+        ''' "SW-name@@@Cut-List-Item1@Part.SLDPRT" by that property of that cut-list item.
         ''' </summary>
         Friend Function ResolveLinks(owner As XElement, value As String, Optional depth As Integer = 0) As String
-            Return Text.RegularExpressions.Regex.Replace(If(value, ""), "\$PRP:""([^""]*)""",
+            Dim resolved = Text.RegularExpressions.Regex.Replace(If(value, ""), "\$PRP:""([^""]*)""",
                 Function(m)
                     Dim p = FindProperty(owner, m.Groups(1).Value)
                     If p Is Nothing Then p = FindProperty(owner.Document.Root, m.Groups(1).Value)
                     If p Is Nothing OrElse depth > 10 Then Return ""
                     Return ResolveLinks(p.Parent, CStr(p.@value), depth + 1)
+                End Function)
+            Return Text.RegularExpressions.Regex.Replace(resolved, """SW-([^""@]*)@@@([^""@]*)@[^""]*""",
+                Function(m)
+                    Dim item = owner.Document.Root.Descendants("feature").FirstOrDefault(Function(f) CStr(f.@name) = m.Groups(2).Value)
+                    Dim p = If(item Is Nothing, Nothing, FindProperty(item, m.Groups(1).Value))
+                    If p Is Nothing OrElse depth > 10 Then Return ""
+                    Return ResolveLinks(item, CStr(p.@value), depth + 1)
                 End Function)
         End Function
 

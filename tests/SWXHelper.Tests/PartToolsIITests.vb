@@ -89,6 +89,9 @@ Public Class PartToolsIITests
         Assert.Equal("""SW-Sheet Metal Thickness@@@Cut-List-Item1@Sheet.SLDPRT"" x ""SW-Bounding Box Width@@@Cut-List-Item1@Sheet.SLDPRT"" x ""SW-Bounding Box Length@@@Cut-List-Item1@Sheet.SLDPRT""",
                      ConfigProperty(doc, "Default", "Blank"))
         Assert.Null(ConfigProperty(doc, "Perforated", "Blank"))
+        Dim value As String = Nothing, resolved As String = Nothing
+        CType(doc.Extension, ModelDocExtension).CustomPropertyManager("Default").Get3("Blank", False, value, resolved)
+        Assert.Equal("2 x 80 x 120", resolved)
     End Sub
 
     <Fact>
