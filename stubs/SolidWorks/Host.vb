@@ -25,6 +25,12 @@
 '
 ' The elements below <document> grow with the callers: each member that reads the model says at
 ' its place which elements and attributes it uses.
+'   <sheet name= paper= scale="1 2" active="1">                   drawing sheet (Sheet.vb)
+'   <note name= text= x= y= font= height= leader=>                note on a sheet (Note.vb)
+'   <sketchline x1= y1= x2= y2= color=>                            sheet sketch line (SketchManager.vb)
+'   <hatch id= pattern= boundary= solid= color=>                  boundary hatch (SketchManager.vb)
+'   <feature type="SketchBlockDef" name= x= y=>lines...</feature> block definition (SketchManager.vb)
+'   <blockinstance definition= name= x= y=>                       block placed on a sheet (SketchManager.vb)
 Imports System.Xml.Linq
 
 Namespace SolidWorks.Interop.sldworks

@@ -51,9 +51,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SelectedFaceProperties(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing, Optional arg8 As Object = Nothing, Optional arg9 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc.SelectedFaceProperties")
         End Function
-        Public Function ClearSelection() As Object
-            Throw New NotImplementedException("ModelDoc.ClearSelection")
-        End Function
+        Public Sub ClearSelection()
+            Selection.Clear()
+        End Sub
         ''' <summary>
         ''' The bodies of a type (swBodyType_e: 0 solid, 1 sheet i.e. surface="1", -1 all), without
         ''' hidden ones when BVisibleOnly; Nothing when there are none.

@@ -9,16 +9,22 @@ Namespace SolidWorks.Interop.sldworks
             Return swDocumentTypes_e.swDocDRAWING
         End Function
         Public Function ActiveView() As Object
-            Throw New NotImplementedException("ModelDoc2.ActiveView")
+            Return New ModelView
         End Function
+        ''' <summary>The drawing's active sheet (active="1"), else its first.</summary>
         Public Function GetCurrentSheet() As Object
-            Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
+            Return New Sheet(Me, CurrentSheetElement)
+        End Function
+        Friend Function CurrentSheetElement() As XElement
+            Dim all = Xml.Root.Elements("sheet")
+            Return If(all.FirstOrDefault(Function(s) Flag(s, "active")), all.FirstOrDefault)
         End Function
         Public Function Extension() As Object
             Return New ModelDocExtension(Me)
         End Function
-        Public Function DeleteSelection(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.DeleteSelection")
+        ''' <summary>Deletes the selected features (as Extension.DeleteSelection2).</summary>
+        Public Function DeleteSelection(Confirm As Boolean) As Boolean
+            Return New ModelDocExtension(Me).DeleteSelection2(0)
         End Function
         Public Function ViewZoomTo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.ViewZoomTo2")
@@ -139,14 +145,17 @@ Namespace SolidWorks.Interop.sldworks
         Public Function CustomInfo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.CustomInfo2")
         End Function
-        Public Function EditSheet() As Object
-            Throw New NotImplementedException("ModelDoc2.EditSheet")
-        End Function
+        ''' <summary>The stand-in draws into the current sheet anyway.</summary>
+        Public Sub EditSheet()
+        End Sub
         Public Function SelectByID(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SelectByID")
         End Function
-        Public Function InsertNote(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.InsertNote")
+        ''' <summary>A note at the sheet origin: &lt;note name="DetailItemN" text= x="0" y="0"/&gt; on the current sheet.</summary>
+        Public Function InsertNote(Text As String) As Note
+            Dim note = New XElement("note", New XAttribute("name", "DetailItem" & (Xml.Root.Descendants("note").Count + 1)), New XAttribute("text", Text), New XAttribute("x", 0), New XAttribute("y", 0))
+            CurrentSheetElement.Add(note)
+            Return New Note(Me, note)
         End Function
         Public Function ShowConfiguration2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.ShowConfiguration2")
@@ -158,14 +167,23 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDoc2.EditTemplate")
         End Function
         Public Function SketchManager() As Object
-            Throw New NotImplementedException("ModelDoc2.SketchManager")
+            Return New SketchManager(Me)
         End Function
-        Public Function SketchModifyScale(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SketchModifyScale")
+        ''' <summary>Scales the loose lines of the current sheet's sketch about its origin.</summary>
+        Public Function SketchModifyScale(ScaleFactor As Double) As Boolean
+            For Each line In CurrentSheetElement.Elements("sketchline")
+                For Each a In {"x1", "y1", "x2", "y2"}
+                    line.SetAttributeValue(a, CDbl(line.Attribute(a)) * ScaleFactor)
+                Next
+            Next
+            Return True
         End Function
-        Public Function SetLineColor(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SetLineColor")
-        End Function
+        ''' <summary>Colours the selected lines (attribute color, a COLORREF).</summary>
+        Public Sub SetLineColor(Color As Integer)
+            For Each line In Selection.OfType(Of SketchSegment)
+                line.Element.SetAttributeValue("color", Color)
+            Next
+        End Sub
         ''' <summary>True while a program holds the document against the user's changes.</summary>
         Friend Locked As Boolean
 

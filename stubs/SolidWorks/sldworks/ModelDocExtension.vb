@@ -32,9 +32,25 @@ Namespace SolidWorks.Interop.sldworks
         ''' Selects the feature of that name (any type; Append keeps the earlier selection).
         ''' </summary>
         Public Function SelectByID2(Name As String, Type As String, X As Double, Y As Double, Z As Double, Append As Boolean, Mark As Integer, Callout As Object, SelectOption As Integer) As Boolean
+            Select Case Type.ToUpper
+                Case "NOTE"
+                    ' "note@sheet": a note directly on that sheet.
+                    Dim parts = Name.Split("@"c)
+                    Dim sheet = Doc.Xml.Root.Elements("sheet").FirstOrDefault(Function(s) String.Equals(CStr(s.@name), parts.Last, StringComparison.OrdinalIgnoreCase))
+                    Dim note = sheet?.Elements("note").FirstOrDefault(Function(n) CStr(n.@name) = parts(0))
+                    Return note IsNot Nothing AndAlso New Annotation(Doc, note).Select3(Append, Nothing)
+                Case "SKETCHHATCH"
+                    ' "SketchHatchN": the hatch with id N.
+                    Dim hatch = Doc.Xml.Root.Descendants("hatch").FirstOrDefault(Function(h) "SketchHatch" & CStr(h.@id) = Name)
+                    Return hatch IsNot Nothing AndAlso New SketchHatch(Doc, hatch).Select4(Append, Nothing)
+            End Select
             Dim f = Doc.FeatureElements.FirstOrDefault(Function(e) String.Equals(CStr(e.@name), Name, StringComparison.OrdinalIgnoreCase))
             If f Is Nothing Then Return False
             Return New Feature(Doc, f).Select2(Append, Mark)
+        End Function
+
+        Public Function SelectByID(Name As String, Type As String, X As Double, Y As Double, Z As Double, Append As Boolean, Mark As Integer, Callout As Object) As Boolean
+            Return SelectByID2(Name, Type, X, Y, Z, Append, Mark, Callout, 0)
         End Function
 
         ''' <summary>The properties of the named configuration; "" gives the file's.</summary>

@@ -1,8 +1,19 @@
 ' Stand-in for the SolidWorks API type SketchSegment: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class SketchSegment
-        Public Function [Select](Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SketchSegment.[Select]")
+        ''' <summary>The &lt;sketchline&gt; element (SketchManager.vb) and its document.</summary>
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly Doc As ModelDoc2
+
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            Me.Doc = doc
+            Me.Element = element
+        End Sub
+
+        Public Function [Select](Append As Boolean) As Boolean
+            If Not Append Then Doc.Selection.Clear()
+            Doc.Selection.Add(Me)
+            Return True
         End Function
     End Class
 End Namespace

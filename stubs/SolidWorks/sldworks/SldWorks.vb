@@ -102,7 +102,7 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("SldWorks.OpenDoc")
         End Function
         Public Function GetMathUtility() As Object
-            Throw New NotImplementedException("SldWorks.GetMathUtility")
+            Return New MathUtility
         End Function
         Public Function GetDocuments() As Object()
             Return Documents.ToArray

@@ -1,0 +1,84 @@
+''' <summary>
+''' Issue 11, drawing tools IV: WorkpieceEdges and InspectionDimensions, each opened from the
+''' drawing menu on a copy of the sample drawing.
+''' </summary>
+Public Class DrawingToolsIVTests
+
+    ''' <summary>
+    ''' Opens the drawing menu, clicks the given menu button and hands the tool form and every
+    ''' form it opens (message boxes, waits) to the handler; the tool form is closed after it.
+    ''' </summary>
+    Private Shared Sub FromDrawingMenu(Of T As Form)(button As String, handler As Action(Of T), Optional other As Action(Of Form) = Nothing)
+        Dim menus = 0
+        DriveModal(AddressOf OpenMenuForCurrentFileType,
+            Sub(f)
+                If TypeOf f Is frmDrawing Then
+                    ' The first menu opens the tool; a later one (the tool's back button) is closed.
+                    menus += 1
+                    If menus = 1 Then CType(f.Controls.Find(button, True).Single, Button).PerformClick()
+                    CloseQuietly(f)
+                ElseIf TypeOf f Is T Then
+                    handler(CType(f, T))
+                    If Not f.IsDisposed Then CloseQuietly(f)
+                ElseIf other IsNot Nothing Then
+                    other(f)
+                End If
+            End Sub)
+    End Sub
+
+    Private Shared Function Sheet1(doc As ModelDoc2) As XElement
+        Return doc.Xml.Root.Elements("sheet").First
+    End Function
+
+    <Fact>
+    Sub WorkpieceEdgesMakesTheBlockAtThePaperPositionAndTheBurrSymbolAsksForText()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        WriteSingleUserSettings("frmWorkpieceEdges", "txtXPos6", "150")
+        WriteSingleUserSettings("frmWorkpieceEdges", "txtYPos6", "30")
+        Dim messages As New List(Of String)
+        Dim burr As XElement = Nothing
+        Dim blocksBefore = 0
+        FromDrawingMenu(Of frmWorkpieceEdges)("btnWorkpieceEdges",
+            Sub(w)
+                ' Sheet1 is A4 landscape (paper 6): its position comes from the user settings.
+                Assert.Equal(150D, w.txtXPos6.Value)
+                w.txtAllgemeinAussenOben.Text = "+0.3"
+                w.txtAllgemeinAussenUnten.Text = "-0.1"
+                w.txtAllgemeinInnenOben.Text = "+0.2"
+                w.txtAllgemeinInnenUnten.Text = "-0.2"
+                w.btnGenerate.PerformClick()
+                ' Empty burr text: only the message.
+                w.txtSpezBeliebigOben.Text = ""
+                w.txtSpezBeliebigUnten.Text = " "
+                w.btnGenerateSpecSign.PerformClick()
+                w.txtSpezBeliebigOben.Text = "0.5"
+                w.btnGenerateSpecSign.PerformClick()
+                burr = doc.Xml.Root.Elements("feature").Last
+                ' The user deletes the burr symbol from the sheet; its definition goes unused.
+                blocksBefore = doc.Xml.Root.Elements("feature").Count(Function(e) CStr(e.@type) = "SketchBlockDef")
+                Sheet1(doc).Elements("blockinstance").Last.Remove()
+                w.btnDeleteUnusedBlocks.PerformClick()
+            End Sub,
+            Sub(f)
+                If f.GetType.Name = "MessageBoxForm" Then
+                    messages.Add(MessageText(f))
+                    f.DialogResult = DialogResult.OK
+                End If
+            End Sub)
+        Assert.Equal({ReadFromLanguageFile("frmWorkpieceEdges", "*3713")}, messages)
+        Dim blocks = doc.Xml.Root.Elements("feature").Where(Function(e) CStr(e.@type) = "SketchBlockDef").ToList
+        Assert.Equal(2, blocksBefore)
+        Dim edges = blocks.Single
+        Assert.Equal(16, edges.Elements("sketchline").Count)
+        Assert.Equal(2, edges.Elements("hatch").Count(Function(h) CStr(h.@solid) = "1"))
+        Assert.Equal({"-0.1", "+0.3", "-0.2", "+0.2"}, edges.Elements("note").Select(Function(n) CStr(n.@text)))
+        Dim instance = Sheet1(doc).Elements("blockinstance").Single(Function(b) CStr(b.@definition) = CStr(edges.@name))
+        Assert.Equal("PE-SWXHelper", CStr(instance.@name))
+        Assert.Equal({0.15, 0.03}, {CDbl(instance.@x), CDbl(instance.@y)})
+        ' The burr symbol: two lines and its one note, left where it was drawn.
+        Assert.Equal(2, burr.Elements("sketchline").Count)
+        Assert.Equal("0.5", CStr(burr.Elements("note").Single.@text))
+        Assert.Null(burr.Parent)
+    End Sub
+
+End Class
