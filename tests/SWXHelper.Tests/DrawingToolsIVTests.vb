@@ -81,4 +81,34 @@ Public Class DrawingToolsIVTests
         Assert.Null(burr.Parent)
     End Sub
 
+    <Fact>
+    Sub InspectionDimensionsListsNumbersAndWritesThemIntoTheAnnotations()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim rows As List(Of String) = Nothing
+        Dim numbers As List(Of String) = Nothing
+        FromDrawingMenu(Of frmInspectionDimensions)("btnInspectionDimensions",
+            Sub(f)
+                Dim grid = CType(f.Controls.Find("dgvDimensions", True).Single, DataGridView)
+                rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Type").Value & " " & r.Cells("Nennmaß").Value & " | " & r.Cells("OberesAbmaß").Value & " | " & r.Cells("UnteresAbmaß").Value)).ToList
+                CType(f.Controls.Find("btnCheckAll", True).Single, Button).PerformClick()
+                ' The flatness row moves to the top; numbering starts at 10.
+                grid.CurrentCell = grid.Rows(2).Cells("Number")
+                CType(f.Controls.Find("btnMoveRowUp", True).Single, Button).PerformClick()
+                CType(f.Controls.Find("btnMoveRowUp", True).Single, Button).PerformClick()
+                CType(f.Controls.Find("txtStartAtNumber", True).Single, TextBox).Text = "10"
+                CType(f.Controls.Find("btnNumbering", True).Single, Button).PerformClick()
+                numbers = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Number").Value)).ToList
+                CType(f.Controls.Find("btnSetInspections", True).Single, Button).PerformClick()
+            End Sub)
+        Assert.Equal({"Length 100 ±0.1 | 100.1 | 99.9", "Diameter Ø20 +0.1 / -0.2 | Ø20.1 | Ø19.8",
+                      "Flatness 0.05 | ------ | ------", "Parallelism 0.1 / A | ------ | ------"}, rows)
+        Assert.Equal({"10", "11", "12", "13"}, numbers)
+        Dim view = Sheet1(doc).Elements("view").First
+        Dim dims = view.Elements("dimension").ToList
+        Assert.Equal("<border type=13 name=SWXID>#11</border>", CStr(dims(0).@text3))
+        Assert.Equal("<border type=13 name=SWXID>#12</border>", CStr(dims(1).@text3))
+        Assert.Null(dims(2).@text3)
+        Assert.Equal("<border type=13 name=SWXID>#10</border><border type=13 name=SWXID>#13</border>", CStr(view.Element("gtol").@text))
+    End Sub
+
 End Class

@@ -17,7 +17,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
 
         Public Function GetPosition() As Object
-            Throw New NotImplementedException("Annotation.GetPosition")
+            Return New Double() {CDbl(If(CStr(Element.@x), "0")), CDbl(If(CStr(Element.@y), "0")), 0}
         End Function
         Public Function SetName(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("Annotation.SetName")

@@ -1,38 +1,52 @@
 ' Stand-in for the SolidWorks API type DisplayDimension: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class DisplayDimension
+        ''' <summary>The &lt;dimension&gt; element (View.vb) and its document.</summary>
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly Doc As ModelDoc2
+
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            Me.Doc = doc
+            Me.Element = element
+        End Sub
+
         Public Function GetDimension() As Object
-            Throw New NotImplementedException("DisplayDimension.GetDimension")
+            Return New Dimension(Element)
         End Function
-        Public Function Inspection() As Object
-            Throw New NotImplementedException("DisplayDimension.Inspection")
+        Public Function Inspection() As Boolean
+            Return Flag(Element, "inspection")
         End Function
-        Public Function GetText(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("DisplayDimension.GetText")
+        ''' <summary>A text part (swDimensionTextParts_e: 1 prefix, 3 callout above ...): attribute textN.</summary>
+        Public Function GetText(WhichText As Integer) As String
+            Return If(CStr(Element.Attribute("text" & WhichText)), "")
         End Function
-        Public Function SetText(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("DisplayDimension.SetText")
+        Public Function SetText(WhichText As Integer, Text As String) As Integer
+            Element.SetAttributeValue("text" & WhichText, Text)
+            Return 0
         End Function
         Public Function GetNext() As Object
-            Throw New NotImplementedException("DisplayDimension.GetNext")
+            Dim nxt = Element.ElementsAfterSelf("dimension").FirstOrDefault
+            Return If(nxt Is Nothing, Nothing, New DisplayDimension(Doc, nxt))
         End Function
-        Public Function GetOverride() As Object
-            Throw New NotImplementedException("DisplayDimension.GetOverride")
+        ''' <summary>An overriding value, attribute override.</summary>
+        Public Function GetOverride() As Boolean
+            Return Element.Attribute("override") IsNot Nothing
         End Function
-        Public Function GetOverrideValue() As Object
-            Throw New NotImplementedException("DisplayDimension.GetOverrideValue")
+        Public Function GetOverrideValue() As Double
+            Return CDbl(Element.@override)
         End Function
         Public Function GetAnnotation() As Object
-            Throw New NotImplementedException("DisplayDimension.GetAnnotation")
+            Return New Annotation(Doc, Element)
         End Function
-        Public Function GetPrimaryPrecision2() As Object
-            Throw New NotImplementedException("DisplayDimension.GetPrimaryPrecision2")
+        ''' <summary>Decimal places, attribute precision (default 2); tolprecision for the tolerance.</summary>
+        Public Function GetPrimaryPrecision2() As Integer
+            Return CInt(If(CStr(Element.@precision), "2"))
         End Function
-        Public Function GetAlternatePrecision2() As Object
-            Throw New NotImplementedException("DisplayDimension.GetAlternatePrecision2")
+        Public Function GetAlternatePrecision2() As Integer
+            Return GetPrimaryPrecision2()
         End Function
-        Public Function GetPrimaryTolPrecision2() As Object
-            Throw New NotImplementedException("DisplayDimension.GetPrimaryTolPrecision2")
+        Public Function GetPrimaryTolPrecision2() As Integer
+            Return CInt(If(CStr(Element.@tolprecision), "2"))
         End Function
         Public Function GetNameForSelection() As Object
             Throw New NotImplementedException("DisplayDimension.GetNameForSelection")

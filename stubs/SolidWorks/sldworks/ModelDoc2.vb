@@ -26,21 +26,26 @@ Namespace SolidWorks.Interop.sldworks
         Public Function DeleteSelection(Confirm As Boolean) As Boolean
             Return New ModelDocExtension(Me).DeleteSelection2(0)
         End Function
-        Public Function ViewZoomTo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.ViewZoomTo2")
-        End Function
-        Public Function SaveBMP(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SaveBMP")
+        ''' <summary>The stand-in has no graphics area to zoom.</summary>
+        Public Sub ViewZoomTo2(X1 As Double, Y1 As Double, Z1 As Double, X2 As Double, Y2 As Double, Z2 As Double)
+        End Sub
+        ''' <summary>Writes a blank bitmap of that size.</summary>
+        Public Function SaveBMP(FileNameIn As String, WidthIn As Integer, HeightIn As Integer) As Boolean
+            Using bmp As New Drawing.Bitmap(WidthIn, HeightIn)
+                bmp.Save(NativePath(FileNameIn), Drawing.Imaging.ImageFormat.Bmp)
+            End Using
+            Return True
         End Function
         ''' <summary>The stand-in has no graphics area, so there is nothing to zoom.</summary>
         Public Sub ViewZoomtofit()
         End Sub
+        ''' <summary>The current sheet, standing as the first view (View.vb).</summary>
         Public Function GetFirstView() As Object
-            Throw New NotImplementedException("ModelDoc2.GetFirstView")
+            Return New View(Me, CurrentSheetElement)
         End Function
-        Public Function GraphicsRedraw2() As Object
-            Throw New NotImplementedException("ModelDoc2.GraphicsRedraw2")
-        End Function
+        ''' <summary>The stand-in has no graphics to redraw.</summary>
+        Public Sub GraphicsRedraw2()
+        End Sub
         Public Function IsOpenedReadOnly() As Object
             Throw New NotImplementedException("ModelDoc2.IsOpenedReadOnly")
         End Function

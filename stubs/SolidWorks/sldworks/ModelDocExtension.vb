@@ -80,8 +80,9 @@ Namespace SolidWorks.Interop.sldworks
             Return True
         End Function
 
-        Public Function GetObjectId(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDocExtension.GetObjectId")
+        ''' <summary>A persistent id of an annotation: its element's name.</summary>
+        Public Function GetObjectId(Obj As Object) As String
+            Return CStr(CType(Obj, Annotation).Element.@name)
         End Function
         ''' <summary>
         ''' Saves the document to Name: to a document extension the XML (and, unless Options holds

@@ -1,8 +1,19 @@
 ' Stand-in for the SolidWorks API type View: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class View
+        ''' <summary>The view element (a sheet stands as its own first view) and its document.</summary>
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly Doc As ModelDoc2
+
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            Me.Doc = doc
+            Me.Element = element
+        End Sub
+
+        ''' <summary>The next drawing view on the sheet, or Nothing.</summary>
         Public Function GetNextView() As Object
-            Throw New NotImplementedException("View.GetNextView")
+            Dim nxt = If(Element.Name = "sheet", Element.Elements("view").FirstOrDefault, Element.ElementsAfterSelf("view").FirstOrDefault)
+            Return If(nxt Is Nothing, Nothing, New View(Doc, nxt))
         End Function
         Public Function ReferencedDocument() As Object
             Throw New NotImplementedException("View.ReferencedDocument")
@@ -10,17 +21,27 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ReferencedConfiguration() As Object
             Throw New NotImplementedException("View.ReferencedConfiguration")
         End Function
+        ''' <summary>
+        ''' The view's first dimension: &lt;dimension name="D1@Sketch1@Part.Part" value= (metres or
+        ''' radians) angular="1" inspection="1" tolerance= (swTolType_e) tolmin= tolmax= text1=
+        ''' (prefix) text3= (callout above) precision= tolprecision= x= y=/&gt;.
+        ''' </summary>
         Public Function GetFirstDisplayDimension() As Object
-            Throw New NotImplementedException("View.GetFirstDisplayDimension")
+            Dim first = Element.Elements("dimension").FirstOrDefault
+            Return If(first Is Nothing, Nothing, New DisplayDimension(Doc, first))
         End Function
-        Public Function GetDimensionCount() As Object
-            Throw New NotImplementedException("View.GetDimensionCount")
+        Public Function GetDimensionCount() As Integer
+            Return Element.Elements("dimension").Count
         End Function
-        Public Function GetGTolCount() As Object
-            Throw New NotImplementedException("View.GetGTolCount")
+        ''' <summary>
+        ''' Geometric tolerances: &lt;gtol name= x= y= text= frame1="symbol|value|datum..." frame2=/&gt;.
+        ''' </summary>
+        Public Function GetGTolCount() As Integer
+            Return Element.Elements("gtol").Count
         End Function
         Public Function GetGTols() As Object
-            Throw New NotImplementedException("View.GetGTols")
+            Dim all = Element.Elements("gtol").Select(Function(g) New Gtol(Doc, g)).ToArray
+            Return If(all.Length = 0, Nothing, all)
         End Function
         Public Function Details() As Object
             Throw New NotImplementedException("View.Details")
