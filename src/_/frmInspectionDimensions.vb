@@ -1362,6 +1362,8 @@ Public Class frmInspectionDimensions
                 Case System.Windows.Forms.DialogResult.OK       'Alte Tabelle löschen
                     swModelDoc.DeleteSelection(False)           'gefundene Prüfmaßtabelle löschen
                 Case System.Windows.Forms.DialogResult.Cancel 'Abbruch
+                    frmWait.Close()
+                    Me.Show()
                     Exit Sub 'Nutzerabbruch
             End Select
         End If

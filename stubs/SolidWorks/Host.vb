@@ -31,6 +31,10 @@
 '   <hatch id= pattern= boundary= solid= color=>                  boundary hatch (SketchManager.vb)
 '   <feature type="SketchBlockDef" name= x= y=>lines...</feature> block definition (SketchManager.vb)
 '   <blockinstance definition= name= x= y=>                       block placed on a sheet (SketchManager.vb)
+'   <view name= model= configuration= scale=>                     drawing view on a sheet (View.vb)
+'     <dimension name= value= inspection="1" tolerance= tolmin= tolmax= text1= text3= x= y=>  (View.vb)
+'     <gtol name= text= frame1="symbol|value|datum" frame2= x= y=> geometric tolerance (View.vb)
+'   <table type="general" name= rows= columns=><cell row= column= text=/></table>  (TableAnnotation.vb)
 Imports System.Xml.Linq
 
 Namespace SolidWorks.Interop.sldworks

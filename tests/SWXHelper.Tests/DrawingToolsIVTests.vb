@@ -86,11 +86,18 @@ Public Class DrawingToolsIVTests
         Dim doc = StartOn("Bracket.SLDDRW")
         Dim rows As List(Of String) = Nothing
         Dim numbers As List(Of String) = Nothing
+        Dim picture As String = Nothing
         FromDrawingMenu(Of frmInspectionDimensions)("btnInspectionDimensions",
             Sub(f)
                 Dim grid = CType(f.Controls.Find("dgvDimensions", True).Single, DataGridView)
                 rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Type").Value & " " & r.Cells("Nennmaß").Value & " | " & r.Cells("OberesAbmaß").Value & " | " & r.Cells("UnteresAbmaß").Value)).ToList
                 CType(f.Controls.Find("btnCheckAll", True).Single, Button).PerformClick()
+                ' A click on the zoom picture of the diameter row shows the drawing's bitmap there.
+                GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                    Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns("img").Index, 1)})
+                Dim preview = Application.OpenForms.Cast(Of Form).Single(Function(p) p.Name = "Preview")
+                picture = CType(preview.Controls("pictureBox"), PictureBox).ImageLocation
+                preview.Close()
                 ' The flatness row moves to the top; numbering starts at 10.
                 grid.CurrentCell = grid.Rows(2).Cells("Number")
                 CType(f.Controls.Find("btnMoveRowUp", True).Single, Button).PerformClick()
@@ -103,6 +110,10 @@ Public Class DrawingToolsIVTests
         Assert.Equal({"Length 100 ±0.1 | 100.1 | 99.9", "Diameter Ø20 +0.1 / -0.2 | Ø20.1 | Ø19.8",
                       "Flatness 0.05 | ------ | ------", "Parallelism 0.1 / A | ------ | ------"}, rows)
         Assert.Equal({"10", "11", "12", "13"}, numbers)
+        Assert.EndsWith("_preview.bmp", picture)
+        Using bmp As New Drawing.Bitmap(NativePath(picture))
+            Assert.Equal(1000, bmp.Width)
+        End Using
         Dim view = Sheet1(doc).Elements("view").First
         Dim dims = view.Elements("dimension").ToList
         Assert.Equal("<border type=13 name=SWXID>#11</border>", CStr(dims(0).@text3))
@@ -110,5 +121,62 @@ Public Class DrawingToolsIVTests
         Assert.Null(dims(2).@text3)
         Assert.Equal("<border type=13 name=SWXID>#10</border><border type=13 name=SWXID>#13</border>", CStr(view.Element("gtol").@text))
     End Sub
+
+    <Fact>
+    Sub InspectionDimensionsAsksBeforeLeavingAndMakesTheTablesOnTheSheetAndInExcel()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.GetPathName))
+        Dim messages As New List(Of String)
+        Dim answers As New Queue(Of DialogResult)({DialogResult.No, DialogResult.OK, DialogResult.Cancel, DialogResult.OK})
+        Dim pages As New List(Of Integer)
+        Dim shownAfterCancel As Boolean
+        FromDrawingMenu(Of frmInspectionDimensions)("btnInspectionDimensions",
+            Sub(f)
+                Dim tabs = CType(f.Controls.Find("tabSection", True).Single, TabControl)
+                CType(f.Controls.Find("btnCheckAll", True).Single, Button).PerformClick()
+                ' Unsaved: leaving the tab asks, No stays on the numbering page.
+                tabs.SelectedIndex = 1
+                pages.Add(tabs.SelectedIndex)
+                ' Mono leaves the page hidden when the Selecting handler turns back to it.
+                tabs.TabPages(0).Show()
+                CType(f.Controls.Find("btnSetInspections", True).Single, Button).PerformClick()
+                tabs.SelectedIndex = 1
+                pages.Add(tabs.SelectedIndex)
+                Dim onSheet = CType(f.Controls.Find("btnCreateTableOnSheet", True).Single, Button)
+                onSheet.PerformClick()
+                ' Again: the older table is replaced (OK), then kept (Cancel).
+                onSheet.PerformClick()
+                onSheet.PerformClick()
+                shownAfterCancel = f.Visible
+                CType(f.Controls.Find("txtOutputPath", True).Single, TextBox).Text = WindowsPath(folder) & "\"
+                CType(f.Controls.Find("txtFileName", True).Single, TextBox).Text = "Inspection"
+                CType(f.Controls.Find("btnCreateTableInExcel", True).Single, Button).PerformClick()
+            End Sub,
+            Sub(box)
+                If box.GetType.Name = "MessageBoxForm" Then
+                    messages.Add(MessageText(box))
+                    box.DialogResult = If(answers.Count > 0, answers.Dequeue, DialogResult.OK)
+                End If
+            End Sub)
+        Assert.Equal({0, 1}, pages)
+        Assert.Equal(4, messages.Count)
+        Assert.True(shownAfterCancel)
+        Dim table = doc.Xml.Root.Descendants("table").Single
+        Assert.Equal("SWXHelper-InspectionTable", CStr(table.@name))
+        ' Header and four rows, the four base columns and the optional ones checked by default.
+        Assert.Equal(5, CInt(table.@rows))
+        Dim cell = Function(r As Integer, c As Integer) CStr(table.Elements("cell").Single(Function(e) CInt(e.@row) = r AndAlso CInt(e.@column) = c).@text)
+        Assert.Equal("Length", cell(1, 2))
+        Assert.Equal("Ø20 +0.1 / -0.2", cell(2, 3))
+        Assert.True(File.Exists(Path.Combine(folder, "Inspection.xlsx")))
+    End Sub
+
+    Private Shared Function NativePath(p As String) As String
+        Return p.Replace("\"c, "/"c)
+    End Function
+
+    Private Shared Function WindowsPath(p As String) As String
+        Return p.Replace("/"c, "\"c)
+    End Function
 
 End Class

@@ -2,8 +2,13 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class DrawingDoc
         Inherits ModelDoc2
-        Public Function InsertTableAnnotation2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing) As Object
-            Throw New NotImplementedException("DrawingDoc.InsertTableAnnotation2")
+        ''' <summary>A general table of that size on the current sheet at X, Y (TableAnnotation.vb).</summary>
+        Public Function InsertTableAnnotation2(UseAnchorPoint As Boolean, X As Double, Y As Double, AnchorType As Integer, TableTemplate As String, Rows As Integer, Columns As Integer) As TableAnnotation
+            Dim n = Xml.Root.Descendants("table").Count + 1
+            Dim table = New XElement("table", New XAttribute("type", "general"), New XAttribute("name", "General Table" & n),
+                                     New XAttribute("rows", Rows), New XAttribute("columns", Columns), New XAttribute("x", X), New XAttribute("y", Y))
+            CurrentSheetElement.Add(table)
+            Return TableAnnotation.General(Me, table)
         End Function
         Public Function FeatureByName(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("DrawingDoc.FeatureByName")

@@ -39,6 +39,10 @@ Namespace SolidWorks.Interop.sldworks
                     Dim sheet = Doc.Xml.Root.Elements("sheet").FirstOrDefault(Function(s) String.Equals(CStr(s.@name), parts.Last, StringComparison.OrdinalIgnoreCase))
                     Dim note = sheet?.Elements("note").FirstOrDefault(Function(n) CStr(n.@name) = parts(0))
                     Return note IsNot Nothing AndAlso New Annotation(Doc, note).Select3(Append, Nothing)
+                Case "GENERALTABLEFEAT"
+                    ' A general table on any sheet, by its name.
+                    Dim table = Doc.Xml.Root.Descendants("table").FirstOrDefault(Function(t) CStr(t.@type) = "general" AndAlso CStr(t.@name) = Name)
+                    Return table IsNot Nothing AndAlso New Feature(Doc, table).Select2(Append, Mark)
                 Case "SKETCHHATCH"
                     ' "SketchHatchN": the hatch with id N.
                     Dim hatch = Doc.Xml.Root.Descendants("hatch").FirstOrDefault(Function(h) "SketchHatch" & CStr(h.@id) = Name)
