@@ -171,6 +171,25 @@ Public Class DrawingToolsIVTests
         Assert.True(File.Exists(Path.Combine(folder, "Inspection.xlsx")))
     End Sub
 
+    <Fact>
+    Sub OnA1To2SheetTheEdgeSymbolIsDrawnAndPlacedTwiceAsLarge()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        ' Sheet2 (1:2) is the current sheet.
+        For Each sheet In doc.Xml.Root.Elements("sheet")
+            sheet.SetAttributeValue("active", If(CStr(sheet.@name) = "Sheet2", "1", "0"))
+        Next
+        WriteSingleUserSettings("frmWorkpieceEdges", "txtXPos6", "200")
+        WriteSingleUserSettings("frmWorkpieceEdges", "txtYPos6", "80")
+        FromDrawingMenu(Of frmWorkpieceEdges)("btnWorkpieceEdges", Sub(w) w.btnGenerate.PerformClick())
+        Dim block = doc.Xml.Root.Elements("feature").Single(Function(e) CStr(e.@type) = "SketchBlockDef")
+        Dim instance = doc.Xml.Root.Elements("sheet").Last.Element("blockinstance")
+        Assert.Equal({0.4, 0.16}, {CDbl(instance.@x), CDbl(instance.@y)})
+        ' The first line runs from (0, -0.02) to (0.005, -0.02) at 1:1.
+        Dim first = block.Element("sketchline")
+        Assert.Equal({0.0, -0.04, 0.01, -0.04}, {CDbl(first.@x1), CDbl(first.@y1), CDbl(first.@x2), CDbl(first.@y2)})
+        Assert.Equal(-0.05, CDbl(block.@y))
+    End Sub
+
     Private Shared Function NativePath(p As String) As String
         Return p.Replace("\"c, "/"c)
     End Function
