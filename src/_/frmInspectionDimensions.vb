@@ -1209,7 +1209,8 @@ Public Class frmInspectionDimensions
         ' Sorting uses a copy with an Int32 helper column, because Number is a string column in
         ' which "10" would sort before "9".
         sortsurrogate.Columns.Add("NumbersSortable", System.Type.GetType("System.Int32"))
-        For Each drw As DataRowView In sortsurrogate.AsDataView
+        ' DefaultView: Mono's DataSetExtensions throw PlatformNotSupportedException for AsDataView.
+        For Each drw As DataRowView In sortsurrogate.DefaultView
             drw.Item("NumbersSortable") = ConvertStringToInt(drw.Item("Number"))
         Next
         sortsurrogate = sortsurrogate.Select("", "NumbersSortable").CopyToDataTable

@@ -26,6 +26,10 @@ Public Class DrawingToolsIVTests
             End Sub)
     End Sub
 
+    Private Shared Sub Click(f As Form, button As String)
+        CType(f.Controls.Find(button, True).Single, Button).PerformClick()
+    End Sub
+
     Private Shared Function Sheet1(doc As ModelDoc2) As XElement
         Return doc.Xml.Root.Elements("sheet").First
     End Function
@@ -98,28 +102,32 @@ Public Class DrawingToolsIVTests
                 Dim preview = Application.OpenForms.Cast(Of Form).Single(Function(p) p.Name = "Preview")
                 picture = CType(preview.Controls("pictureBox"), PictureBox).ImageLocation
                 preview.Close()
-                ' The flatness row moves to the top; numbering starts at 10.
+                ' The flatness row moves to the top; numbering starts at 9.
                 grid.CurrentCell = grid.Rows(2).Cells("Number")
-                CType(f.Controls.Find("btnMoveRowUp", True).Single, Button).PerformClick()
-                CType(f.Controls.Find("btnMoveRowUp", True).Single, Button).PerformClick()
-                CType(f.Controls.Find("txtStartAtNumber", True).Single, TextBox).Text = "10"
-                CType(f.Controls.Find("btnNumbering", True).Single, Button).PerformClick()
-                numbers = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Number").Value)).ToList
+                Click(f, "btnMoveRowUp")
+                Click(f, "btnMoveRowUp")
+                CType(f.Controls.Find("txtStartAtNumber", True).Single, TextBox).Text = "9"
+                Click(f, "btnNumbering")
+                ' Moved down again, then sorted back by number (9 before 10, as numbers).
+                Click(f, "btnMoveRowDown")
+                Click(f, "btnMoveRowDown")
+                Click(f, "btnSortByNumber")
+                numbers = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Number").Value) & " " & CStr(r.Cells("Type").Value)).ToList
                 CType(f.Controls.Find("btnSetInspections", True).Single, Button).PerformClick()
             End Sub)
         Assert.Equal({"Length 100 ±0.1 | 100.1 | 99.9", "Diameter Ø20 +0.1 / -0.2 | Ø20.1 | Ø19.8",
                       "Flatness 0.05 | ------ | ------", "Parallelism 0.1 / A | ------ | ------"}, rows)
-        Assert.Equal({"10", "11", "12", "13"}, numbers)
+        Assert.Equal({"9 Flatness", "10 Length", "11 Diameter", "12 Parallelism"}, numbers)
         Assert.EndsWith("_preview.bmp", picture)
         Using bmp As New Drawing.Bitmap(NativePath(picture))
             Assert.Equal(1000, bmp.Width)
         End Using
         Dim view = Sheet1(doc).Elements("view").First
         Dim dims = view.Elements("dimension").ToList
-        Assert.Equal("<border type=13 name=SWXID>#11</border>", CStr(dims(0).@text3))
-        Assert.Equal("<border type=13 name=SWXID>#12</border>", CStr(dims(1).@text3))
+        Assert.Equal("<border type=13 name=SWXID>#10</border>", CStr(dims(0).@text3))
+        Assert.Equal("<border type=13 name=SWXID>#11</border>", CStr(dims(1).@text3))
         Assert.Null(dims(2).@text3)
-        Assert.Equal("<border type=13 name=SWXID>#10</border><border type=13 name=SWXID>#13</border>", CStr(view.Element("gtol").@text))
+        Assert.Equal("<border type=13 name=SWXID>#9</border><border type=13 name=SWXID>#12</border>", CStr(view.Element("gtol").@text))
     End Sub
 
     <Fact>
