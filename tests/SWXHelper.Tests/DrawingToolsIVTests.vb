@@ -9,17 +9,14 @@ Public Class DrawingToolsIVTests
     ''' form it opens (message boxes, waits) to the handler; the tool form is closed after it.
     ''' </summary>
     Private Shared Sub FromDrawingMenu(Of T As Form)(button As String, handler As Action(Of T), Optional other As Action(Of Form) = Nothing)
-        Dim menus = 0
         DriveModal(AddressOf OpenMenuForCurrentFileType,
             Sub(f)
                 If TypeOf f Is frmDrawing Then
-                    ' The first menu opens the tool; a later one (the tool's back button) is closed.
-                    menus += 1
-                    If menus = 1 Then CType(f.Controls.Find(button, True).Single, Button).PerformClick()
+                    Click(f, button)
                     CloseQuietly(f)
                 ElseIf TypeOf f Is T Then
                     handler(CType(f, T))
-                    If Not f.IsDisposed Then CloseQuietly(f)
+                    CloseQuietly(f)
                 ElseIf other IsNot Nothing Then
                     other(f)
                 End If
