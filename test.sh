@@ -7,7 +7,8 @@ out=tests/SWXHelper.Tests/bin/Debug/net48
 runner=$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe)
 log=$(mktemp)
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
-  mono "$runner" "$out/SWXHelper.Tests.dll" -noshadow "$@" 2>&1 | tee "$log"
+  mono "$runner" "$out/SWXHelper.Tests.dll" -noshadow -parallel none "$@" 2>&1 | tee "$log"
+# The tests share the one running stand-in SolidWorks and the program's globals: -parallel none.
 # A test that reached the program's End would stop the runner without its summary.
 summary=$(grep -E 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' "$log" | tail -1) ||
   { echo "the test run ended without its summary"; exit 1; }

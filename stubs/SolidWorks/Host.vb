@@ -8,6 +8,15 @@
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
 '     </configuration>
 '     ...
+'     <preference name="swUnitsLinear" value="0"/>  document user preference, named as in the enums
+'                                                  (swUserPreferenceIntegerValue_e, ..Toggle_e)
+'     <mass value="0.3925"/>                        the part's mass in kg (sw-mass in equations)
+'     <dimension name="D1@Sketch1" value="0.1"/>    full name, system value (m)
+'     <equation value="1.25">"A" = "D1@Sketch1"*2</equation>  evaluated in document units;
+'                                                  value: a global variable's last result
+'     <component name="Bracket-1" file="Bracket.SLDPRT" configuration="Default" suppressed="1"/>
+'                                                  file relative to the assembly's folder; the
+'                                                  children of a sub-assembly come from its file
 '   </document>
 '
 ' The elements below <document> grow with the callers: each member that reads the model says at
@@ -27,6 +36,16 @@ Namespace SolidWorks.Interop.sldworks
         Friend Function NativePath(path As String) As String
             Return path.Replace("\"c, "/"c)
         End Function
+
+        ''' <summary>
+        ''' Metres in one unit of swLengthUnit_e (mm, cm, m, in, ft, ft-in, Å, nm, µm, mil, µin).
+        ''' </summary>
+        Friend ReadOnly MetresPerLengthUnit As Double() = {0.001, 0.01, 1, 0.0254, 0.3048, 0.0254, 0.0000000001, 0.000000001, 0.000001, 0.0000254, 0.0000000254}
+
+        ''' <summary>
+        ''' Kilograms in one unit of swUnitsMassPropMass_e (1 mg, 2 g, 3 kg, 4 lb).
+        ''' </summary>
+        Friend ReadOnly KilogramsPerMassUnit As Double() = {0, 0.000001, 0.001, 1, 0.45359237}
 
         ''' <summary>
         ''' Reads a document file and makes the document object of its type.

@@ -152,5 +152,6 @@ Namespace SolidWorks.Interop.swconst
 
     Public Enum swUserPreferenceToggle_e
         swDisplayFeatureDimensions = 0
+        swDisplayAnnotations = 1
     End Enum
 End Namespace

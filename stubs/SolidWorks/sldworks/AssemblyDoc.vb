@@ -4,11 +4,24 @@ Namespace SolidWorks.Interop.sldworks
         Inherits ModelDoc2
         Public Delegate Sub DAssemblyDocEvents_NewSelectionNotifyEventHandler()
         Public Event NewSelectionNotify As DAssemblyDocEvents_NewSelectionNotifyEventHandler
+        Friend Overrides Sub OnNewSelection()
+            RaiseEvent NewSelectionNotify()
+        End Sub
         Public Function ResolveAllLightWeightComponents(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("AssemblyDoc.ResolveAllLightWeightComponents")
         End Function
-        Public Function GetComponents(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("AssemblyDoc.GetComponents")
+        ''' <summary>The top-level components, or with toplevelOnly False those of every level below too.</summary>
+        Public Function GetComponents(toplevelOnly As Boolean) As Object
+            Dim found As New List(Of Object)
+            Dim walk As Action(Of Object()) = Nothing
+            walk = Sub(level)
+                    For Each comp As Component2 In level
+                        found.Add(comp)
+                        If Not toplevelOnly Then walk(CType(comp.GetChildren, Object()))
+                    Next
+                End Sub
+            walk(Component2.Components(Me, ""))
+            Return found.ToArray
         End Function
     End Class
 End Namespace

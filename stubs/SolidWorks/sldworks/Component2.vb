@@ -1,26 +1,72 @@
 ' Stand-in for the SolidWorks API type Component2: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
+    ''' <summary>
+    ''' A &lt;component&gt; of an assembly (Element in Owner's XML), named by its path from the top
+    ''' assembly (Prefix, e.g. "SubFrame-1/"); with no Element, the root component: Owner itself.
+    ''' </summary>
     Public Class Component2
+        Friend ReadOnly Owner As ModelDoc2
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly Prefix As String
+
+        Friend Sub New(owner As ModelDoc2, element As XElement, prefix As String)
+            Me.Owner = owner
+            Me.Element = element
+            Me.Prefix = prefix
+        End Sub
+
+        ''' <summary>The referenced document, loaded when needed; Nothing when suppressed.</summary>
         Public Function GetModelDoc2() As Object
-            Throw New NotImplementedException("Component2.GetModelDoc2")
+            If Element Is Nothing Then Return Owner
+            If Element.@suppressed = "1" Then Return Nothing
+            Return SldWorks.Running.Reference(GetPathName)
         End Function
-        Public Function GetPathName() As Object
-            Throw New NotImplementedException("Component2.GetPathName")
+        Public Function GetPathName() As String
+            If Element Is Nothing Then Return Owner.PathName
+            Dim folder = IO.Path.GetDirectoryName(NativePath(Owner.PathName))
+            Return WindowsPath(IO.Path.Combine(folder, NativePath(Element.@file)))
         End Function
-        Public Property Name2 As Object
+        Public Property Name2 As String
+            Get
+                If Element Is Nothing Then Return IO.Path.GetFileNameWithoutExtension(NativePath(Owner.PathName))
+                Return Prefix & Element.@name
+            End Get
+            Set(value As String)
+                Element.@name = value.Substring(value.LastIndexOf("/"c) + 1)
+            End Set
+        End Property
+        Public ReadOnly Property [Name] As String
+            Get
+                Return Name2
+            End Get
+        End Property
+        ''' <summary>The components of the referenced assembly; none for a part or a suppressed component.</summary>
         Public Function GetChildren() As Object
-            Throw New NotImplementedException("Component2.GetChildren")
+            If Element Is Nothing Then Return Components(Owner, "")
+            Dim doc = CType(GetModelDoc2(), ModelDoc2)
+            If doc Is Nothing OrElse TypeOf doc IsNot AssemblyDoc Then Return New Object() {}
+            Return Components(doc, Name2 & "/")
         End Function
-        Public Function ReferencedConfiguration() As Object
-            Throw New NotImplementedException("Component2.ReferencedConfiguration")
+        ''' <summary>The top-level components of an assembly, with names under the given path.</summary>
+        Friend Shared Function Components(assembly As ModelDoc2, prefix As String) As Object()
+            Return assembly.Xml.Root.Elements("component").Select(Function(c) New Component2(assembly, c, prefix)).ToArray
         End Function
-        Public Function IGetChildrenCount() As Object
-            Throw New NotImplementedException("Component2.IGetChildrenCount")
+        Public Function ReferencedConfiguration() As String
+            If Element Is Nothing Then Return CType(Owner.GetActiveConfiguration, Configuration).Name
+            Return Element.@configuration
         End Function
-        Public Function GetSuppression2() As Object
-            Throw New NotImplementedException("Component2.GetSuppression2")
+        Public Function IGetChildrenCount() As Integer
+            Return CType(GetChildren(), Object()).Length
         End Function
-        Public Property [Name] As Object
+        ''' <summary>swComponentSuppressionState_e: suppressed="1" or fully resolved.</summary>
+        Public Function GetSuppression2() As Integer
+            If Element IsNot Nothing AndAlso Element.@suppressed = "1" Then Return swComponentSuppressionState_e.swComponentSuppressed
+            Return swComponentSuppressionState_e.swComponentFullyResolved
+        End Function
+        ''' <summary>Every component of the stand-in is resolved already.</summary>
+        Public Function ForceResolve() As Integer
+            Return 0
+        End Function
         Public Function IsSuppressed() As Object
             Throw New NotImplementedException("Component2.IsSuppressed")
         End Function

@@ -1,6 +1,17 @@
 ' Stand-in for the SolidWorks API type DisplayDimension: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class DisplayDimension
+        ''' <summary>A &lt;dimension&gt; of Doc, and the name by which it was selected in the active document.</summary>
+        Friend ReadOnly Doc As ModelDoc2
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly SelectionName As String
+
+        Friend Sub New(doc As ModelDoc2, element As XElement, selectionName As String)
+            Me.Doc = doc
+            Me.Element = element
+            Me.SelectionName = selectionName
+        End Sub
+
         Public Function GetDimension() As Object
             Throw New NotImplementedException("DisplayDimension.GetDimension")
         End Function
@@ -34,8 +45,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetPrimaryTolPrecision2() As Object
             Throw New NotImplementedException("DisplayDimension.GetPrimaryTolPrecision2")
         End Function
-        Public Function GetNameForSelection() As Object
-            Throw New NotImplementedException("DisplayDimension.GetNameForSelection")
+        ''' <summary>As SelectByID2 names it: D1@Sketch1@Bracket.SLDPRT in a part, D1@Sketch1@Bracket-1@Frame in an assembly.</summary>
+        Public Function GetNameForSelection() As String
+            Return SelectionName
         End Function
     End Class
 End Namespace

@@ -15,7 +15,7 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
         End Function
         Public Function Extension() As Object
-            Throw New NotImplementedException("ModelDoc2.Extension")
+            Return New ModelDocExtension(Me)
         End Function
         Public Function DeleteSelection(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.DeleteSelection")
@@ -29,36 +29,50 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>The stand-in has no graphics area, so there is nothing to zoom.</summary>
         Public Sub ViewZoomtofit()
         End Sub
+        ''' <summary>Raises the document's NewSelectionNotify (parts and assemblies have one).</summary>
+        Friend Overridable Sub OnNewSelection()
+        End Sub
         Public Function GetFirstView() As Object
             Throw New NotImplementedException("ModelDoc2.GetFirstView")
         End Function
         Public Function GraphicsRedraw2() As Object
             Throw New NotImplementedException("ModelDoc2.GraphicsRedraw2")
         End Function
-        Public Function IsOpenedReadOnly() As Object
-            Throw New NotImplementedException("ModelDoc2.IsOpenedReadOnly")
+        ''' <summary>True when the document's file is read-only.</summary>
+        Public Function IsOpenedReadOnly() As Boolean
+            Return (File.GetAttributes(NativePath(PathName)) And FileAttributes.ReadOnly) <> 0
         End Function
         Public Function GetEquationMgr() As Object
-            Throw New NotImplementedException("ModelDoc2.GetEquationMgr")
+            Return New EquationMgr(Me)
         End Function
-        Public Function Rebuild(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Rebuild")
+        ''' <summary>A rebuild solves the equations (swRebuildOptions_e asks only how much).</summary>
+        Public Function Rebuild(Optional options As Integer = 0) As Boolean
+            Return ForceRebuild3(False)
         End Function
-        Public Function SetSaveFlag() As Object
-            Throw New NotImplementedException("ModelDoc2.SetSaveFlag")
-        End Function
-        Public Function Save3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Save3")
+        ''' <summary>True when the model has changes not yet saved.</summary>
+        Friend Dirty As Boolean
+
+        Public Sub SetSaveFlag()
+            Dirty = True
+        End Sub
+        ''' <summary>Writes the model to its file; errors and warnings get 0.</summary>
+        Public Function Save3(options As Integer, ByRef errors As Integer, ByRef warnings As Integer) As Boolean
+            Xml.Save(NativePath(PathName))
+            Dirty = False
+            errors = 0
+            warnings = 0
+            Return True
         End Function
         ''' <summary>The file name with its extension, as SolidWorks shows it in the title bar.</summary>
         Public Function GetTitle() As String
             Return IO.Path.GetFileName(NativePath(PathName))
         End Function
-        Public Function GetConfigurationByName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.GetConfigurationByName")
+        Public Function GetConfigurationByName(name As String) As Object
+            Dim config = Xml.Root.Elements("configuration").FirstOrDefault(Function(c) c.@name = name)
+            Return If(config Is Nothing, Nothing, New Configuration(Me, config))
         End Function
         Public Function ConfigurationManager() As Object
-            Throw New NotImplementedException("ModelDoc2.ConfigurationManager")
+            Return New ConfigurationManager(Me)
         End Function
         Public Function Save2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.Save2")
@@ -93,8 +107,13 @@ Namespace SolidWorks.Interop.sldworks
         Public Function FeatureByPositionReverse(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.FeatureByPositionReverse")
         End Function
-        Public Function GetUserPreferenceToggle(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.GetUserPreferenceToggle")
+        ''' <summary>The &lt;preference&gt; named as the swUserPreferenceToggle_e member; off when there is none.</summary>
+        Public Function GetUserPreferenceToggle(preference As Integer) As Boolean
+            Return Me.Preference(If([Enum].GetName(GetType(swUserPreferenceToggle_e), preference), CStr(preference))) = "1"
+        End Function
+        ''' <summary>The value of &lt;preference name="…"&gt;, or Nothing.</summary>
+        Friend Function Preference(name As String) As String
+            Return Xml.Root.Elements("preference").FirstOrDefault(Function(p) p.@name = name)?.@value
         End Function
         Public Function GetEntityName(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.GetEntityName")
@@ -105,8 +124,15 @@ Namespace SolidWorks.Interop.sldworks
         Public Function FirstFeature() As Object
             Throw New NotImplementedException("ModelDoc2.FirstFeature")
         End Function
-        Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SetUserPreferenceToggle")
+        Public Function SetUserPreferenceToggle(preference As Integer, onFlag As Boolean) As Boolean
+            Dim name = If([Enum].GetName(GetType(swUserPreferenceToggle_e), preference), CStr(preference))
+            Dim element = Xml.Root.Elements("preference").FirstOrDefault(Function(p) p.@name = name)
+            If element Is Nothing Then
+                element = New XElement("preference", New XAttribute("name", name))
+                Xml.Root.Add(element)
+            End If
+            element.@value = If(onFlag, "1", "0")
+            Return True
         End Function
         Public Function DeleteConfiguration2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.DeleteConfiguration2")
@@ -147,8 +173,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Sub Lock()
             Locked = True
         End Sub
-        Public Function Visible() As Object
-            Throw New NotImplementedException("ModelDoc2.Visible")
+        ''' <summary>True when the document is open in its own window (not only loaded as a reference).</summary>
+        Public Function Visible() As Boolean
+            Return SldWorks.Running.Documents.Contains(Me)
         End Function
     End Class
 End Namespace

@@ -4,6 +4,9 @@ Namespace SolidWorks.Interop.sldworks
         Inherits ModelDoc2
         Public Delegate Sub DPartDocEvents_NewSelectionNotifyEventHandler()
         Public Event NewSelectionNotify As DPartDocEvents_NewSelectionNotifyEventHandler
+        Friend Overrides Sub OnNewSelection()
+            RaiseEvent NewSelectionNotify()
+        End Sub
         Public Function InsertPart2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("PartDoc.InsertPart2")
         End Function

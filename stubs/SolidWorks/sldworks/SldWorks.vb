@@ -11,6 +11,7 @@ Namespace SolidWorks.Interop.sldworks
                     For Each path In (If(Environment.GetEnvironmentVariable("SLDWORKS_OPEN"), "")).Split(";"c)
                         If path.Trim <> "" Then _running.Open(path.Trim)
                     Next
+                    StartWatch()
                 End If
                 Return _running
             End Get
@@ -18,12 +19,29 @@ Namespace SolidWorks.Interop.sldworks
         Private Shared _running As SldWorks
         ''' <summary>The open documents, the active one last.</summary>
         Friend ReadOnly Documents As New List(Of ModelDoc2)
+        ''' <summary>Documents loaded only as references of open assemblies (or closed since).</summary>
+        Friend ReadOnly References As New List(Of ModelDoc2)
+
+        Private Function Loaded(path As String) As ModelDoc2
+            Return Documents.Concat(References).FirstOrDefault(Function(d) String.Equals(d.PathName, path, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, path, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        ''' <summary>The document in memory for the path, loaded as a reference when it is not yet.</summary>
+        Friend Function Reference(path As String) As ModelDoc2
+            Dim full = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
+            Dim doc = Loaded(full)
+            If doc Is Nothing Then
+                doc = LoadDocument(full)
+                References.Add(doc)
+            End If
+            Return doc
+        End Function
 
         ''' <summary>Opens a document, or returns it when it is open already, and makes it active.</summary>
         Friend Function Open(path As String) As ModelDoc2
-            Dim full = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
-            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, full, StringComparison.OrdinalIgnoreCase))
-            If doc Is Nothing Then doc = LoadDocument(full) Else Documents.Remove(doc)
+            Dim doc = Reference(path)
+            References.Remove(doc)
+            Documents.Remove(doc)
             Documents.Add(doc)
             Return doc
         End Function
@@ -31,18 +49,36 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ActiveDoc() As ModelDoc2
             Return Documents.LastOrDefault
         End Function
-        Public Function GetActiveConfigurationName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetActiveConfigurationName")
+        ''' <summary>The active configuration of the document in memory with that path or title; "" when there is none.</summary>
+        Public Function GetActiveConfigurationName(filePathName As String) As String
+            Dim doc = Loaded(filePathName)
+            If doc Is Nothing OrElse doc.GetActiveConfiguration Is Nothing Then Return ""
+            Return CType(doc.GetActiveConfiguration, Configuration).Name
         End Function
-        Public Function OpenDoc6(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.OpenDoc6")
+        ''' <summary>Opens the file in its own window and makes it active; Nothing and error 2 (file not found) when it is missing.</summary>
+        Public Function OpenDoc6(fileName As String, docType As Integer, options As Integer, configuration As String, ByRef errors As Integer, ByRef warnings As Integer) As Object
+            warnings = 0
+            If Not File.Exists(NativePath(fileName)) Then
+                errors = 2
+                Return Nothing
+            End If
+            errors = 0
+            Return Open(fileName)
         End Function
-        Public Function ActivateDoc3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.ActivateDoc3")
+        ''' <summary>Makes the open document with that path or title the active one.</summary>
+        Public Function ActivateDoc3(name As String, useUserPreferences As Boolean, options As Integer, ByRef errors As Integer) As Object
+            Dim doc = Documents.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase))
+            errors = If(doc Is Nothing, 1, 0)
+            If doc IsNot Nothing Then Open(doc.PathName)
+            Return doc
         End Function
-        Public Function CloseDoc(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.CloseDoc")
-        End Function
+        ''' <summary>Closes the window of the document with that path or title; it stays in memory as a reference.</summary>
+        Public Sub CloseDoc(name As String)
+            Dim doc = Documents.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase))
+            If doc Is Nothing Then Return
+            Documents.Remove(doc)
+            References.Add(doc)
+        End Sub
         Public Function GetUserPreferenceIntegerValue(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.GetUserPreferenceIntegerValue")
         End Function
@@ -93,8 +129,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetMathUtility() As Object
             Throw New NotImplementedException("SldWorks.GetMathUtility")
         End Function
+        ''' <summary>Every document in memory: the open ones and those loaded as references.</summary>
         Public Function GetDocuments() As Object()
-            Return Documents.ToArray
+            Return Documents.Concat(References).ToArray
         End Function
         Public Function DocumentVisible(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.DocumentVisible")
