@@ -187,7 +187,7 @@ Public Class frmASMCostings
                     Case "Kg"
                         ConvertationFactor = "0.001"
                     Case "lb"
-                        ConvertationFactor = "0.0000000022"
+                        ConvertationFactor = "0.0022046226"
                 End Select
 
             Case 3 'doc unit = Kilogramm
@@ -203,7 +203,7 @@ Public Class frmASMCostings
             Case 4 'doc unit = Pfund
                 Select Case cbWeightUnit.Text
                     Case "g"
-                        ConvertationFactor = "0.0004535923"
+                        ConvertationFactor = "453.5923"
                     Case "Kg"
                         ConvertationFactor = "0.4535923"
                     Case "lb"
@@ -230,7 +230,7 @@ Public Class frmASMCostings
                 cbLengthUnit.SelectedItem = "cm"
             ElseIf FoundValue = "0.001" Then
                 cbLengthUnit.SelectedItem = "m"
-            ElseIf FoundValue = "0.039379979" Then
+            ElseIf FoundValue = "0.0393700787" Then
                 cbLengthUnit.SelectedItem = "inch"
             End If
         ElseIf DocLengthUnitInt = 1 Then
@@ -241,7 +241,7 @@ Public Class frmASMCostings
                 cbLengthUnit.SelectedItem = "cm"
             ElseIf FoundValue = "0.01" Then
                 cbLengthUnit.SelectedItem = "m"
-            ElseIf FoundValue = "0.39379979" Then
+            ElseIf FoundValue = "0.393700787" Then
                 cbLengthUnit.SelectedItem = "inch"
             End If
 
@@ -252,7 +252,7 @@ Public Class frmASMCostings
                 cbLengthUnit.SelectedItem = "cm"
             ElseIf FoundValue = "1" Then
                 cbLengthUnit.SelectedItem = "m"
-            ElseIf FoundValue = "39.379979" Then
+            ElseIf FoundValue = "39.3700787" Then
                 cbLengthUnit.SelectedItem = "inch"
             End If
 
@@ -368,7 +368,7 @@ Public Class frmASMCostings
                 cbWeightUnit.SelectedItem = "g"
             ElseIf FoundValue = ChangeCommas(CDec(1 * 10 ^ -3)) Then
                 cbWeightUnit.SelectedItem = "Kg"
-            ElseIf FoundValue = ChangeCommas(CDec(2.2 * 10 ^ -9)) Then
+            ElseIf FoundValue = "0.0022046226" Then
                 cbWeightUnit.SelectedItem = "lb"
             End If
         ElseIf DocWeightUnitInt = 3 Then
@@ -380,7 +380,7 @@ Public Class frmASMCostings
                 cbWeightUnit.SelectedItem = "lb"
             End If
         ElseIf DocWeightUnitInt = 4 Then
-            If FoundValue = ChangeCommas(CDec(0.4535923 * 10 ^ -3)) Then
+            If FoundValue = "453.5923" Then
                 cbWeightUnit.SelectedItem = "g"
             ElseIf FoundValue = "0.4535923" Then
                 cbWeightUnit.SelectedItem = "Kg"
@@ -417,7 +417,7 @@ Public Class frmASMCostings
                     Case "m"
                         ConvertationFactor = 0.001
                     Case "inch"
-                        ConvertationFactor = 0.039379979
+                        ConvertationFactor = 0.0393700787
                 End Select
             Case 1 'DocUnit = Centimeter
                 Select Case FormLengthUnit
@@ -428,7 +428,7 @@ Public Class frmASMCostings
                     Case "m"
                         ConvertationFactor = 0.01
                     Case "inch"
-                        ConvertationFactor = 0.39379979
+                        ConvertationFactor = 0.393700787
                 End Select
             Case 2 'DocUnit = Meter
                 Select Case FormLengthUnit
@@ -439,7 +439,7 @@ Public Class frmASMCostings
                     Case "m"
                         ConvertationFactor = 1
                     Case "inch"
-                        ConvertationFactor = 39.379979
+                        ConvertationFactor = 39.3700787
                 End Select
             Case 3 'DocUnit = Inch
                 Select Case FormLengthUnit
@@ -608,19 +608,20 @@ Public Class frmASMCostings
         Return ConvertToSelectByIDString
     End Function
 
+    Dim SelectionHandler As AssemblyDoc.DAssemblyDocEvents_NewSelectionNotifyEventHandler = Sub() swEventAssembly_NewSelectionNotify()
     ''' <summary>
     ''' While the dimension box has the focus, a dimension picked in the model lands in it; the
     ''' dimensions are shown for the pick and the user's toggle is restored afterwards.
     ''' </summary>
     Private Sub txtSelectedDimension_GotFocus(sender As Object, e As EventArgs)
         swEventAssembly = swModelDoc
-        AddHandler swEventAssembly.NewSelectionNotify, AddressOf swEventAssembly_NewSelectionNotify
+        AddHandler swEventAssembly.NewSelectionNotify, SelectionHandler
         UserToggleValue = swModelDoc.GetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions)
         swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions, True)
     End Sub
 
     Private Sub txtSelectedDimension_LostFocus(sender As Object, e As EventArgs)
-        RemoveHandler swEventAssembly.NewSelectionNotify, AddressOf swEventAssembly_NewSelectionNotify
+        RemoveHandler swEventAssembly.NewSelectionNotify, SelectionHandler
         swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions, UserToggleValue)
     End Sub
 
@@ -671,7 +672,7 @@ Public Class frmASMCostings
     Private Sub frmASMCostings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'Send usage data in background
-        Dim th As New Threading.Thread(AddressOf AnalyticDataSender) With {.IsBackground = True}
+        Dim th As New Threading.Thread(Sub(a0) AnalyticDataSender(CStr(a0))) With {.IsBackground = True}
         ' The usage thread is a background thread, so it never keeps the process alive at exit.
         th.Start(Me.Name)
 
@@ -1079,10 +1080,10 @@ Public Class frmASMCostings
         tvAssemblyTree.SelectedNode.SelectedImageKey = tvAssemblyTree.SelectedNode.ImageKey
         FindMyFileInTree(tvAssemblyTree.SelectedNode.Tag)
         If CurrentChildModelDoc.GetType = swDocumentTypes_e.swDocASSEMBLY Then
-            Dim objs As Object() = CType(CurrentChildModelDoc, Object).GetComponents(False)
+            Dim objs As Object() = CType(CurrentChildModelDoc, Object).GetComponents(True)
             Dim comp As Component2
             ' CalculatedPrice is reset for every selected assembly and accumulated by
-            ' TraverseSpecificComponent.
+            ' TraverseSpecificComponent, which walks the levels below each top-level component.
             CalculatedPrice = 0
             If Not objs Is Nothing Then
                 For Each comp In objs
@@ -1205,15 +1206,15 @@ Public Class frmASMCostings
 
     ''' <summary>
     ''' The inactive price fields are reset to 0, so switching the mode never keeps an old value.
-    ''' txtSelectedDimension stays disabled in every mode; it is filled only by HandleSelection from
-    ''' a dimension picked in SolidWorks.
+    ''' txtSelectedDimension is enabled only for price per length; while it has the focus,
+    ''' HandleSelection fills it from a dimension picked in SolidWorks.
     ''' </summary>
     Private Sub SetCheckState()
 
         If rbPricePerLength.Checked = True Then
             lblXPerLength.Enabled = True
             cbLengthUnit.Enabled = True
-            txtSelectedDimension.Enabled = False
+            txtSelectedDimension.Enabled = True
 
             NumPricePerLength.Enabled = True
 

@@ -15,7 +15,7 @@ Public Class frmPartCostings
     Private Sub frmPartCostings_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         'Start new Thread for Analytics
-        Dim t As New Threading.Thread(AddressOf AnalyticDataSender) With {.IsBackground = True}
+        Dim t As New Threading.Thread(Sub(a0) AnalyticDataSender(CStr(a0))) With {.IsBackground = True}
         ' The form name is passed as the thread argument. IsBackground lets the process exit
         ' without waiting for the thread.
         t.Start(Me.Name)
@@ -93,6 +93,28 @@ Public Class frmPartCostings
 
     Dim UserToggleValueDisplayFeatureDimensions As Boolean
     Dim UserToggleValueDisplayAnnotations As Boolean
+
+    ' While the dimension box has the focus, a dimension picked in the model lands in it: the
+    ' part's selections are taken in and its dimensions shown; losing the focus undoes this and
+    ' puts back the user's display toggles.
+    Dim SelectionHandler As PartDoc.DPartDocEvents_NewSelectionNotifyEventHandler = Sub() swPart_NewSelectionNotify()
+    Private Sub txtSelectedDimension_GotFocus(sender As Object, e As EventArgs) Handles txtSelectedDimension.GotFocus
+        If swPart IsNot Nothing Then Exit Sub
+        swPart = swModelDoc
+        AddHandler swPart.NewSelectionNotify, SelectionHandler
+        UserToggleValueDisplayFeatureDimensions = swModelDoc.GetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions)
+        UserToggleValueDisplayAnnotations = swModelDoc.GetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayAnnotations)
+        swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayAnnotations, True)
+        swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions, True)
+    End Sub
+
+    Private Sub txtSelectedDimension_LostFocus(sender As Object, e As EventArgs) Handles txtSelectedDimension.LostFocus
+        If swPart Is Nothing Then Exit Sub
+        RemoveHandler swPart.NewSelectionNotify, SelectionHandler
+        swPart = Nothing
+        swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions, UserToggleValueDisplayFeatureDimensions)
+        swModelDoc.SetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayAnnotations, UserToggleValueDisplayAnnotations)
+    End Sub
     ''' <summary>
     ''' Decides whether the property and removal groups are enabled.
     ''' </summary>
@@ -233,9 +255,9 @@ Public Class frmPartCostings
     'Get Document Units in Int.Value
     Private Sub GetDocumentUnits()
         DocLengthUnitInt = swModelDoc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitsLinear, swUserPreferenceOption_e.swDetailingNoOptionSpecified)
-        ' The weight factor is keyed on the document unit system (1 to 4 in the Select Case), not
-        ' on a separate mass unit.
-        DocWeightUnitInt = swModelDoc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitSystem, swUserPreferenceOption_e.swDetailingNoOptionSpecified)
+        ' The weight factor is keyed on the document's mass unit (1 mg, 2 g, 3 kg, 4 lb in the
+        ' Select Case).
+        DocWeightUnitInt = swModelDoc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitsMassPropMass, swUserPreferenceOption_e.swDetailingNoOptionSpecified)
     End Sub
 
     ' Form receives input from SolidWorks Model
@@ -490,17 +512,17 @@ Public Class frmPartCostings
     ''' <summary>
     ''' Returns the factor as text in the current culture, so the caller passes it through
     ''' ChangeCommas. Each value here needs a counterpart in SetWeightUnit that reads the same after
-    ''' ChangeCommas, or the weight unit is not restored when the form loads again. Any other unit
-    ''' system or unit text leaves ConversionFactor unassigned, and Nothing is returned.
+    ''' ChangeCommas, or the weight unit is not restored when the form loads again. Any other mass
+    ''' unit or unit text leaves ConversionFactor unassigned, and Nothing is returned.
     ''' </summary>
     Private Function GetWeightUnitConversionFactor() As String
         Dim ConversionFactor As String
-        DocWeightUnitInt = swModelDoc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitSystem, swUserPreferenceOption_e.swDetailingNoOptionSpecified)
+        DocWeightUnitInt = swModelDoc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitsMassPropMass, swUserPreferenceOption_e.swDetailingNoOptionSpecified)
         Dim FormWeightUnit As String = cbWeightUnit.Text
 
         Select Case DocWeightUnitInt
 
-            Case 1      'gram, millimer, Newton
+            Case 1      'milligrams
                 Select Case FormWeightUnit
                     Case "g"
                         ConversionFactor = 1 * 10 ^ -3
@@ -510,17 +532,17 @@ Public Class frmPartCostings
                         ConversionFactor = 2.2 * 10 ^ -6
                 End Select
 
-            Case 2  'kilogram, meter, Newton
+            Case 2  'grams
                 Select Case FormWeightUnit
                     Case "g"
                         ConversionFactor = 1
                     Case "Kg"
                         ConversionFactor = 1 * 10 ^ -3
                     Case "lb"
-                        ConversionFactor = 2.2 * 10 ^ -9
+                        ConversionFactor = 0.0022046226
                 End Select
 
-            Case 3  'slug, foot, pound/force
+            Case 3  'kilograms
                 Select Case FormWeightUnit
                     Case "g"
                         ConversionFactor = 1000
@@ -530,10 +552,10 @@ Public Class frmPartCostings
                         ConversionFactor = 2.2046223
                 End Select
 
-            Case 4  'pound mass, inch, pound/force
+            Case 4  'pounds
                 Select Case FormWeightUnit
                     Case "g"
-                        ConversionFactor = 0.4535923 * 10 ^ -3
+                        ConversionFactor = 453.5923
                     Case "Kg"
                         ConversionFactor = 0.4535923
                     Case "lb"
@@ -560,7 +582,7 @@ Public Class frmPartCostings
                 cbLengthUnit.SelectedItem = "cm"
             ElseIf FoundValue = "0.001" Then
                 cbLengthUnit.SelectedItem = "m"
-            ElseIf FoundValue = "0.039379979" Then
+            ElseIf FoundValue = "0.0393700787" Then
                 cbLengthUnit.SelectedItem = "inch"
             End If
         ElseIf DocLengthUnitInt = swLengthUnit_e.swCM Then
@@ -570,7 +592,7 @@ Public Class frmPartCostings
                 cbLengthUnit.SelectedItem = "cm"
             ElseIf FoundValue = "0.01" Then
                 cbLengthUnit.SelectedItem = "m"
-            ElseIf FoundValue = "0.39379979" Then
+            ElseIf FoundValue = "0.393700787" Then
                 cbLengthUnit.SelectedItem = "inch"
             End If
         ElseIf DocLengthUnitInt = swLengthUnit_e.swMETER Then
@@ -580,7 +602,7 @@ Public Class frmPartCostings
                 cbLengthUnit.SelectedItem = "cm"
             ElseIf FoundValue = "1" Then
                 cbLengthUnit.SelectedItem = "m"
-            ElseIf FoundValue = "39.379979" Then
+            ElseIf FoundValue = "39.3700787" Then
                 cbLengthUnit.SelectedItem = "inch"
             End If
         ElseIf DocLengthUnitInt = swLengthUnit_e.swINCHES Then
@@ -669,14 +691,14 @@ Public Class frmPartCostings
 
     End Sub
     ''' <summary>
-    ''' Unmatched text leaves the selection unchanged. A unit system other than 1 to 4 shows
+    ''' Unmatched text leaves the selection unchanged. A mass unit other than 1 to 4 shows
     ''' msgtext(3).
     ''' </summary>
     Private Sub SetWeightUnit(ByVal FoundValue As String)
 
-        DocWeightUnitInt = swModelDoc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitSystem, swUserPreferenceOption_e.swDetailingNoOptionSpecified)
+        DocWeightUnitInt = swModelDoc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitsMassPropMass, swUserPreferenceOption_e.swDetailingNoOptionSpecified)
 
-        If DocWeightUnitInt = 1 Then    'gram, millimer, Newton
+        If DocWeightUnitInt = 1 Then    'milligrams
             If FoundValue = ChangeCommas(CDec(1 * 10 ^ -3)) Then
                 cbWeightUnit.SelectedItem = "g"
             ElseIf FoundValue = ChangeCommas(CDec(1 * 10 ^ -6)) Then
@@ -684,15 +706,15 @@ Public Class frmPartCostings
             ElseIf FoundValue = ChangeCommas(CDec(2.2 * 10 ^ -6)) Then
                 cbWeightUnit.SelectedItem = "lb"
             End If
-        ElseIf DocWeightUnitInt = 2 Then  'kilogram, meter, Newton
+        ElseIf DocWeightUnitInt = 2 Then  'grams
             If FoundValue = "1" Then
                 cbWeightUnit.SelectedItem = "g"
             ElseIf FoundValue = ChangeCommas(CDec(1 * 10 ^ -3)) Then
                 cbWeightUnit.SelectedItem = "Kg"
-            ElseIf FoundValue = ChangeCommas(CDec(2.2 * 10 ^ -9)) Then
+            ElseIf FoundValue = "0.0022046226" Then
                 cbWeightUnit.SelectedItem = "lb"
             End If
-        ElseIf DocWeightUnitInt = 3 Then  'slug, foot, pound/force
+        ElseIf DocWeightUnitInt = 3 Then  'kilograms
             If FoundValue = "1000" Then
                 cbWeightUnit.SelectedItem = "g"
             ElseIf FoundValue = "1" Then
@@ -700,8 +722,8 @@ Public Class frmPartCostings
             ElseIf FoundValue = 2.2046223 Then
                 cbWeightUnit.SelectedItem = "lb"
             End If
-        ElseIf DocWeightUnitInt = 4 Then  'pound mass, inch, pound/force
-            If FoundValue = ChangeCommas(CDec(0.4535923 * 10 ^ -3)) Then
+        ElseIf DocWeightUnitInt = 4 Then  'pounds
+            If FoundValue = "453.5923" Then
                 cbWeightUnit.SelectedItem = "g"
             ElseIf FoundValue = "0.4535923" Then
                 cbWeightUnit.SelectedItem = "Kg"
@@ -737,7 +759,7 @@ Public Class frmPartCostings
                     Case "m"
                         ConversionFactor = 0.001
                     Case "inch"
-                        ConversionFactor = 0.039379979
+                        ConversionFactor = 0.0393700787
                 End Select
             Case 1 'cm                                                                     ' 1 = Centimeters (cm)
                 Select Case FormLengthUnit
@@ -748,7 +770,7 @@ Public Class frmPartCostings
                     Case "m"
                         ConversionFactor = 0.01
                     Case "inch"
-                        ConversionFactor = 0.39379979
+                        ConversionFactor = 0.393700787
                 End Select
             Case 2 'meter                                                                   ' 2 = Meters (m)
                 Select Case FormLengthUnit
@@ -759,7 +781,7 @@ Public Class frmPartCostings
                     Case "m"
                         ConversionFactor = 1
                     Case "inch"
-                        ConversionFactor = 39.379979
+                        ConversionFactor = 39.3700787
                 End Select
             Case 3 'inch                                                                     ' 3 = Inches (in)
                 Select Case FormLengthUnit
@@ -952,7 +974,7 @@ Public Class frmPartCostings
             'Set Price/Weigth
             Dim NumPriceWeigthCommaCorrected As String = ChangeCommas(NumPricePerWeight.Value)
 
-            ' The mass comes from "sw-mass" inside the equation. Example: unit system 4 and form
+            ' The mass comes from "sw-mass" inside the equation. Example: mass unit 4 (lb) and form
             ' unit "lb" give factor 1, so the equation is
             ' "SWXHelper-Costings-PPW"="sw-mass"*1*3.5.
             Dim TxtEQ As String = quote & "SWXHelper-Costings-PPW" & quote & "=" & quote & "sw-mass" & quote & "*" & WeigthUnitConversionFactor & "*" & NumPriceWeigthCommaCorrected

@@ -1,0 +1,202 @@
+Imports System.Reflection
+Imports System.Drawing
+Imports SolidWorks.Interop.swconst
+
+''' <summary>
+''' PartCostings (with the dimension pick) and ASMCostings, through their forms on copies of the
+''' samples.
+''' </summary>
+Public Class CostingsTests
+
+    ''' <summary>The texts of the message boxes answered, in order.</summary>
+    Private ReadOnly Messages As New List(Of String)
+    ''' <summary>What the next message boxes are answered.</summary>
+    Private Answer As DialogResult = DialogResult.Yes
+
+    ''' <summary>
+    ''' Shows the tool form modally and runs the script on it from the form's message loop, so that
+    ''' the message boxes it raises are answered (Answer); then closes the form quietly.
+    ''' </summary>
+    Private Sub Drive(Of T As Form)(make As Func(Of T), script As Action(Of T))
+        Dim failure As Exception = Nothing
+        DriveModal(Sub() make().ShowDialog(),
+                   Sub(f)
+                       If TypeOf f Is T Then
+                           f.BeginInvoke(New Action(
+                               Sub()
+                                   Try
+                                       script(CType(f, T))
+                                   Catch ex As Exception
+                                       failure = ex
+                                   Finally
+                                       CloseQuietly(f)
+                                   End Try
+                               End Sub))
+                       ElseIf f.GetType.Name = "MessageBoxForm" Then
+                           Messages.Add(String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).
+                               Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                           f.DialogResult = Answer
+                       End If
+                   End Sub)
+        If failure IsNot Nothing Then Throw New Exception("script failed", failure)
+    End Sub
+
+    ''' <summary>Runs the message loop until the condition holds (at most 5 s).</summary>
+    Private Shared Sub PumpUntil(condition As Func(Of Boolean))
+        Dim deadline = Date.Now.AddSeconds(5)
+        While Not condition() AndAlso Date.Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    Private Shared Function Equations(doc As ModelDoc2) As String()
+        Return doc.Xml.Root.Elements("equation").Select(Function(e) e.Value).ToArray
+    End Function
+
+    Private Shared Function Price(doc As ModelDoc2, config As String) As String
+        Dim value = "", resolved = ""
+        CType(doc.Extension.CustomPropertyManager(config), CustomPropertyManager).Get2("SWXHelper-Price", value, resolved)
+        Return resolved
+    End Function
+
+    <Fact>
+    Sub PricePerLengthTakesThePickedDimensionAndSetsThePrice()
+        Dim pick = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("SLDWORKS_PICK", pick)
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Try
+            Drive(Function() New frmPartCostings,
+                  Sub(f)
+                      f.rbPricePerLength.Checked = True
+                      f.cbLengthUnit.SelectedItem = "m"
+                      f.NumPricePerLength.Value = 12.5D
+                      f.txtSelectedDimension.Focus()
+                      PumpUntil(Function() doc.GetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions))
+                      Threading.Thread.Sleep(300)
+                      File.AppendAllText(pick, "D1@Sketch1" & vbLf)
+                      PumpUntil(Function() f.txtSelectedDimension.Text <> "")
+                      f.btnGenerateEquation.PerformClick()
+                      f.rbAddAllConfigurations.Checked = True
+                      f.btnSetProperties.PerformClick()
+                  End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("SLDWORKS_PICK", Nothing)
+        End Try
+        ' D1@Sketch1 is 100 mm: 0.1 m at 12.5 per m.
+        Assert.Contains("""SWXHelper-Costings-PPL""=""D1@Sketch1@Bracket.SLDPRT""*0.001*12.5", Equations(doc))
+        Assert.Equal("1.25", Price(doc, "Default"))
+        Assert.Equal("1.25", Price(doc, "Long"))
+        Assert.Single(Messages)
+    End Sub
+
+    <Fact>
+    Sub PricePerWeightIsReadBackAndChangingTheTypeAsksThenDeleteRemovesIt()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Drive(Function() New frmPartCostings,
+              Sub(f)
+                  f.rbPricePerWeigth.Checked = True
+                  f.cbWeightUnit.SelectedItem = "lb"
+                  f.NumPricePerWeight.Value = 2D
+                  f.btnGenerateEquation.PerformClick()
+                  f.rbAddThisConfiguration.Checked = True
+                  f.btnSetProperties.PerformClick()
+              End Sub)
+        ' sw-mass is 392.5 g, 0.865 lb, at 2 per lb.
+        Assert.Contains("""SWXHelper-Costings-PPW""=""sw-mass""*0.0022046226*2", Equations(doc))
+        Assert.Equal("1.730628741", Price(doc, "Default"))
+        Drive(Function() New frmPartCostings,
+              Sub(f)
+                  Assert.True(f.rbPricePerWeigth.Checked)
+                  Assert.Equal("lb", f.cbWeightUnit.Text)
+                  Assert.Equal(2D, f.NumPricePerWeight.Value)
+                  Answer = DialogResult.No
+                  f.rbPricePerUnit.Checked = True
+                  f.numPricePerUnit.Value = 5D
+                  f.btnGenerateEquation.PerformClick()
+                  Assert.Contains("""SWXHelper-Costings-PPW""=""sw-mass""*0.0022046226*2", Equations(doc))
+                  f.chkDelEquAndProp.Checked = True
+                  f.btnDelPriceInfo.PerformClick()
+              End Sub)
+        Assert.Empty(Equations(doc).Where(Function(e) e.Contains("SWXHelper")))
+        Assert.Equal("", Price(doc, "Default"))
+        Assert.Equal(3, Messages.Count)
+    End Sub
+
+    <Fact>
+    Sub PricePerLengthWithoutADimensionWritesNothing()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Drive(Function() New frmPartCostings,
+              Sub(f)
+                  f.rbPricePerLength.Checked = True
+                  f.NumPricePerLength.Value = 3D
+                  f.btnGenerateEquation.PerformClick()
+                  Assert.False(f.gbProperties.Enabled)
+              End Sub)
+        Assert.Single(Messages)
+        Assert.Single(Equations(doc))
+    End Sub
+
+    <Fact>
+    Sub TheCurrencyLockKeepsTheUnitForBothForms()
+        StartOn("Bracket.SLDPRT")
+        Drive(Function() New frmPartCostings,
+              Sub(f)
+                  f.tglCurrencyUnitLock.Checked = True
+                  f.txtCurrencyUnit.Text = "CHF"
+                  f.tglCurrencyUnitLock.Checked = False
+              End Sub)
+        Try
+            Assert.Equal("CHF", ReadSingleUserSettings("frmPartCostings", "CurrencyUnit"))
+            Assert.Equal("CHF", ReadSingleUserSettings("frmASMCostings", "CurrencyUnit"))
+        Finally
+            WriteSingleUserSettings("frmPartCostings", "CurrencyUnit", "EUR")
+            WriteSingleUserSettings("frmASMCostings", "CurrencyUnit", "EUR")
+        End Try
+    End Sub
+
+    Private Shared Function Node(f As frmASMCostings, text As String) As TreeNode
+        Dim all As New List(Of TreeNode)
+        Dim walk As Action(Of TreeNodeCollection) = Nothing
+        walk = Sub(nodes)
+                   For Each n As TreeNode In nodes
+                       all.Add(n)
+                       walk(n.Nodes)
+                   Next
+               End Sub
+        walk(f.tvAssemblyTree.Nodes)
+        Return all.FirstOrDefault(Function(n) n.Text = text)
+    End Function
+
+    <Fact>
+    Sub AssemblyCostingsPricesAPartAndOverridesASubAssembly()
+        Dim top = StartOn("Frame.SLDASM")
+        Dim folder = Path.GetDirectoryName(top.PathName.Replace("\"c, "/"c))
+        Drive(Function() New frmASMCostings,
+              Sub(f)
+                  Assert.Equal(Color.LightYellow, Node(f, "SubFrame-1<Default>").BackColor)
+                  Assert.Equal(Color.LightPink, Node(f, "Bracket-1<Default>").BackColor)
+                  f.tvAssemblyTree.SelectedNode = Node(f, "Bracket-1<Default>")
+                  f.rbPricePerUnit.Checked = True
+                  f.numPricePerUnit.Value = 7.5D
+                  f.btnGenerateEquation.PerformClick()
+                  f.rbAddAllConfigurations.Checked = True
+                  f.btnSetProperties.PerformClick()
+                  Assert.Equal(Color.LightGreen, Node(f, "Bracket-2<Long>").BackColor)
+                  f.tvAssemblyTree.SelectedNode = f.tvAssemblyTree.Nodes(0)
+                  Assert.Equal("22.5", f.txtCalculatedPrice.Text)
+                  f.tvAssemblyTree.SelectedNode = Node(f, "SubFrame-1<Default>")
+                  f.chkOverridePrice.Checked = True
+                  f.numCustomAssemblyPrice.Value = 20D
+                  f.rbAddThisConfigurationASM.Checked = True
+                  f.btnASMApply.PerformClick()
+                  Assert.Empty(Node(f, "SubFrame-1<Default>").Nodes)
+              End Sub)
+        Dim part = XDocument.Load(Path.Combine(folder, "Bracket.SLDPRT"))
+        Assert.Contains(part.Root.Elements("equation"), Function(e) e.Value = """SWXHelper-Costings-PPU""=7.5")
+        Dim subFrame = XDocument.Load(Path.Combine(folder, "SubFrame.SLDASM"))
+        Assert.Equal({"SWXHelper-Price=20", "SWXHelper-IgnoreChildPrice=1"},
+                     subFrame.Root.Element("configuration").Elements("property").Select(Function(p) p.@name & "=" & p.@value))
+    End Sub
+
+End Class
