@@ -169,7 +169,9 @@ Public Class CostingsTests
     End Function
 
     <Fact>
-    Sub AssemblyCostingsPricesAPartAndOverridesASubAssembly()
+    Sub AssemblyCostingsPricesAPartByAPickedDimensionAndOverridesASubAssembly()
+        Dim pick = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("SLDWORKS_PICK", pick)
         Dim top = StartOn("Frame.SLDASM")
         Dim folder = Path.GetDirectoryName(top.PathName.Replace("\"c, "/"c))
         Drive(Function() New frmASMCostings,
@@ -177,8 +179,14 @@ Public Class CostingsTests
                   Assert.Equal(Color.LightYellow, Node(f, "SubFrame-1<Default>").BackColor)
                   Assert.Equal(Color.LightPink, Node(f, "Bracket-1<Default>").BackColor)
                   f.tvAssemblyTree.SelectedNode = Node(f, "Bracket-1<Default>")
-                  f.rbPricePerUnit.Checked = True
-                  f.numPricePerUnit.Value = 7.5D
+                  f.rbPricePerLength.Checked = True
+                  f.NumPricePerLength.Value = 0.075D
+                  f.txtSelectedDimension.Focus()
+                  Threading.Thread.Sleep(300)
+                  File.AppendAllText(pick, "D1@Sketch1@Bracket-1" & vbLf)
+                  PumpUntil(Function() f.txtSelectedDimension.Text <> "")
+                  f.tvAssemblyTree.Focus()
+                  Environment.SetEnvironmentVariable("SLDWORKS_PICK", Nothing)
                   f.btnGenerateEquation.PerformClick()
                   f.rbAddAllConfigurations.Checked = True
                   f.btnSetProperties.PerformClick()
@@ -193,7 +201,8 @@ Public Class CostingsTests
                   Assert.Empty(Node(f, "SubFrame-1<Default>").Nodes)
               End Sub)
         Dim part = XDocument.Load(Path.Combine(folder, "Bracket.SLDPRT"))
-        Assert.Contains(part.Root.Elements("equation"), Function(e) e.Value = """SWXHelper-Costings-PPU""=7.5")
+        ' D1@Sketch1 is 100 mm, at 0.075 per mm.
+        Assert.Contains(part.Root.Elements("equation"), Function(e) e.Value = """SWXHelper-Costings-PPL""=""D1@Sketch1@Bracket-1@Frame""*1*0.075" AndAlso e.@value = "7.5")
         Dim subFrame = XDocument.Load(Path.Combine(folder, "SubFrame.SLDASM"))
         Assert.Equal({"SWXHelper-Price=20", "SWXHelper-IgnoreChildPrice=1"},
                      subFrame.Root.Element("configuration").Elements("property").Select(Function(p) p.@name & "=" & p.@value))
