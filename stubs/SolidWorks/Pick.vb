@@ -16,7 +16,16 @@ Namespace SolidWorks.Interop.sldworks
             If Watch Is Nothing Then Watch = New Threading.Timer(AddressOf Look, Nothing, 0, 200)
         End Sub
 
+        ''' <summary>A fault here (file, window closing) must not end the program: it waits for the next look.</summary>
         Private Sub Look(state As Object)
+            Try
+                LookOnce()
+            Catch ex As Exception
+                Console.Error.WriteLine("SLDWORKS_PICK: " & ex.Message)
+            End Try
+        End Sub
+
+        Private Sub LookOnce()
             Dim path = Environment.GetEnvironmentVariable("SLDWORKS_PICK")
             If String.IsNullOrEmpty(path) OrElse Not File.Exists(path) Then Return
             SyncLock Seen
@@ -30,13 +39,13 @@ Namespace SolidWorks.Interop.sldworks
                 End Using
                 Dim complete = added.LastIndexOf(vbLf)
                 If complete < 0 Then Return
-                Seen(path) += Text.Encoding.UTF8.GetByteCount(added.Substring(0, complete + 1))
+                ' The picks wait while no window is open to take them.
                 Dim form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.IsHandleCreated AndAlso f.Visible)
+                If form Is Nothing Then Return
+                Seen(path) += Text.Encoding.UTF8.GetByteCount(added.Substring(0, complete + 1))
                 For Each line In added.Substring(0, complete).Split(ChrW(10))
                     Dim name = line.Trim
-                    If name = "" Then Continue For
-                    If form Is Nothing Then Console.Error.WriteLine("SLDWORKS_PICK: no window open for " & name) : Continue For
-                    form.BeginInvoke(New Action(Sub() Select1(name)))
+                    If name <> "" Then form.BeginInvoke(New Action(Sub() Select1(name)))
                 Next
             End SyncLock
         End Sub

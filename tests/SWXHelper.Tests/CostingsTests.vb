@@ -138,6 +138,21 @@ Public Class CostingsTests
     End Sub
 
     <Fact>
+    Sub AnEquationNamingNoDimensionIsRefusedInTheAssembly()
+        Dim top = StartOn("Frame.SLDASM")
+        Drive(Function() New frmASMCostings,
+              Sub(f)
+                  f.tvAssemblyTree.SelectedNode = Node(f, "Bracket-2<Long>")
+                  f.rbPricePerLength.Checked = True
+                  f.txtSelectedDimension.Text = "D9@Sketch1"
+                  f.btnGenerateEquation.PerformClick()
+              End Sub)
+        Assert.Contains("The equation could not be created.", Messages.Last)
+        Dim part = XDocument.Load(Path.Combine(Path.GetDirectoryName(top.PathName.Replace("\"c, "/"c)), "Bracket.SLDPRT"))
+        Assert.DoesNotContain(part.Root.Elements("equation"), Function(e) e.Value.Contains("SWXHelper"))
+    End Sub
+
+    <Fact>
     Sub TheCurrencyLockKeepsTheUnitForBothForms()
         StartOn("Bracket.SLDPRT")
         Drive(Function() New frmPartCostings,

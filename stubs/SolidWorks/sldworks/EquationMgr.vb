@@ -86,7 +86,7 @@ Namespace SolidWorks.Interop.sldworks
                 End Try
                 Dim dimension = FindDimension(target)
                 If dimension IsNot Nothing Then
-                    dimension.SetAttributeValue("value", (value * MetresPerLengthUnit(LengthUnit)).ToString("R", CultureInfo.InvariantCulture))
+                    dimension.SetAttributeValue("value", (value * MetresPerLengthUnit(LengthUnit)).ToString("G15", CultureInfo.InvariantCulture))
                 Else
                     variables(target) = value
                     eq.SetAttributeValue("value", Math.Round(value, 10).ToString(CultureInfo.InvariantCulture))

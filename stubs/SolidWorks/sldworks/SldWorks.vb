@@ -22,8 +22,13 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>Documents loaded only as references of open assemblies (or closed since).</summary>
         Friend ReadOnly References As New List(Of ModelDoc2)
 
-        Private Function Loaded(path As String) As ModelDoc2
-            Return Documents.Concat(References).FirstOrDefault(Function(d) String.Equals(d.PathName, path, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, path, StringComparison.OrdinalIgnoreCase))
+        ''' <summary>The document in memory with that path or title, the most recently active first.</summary>
+        Private Function Loaded(name As String) As ModelDoc2
+            Return Named(Enumerable.Reverse(Documents).Concat(Enumerable.Reverse(References)), name)
+        End Function
+
+        Private Shared Function Named(docs As IEnumerable(Of ModelDoc2), name As String) As ModelDoc2
+            Return docs.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase))
         End Function
 
         ''' <summary>The document in memory for the path, loaded as a reference when it is not yet.</summary>
@@ -67,14 +72,14 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>Makes the open document with that path or title the active one.</summary>
         Public Function ActivateDoc3(name As String, useUserPreferences As Boolean, options As Integer, ByRef errors As Integer) As Object
-            Dim doc = Documents.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase))
+            Dim doc = Named(Enumerable.Reverse(Documents), name)
             errors = If(doc Is Nothing, 1, 0)
             If doc IsNot Nothing Then Open(doc.PathName)
             Return doc
         End Function
         ''' <summary>Closes the window of the document with that path or title; it stays in memory as a reference.</summary>
         Public Sub CloseDoc(name As String)
-            Dim doc = Documents.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase))
+            Dim doc = Named(Enumerable.Reverse(Documents), name)
             If doc Is Nothing Then Return
             Documents.Remove(doc)
             References.Add(doc)
