@@ -214,13 +214,20 @@ Public Class CostingsTests
                   f.rbAddThisConfigurationASM.Checked = True
                   f.btnASMApply.PerformClick()
                   Assert.Empty(Node(f, "SubFrame-1<Default>").Nodes)
+                  Assert.Equal({"SWXHelper-Price=20", "SWXHelper-IgnoreChildPrice=1"}, SubFrameProperties(folder))
+                  f.rbDelFromAllConfigurationsASM.Checked = True
+                  f.btnDelPriceInfoASM.PerformClick()
+                  Assert.Equal(Color.LightYellow, Node(f, "SubFrame-1<Default>").BackColor)
               End Sub)
         Dim part = XDocument.Load(Path.Combine(folder, "Bracket.SLDPRT"))
         ' D1@Sketch1 is 100 mm, at 0.075 per mm.
         Assert.Contains(part.Root.Elements("equation"), Function(e) e.Value = """SWXHelper-Costings-PPL""=""D1@Sketch1@Bracket-1@Frame""*1*0.075" AndAlso e.@value = "7.5")
-        Dim subFrame = XDocument.Load(Path.Combine(folder, "SubFrame.SLDASM"))
-        Assert.Equal({"SWXHelper-Price=20", "SWXHelper-IgnoreChildPrice=1"},
-                     subFrame.Root.Element("configuration").Elements("property").Select(Function(p) p.@name & "=" & p.@value))
+        Assert.Empty(SubFrameProperties(folder))
     End Sub
+
+    Private Shared Function SubFrameProperties(folder As String) As String()
+        Dim subFrame = XDocument.Load(Path.Combine(folder, "SubFrame.SLDASM"))
+        Return subFrame.Root.Element("configuration").Elements("property").Select(Function(p) p.@name & "=" & p.@value).ToArray
+    End Function
 
 End Class
