@@ -6,12 +6,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class PartToolsIITests
 
-    ''' <summary>The text of a message box the program shows (Mono's MessageBoxForm keeps it in a field).</summary>
-    Private Shared Function MessageText(f As Form) As String
-        Dim field = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
-    End Function
-
     ''' <summary>Answers a message box with the button of that result.</summary>
     Private Shared Sub Answer(f As Form, result As DialogResult)
         f.DialogResult = result

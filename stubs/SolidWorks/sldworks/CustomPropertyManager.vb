@@ -2,45 +2,69 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class CustomPropertyManager
         ''' <summary>The element whose property children this manager edits: the document root
-        ''' (file properties), a configuration or a cut-list feature.</summary>
+        ''' (file properties), a configuration or a cut-list feature; and its document.</summary>
+        Friend ReadOnly Doc As ModelDoc2
         Friend ReadOnly Owner As XElement
 
-        Friend Sub New(owner As XElement)
+        Friend Sub New(doc As ModelDoc2, owner As XElement)
+            Me.Doc = doc
             Me.Owner = owner
         End Sub
 
-        Public Function Get2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("CustomPropertyManager.Get2")
+        ''' <summary>The value as written and as evaluated (see ResolveValue); False when there is none.</summary>
+        Public Function Get2(FieldName As String, ByRef ValOut As String, ByRef ResolvedValOut As String) As Boolean
+            Return Get3(FieldName, False, ValOut, ResolvedValOut)
         End Function
+
+        ''' <summary>
+        ''' Evaluates a value: its $PRP: and cut-list links (ResolveLinks); then a value that is a whole
+        ''' quoted link, "Name@Configuration@File.SLDPRT" (the configuration and file parts may be
+        ''' left out), gives the global variable or dimension Name, in document units.
+        ''' </summary>
+        Friend Function ResolveValue(value As String) As String
+            value = ResolveLinks(Owner, value)
+            If value.Length < 2 OrElse Not value.StartsWith("""") OrElse Not value.EndsWith("""") Then Return value
+            Dim parts = value.Trim(""""c).Split("@"c).ToList
+            If parts.Count > 1 AndAlso String.Equals(parts.Last, Doc.GetTitle, StringComparison.OrdinalIgnoreCase) Then parts.RemoveAt(parts.Count - 1)
+            If parts.Count > 1 AndAlso Doc.ConfigurationElement(parts.Last) IsNot Nothing Then parts.RemoveAt(parts.Count - 1)
+            Dim equations = CType(Doc.GetEquationMgr, EquationMgr)
+            Dim variable = equations.GlobalVariable(String.Join("@", parts))
+            If variable.HasValue Then Return variable.Value.ToString(Globalization.CultureInfo.InvariantCulture)
+            Dim dimension = equations.FindDimension(String.Join("@", parts))
+            If dimension Is Nothing Then Return value
+            Dim unit = CInt(Doc.Extension.GetUserPreferenceInteger(swUserPreferenceIntegerValue_e.swUnitsLinear))
+            Return Math.Round(Double.Parse(dimension.@value, Globalization.CultureInfo.InvariantCulture) / MetresPerLengthUnit(unit), 10).ToString(Globalization.CultureInfo.InvariantCulture)
+        End Function
+
         ''' <summary>
         ''' Adds the property, or per OverwriteExisting (swCustomPropertyAddOption_e: 0 only if new,
         ''' 1 delete and add, 2 replace the value) changes one of that name. Returns
         ''' swCustomInfoAddResult_e: 0 added or changed, 1 failed, 2 type differs from the existing.
         ''' </summary>
-        Public Function Add3(FieldName As String, FieldType As Integer, FieldValue As String, OverwriteExisting As Integer) As Integer
+        Public Function Add3(FieldName As String, FieldType As Integer, FieldValue As Object, OverwriteExisting As Integer) As Integer
             If String.IsNullOrEmpty(FieldName) Then Return 1
             Dim existing = FindProperty(Owner, FieldName)
             If existing IsNot Nothing Then
                 Select Case OverwriteExisting
-                    Case 2
+                    Case swCustomPropertyAddOption_e.swCustomPropertyReplaceValue
                         If CInt(existing.@type) <> FieldType Then Return 2
-                        existing.SetAttributeValue("value", FieldValue)
+                        existing.SetAttributeValue("value", CStr(FieldValue))
                         Return 0
-                    Case 1 : existing.Remove()
+                    Case swCustomPropertyAddOption_e.swCustomPropertyDeleteAndAdd : existing.Remove()
                     Case Else : Return 1
                 End Select
             End If
-            Dim p = New XElement("property", New XAttribute("name", FieldName), New XAttribute("type", FieldType), New XAttribute("value", If(FieldValue, "")))
+            Dim p = New XElement("property", New XAttribute("name", FieldName), New XAttribute("type", FieldType), New XAttribute("value", If(CStr(FieldValue), "")))
             Dim last = Owner.Elements("property").LastOrDefault
             If last Is Nothing Then Owner.AddFirst(p) Else last.AddAfterSelf(p)
             Return 0
         End Function
-        ''' <summary>Removes the property; returns 0 when done, 1 when there is none of that name.</summary>
+        ''' <summary>Returns swCustomInfoDeleteResult_e: OK, or NotPresent.</summary>
         Public Function Delete2(FieldName As String) As Integer
             Dim p = FindProperty(Owner, FieldName)
-            If p Is Nothing Then Return 1
+            If p Is Nothing Then Return swCustomInfoDeleteResult_e.swCustomInfoDeleteResult_NotPresent
             p.Remove()
-            Return 0
+            Return swCustomInfoDeleteResult_e.swCustomInfoDeleteResult_OK
         End Function
         Public Function Count() As Integer
             Return Owner.Elements("property").Count
@@ -59,7 +83,7 @@ Namespace SolidWorks.Interop.sldworks
             PropNames = props.Select(Function(p) CStr(p.@name)).ToArray
             PropTypes = props.Select(Function(p) CInt(p.@type)).ToArray
             PropValues = props.Select(Function(p) CStr(p.@value)).ToArray
-            Resolved = props.Select(Function(p) ResolveLinks(Owner, CStr(p.@value))).ToArray
+            Resolved = props.Select(Function(p) ResolveValue(CStr(p.@value))).ToArray
             PropLink = props.Select(Function(p) 0).ToArray
             Return props.Count
         End Function
@@ -83,11 +107,11 @@ Namespace SolidWorks.Interop.sldworks
             Dim p = FindProperty(Owner, PropertyName)
             Return p IsNot Nothing AndAlso p.Attribute("source") IsNot Nothing
         End Function
-        ''' <summary>The value and resolved value ($PRP links followed); False when there is no such property.</summary>
+        ''' <summary>The value and resolved value (see ResolveValue); False when there is no such property.</summary>
         Public Function Get3(FieldName As String, UseCached As Boolean, ByRef ValOut As String, ByRef ResolvedValOut As String) As Boolean
             Dim p = FindProperty(Owner, FieldName)
             ValOut = If(p Is Nothing, "", CStr(p.@value))
-            ResolvedValOut = If(p Is Nothing, "", ResolveLinks(Owner, ValOut))
+            ResolvedValOut = If(p Is Nothing, "", ResolveValue(ValOut))
             Return p IsNot Nothing
         End Function
         Public Function Set2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object

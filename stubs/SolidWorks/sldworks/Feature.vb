@@ -81,7 +81,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>The properties of a cut-list item.</summary>
         Public Function CustomPropertyManager() As CustomPropertyManager
-            Return New CustomPropertyManager(Element)
+            Return New CustomPropertyManager(Doc, Element)
         End Function
     End Class
 End Namespace

@@ -5,7 +5,7 @@ Namespace SolidWorks.Interop.sldworks
         Friend Xml As XDocument
         ''' <summary>The full path, with backslashes; empty for a document never saved.</summary>
         Friend PathName As String = ""
-        ''' <summary>The selected objects, in the order selected.</summary>
+        ''' <summary>The selected objects, in the order selected (see also Pick.vb).</summary>
         Friend ReadOnly Selection As New List(Of Object)
 
         ''' <summary>All features in tree order, sub-features after their parent.</summary>
@@ -28,7 +28,8 @@ Namespace SolidWorks.Interop.sldworks
             Return PathName
         End Function
         Public Function GetActiveConfiguration() As Object
-            Throw New NotImplementedException("ModelDoc.GetActiveConfiguration")
+            Dim active = ActiveConfigurationElement()
+            Return If(active Is Nothing, Nothing, New Configuration(CType(Me, ModelDoc2), active))
         End Function
         Public Function ShowConfiguration(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc.ShowConfiguration")
@@ -39,8 +40,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function EditRebuild3() As Object
             Throw New NotImplementedException("ModelDoc.EditRebuild3")
         End Function
-        Public Function ForceRebuild3(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.ForceRebuild3")
+        ''' <summary>A rebuild solves the equations; False when one fails.</summary>
+        Public Function ForceRebuild3(Optional topOnly As Boolean = False) As Boolean
+            Return New EquationMgr(CType(Me, ModelDoc2)).EvaluateAll() = 1
         End Function
         Public Function GetConfigurationCount() As Integer
             Return Xml.Root.Elements("configuration").Count

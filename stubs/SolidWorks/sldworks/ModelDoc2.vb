@@ -29,26 +29,39 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>The stand-in has no graphics area, so there is nothing to zoom.</summary>
         Public Sub ViewZoomtofit()
         End Sub
+        ''' <summary>Raises the document's NewSelectionNotify (parts and assemblies have one).</summary>
+        Friend Overridable Sub OnNewSelection()
+        End Sub
         Public Function GetFirstView() As Object
             Throw New NotImplementedException("ModelDoc2.GetFirstView")
         End Function
         Public Function GraphicsRedraw2() As Object
             Throw New NotImplementedException("ModelDoc2.GraphicsRedraw2")
         End Function
-        Public Function IsOpenedReadOnly() As Object
-            Throw New NotImplementedException("ModelDoc2.IsOpenedReadOnly")
+        ''' <summary>True when the document's file is read-only.</summary>
+        Public Function IsOpenedReadOnly() As Boolean
+            Return (File.GetAttributes(NativePath(PathName)) And FileAttributes.ReadOnly) <> 0
         End Function
         Public Function GetEquationMgr() As Object
-            Throw New NotImplementedException("ModelDoc2.GetEquationMgr")
+            Return New EquationMgr(Me)
         End Function
-        Public Function Rebuild(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Rebuild")
+        ''' <summary>A rebuild solves the equations (swRebuildOptions_e asks only how much).</summary>
+        Public Function Rebuild(Optional options As Integer = 0) As Boolean
+            Return ForceRebuild3(False)
         End Function
-        Public Function SetSaveFlag() As Object
-            Throw New NotImplementedException("ModelDoc2.SetSaveFlag")
-        End Function
-        Public Function Save3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Save3")
+        ''' <summary>True when the model has changes not yet saved.</summary>
+        Friend Dirty As Boolean
+
+        Public Sub SetSaveFlag()
+            Dirty = True
+        End Sub
+        ''' <summary>Writes the model to its file; errors and warnings get 0.</summary>
+        Public Function Save3(options As Integer, ByRef errors As Integer, ByRef warnings As Integer) As Boolean
+            Xml.Save(NativePath(PathName))
+            Dirty = False
+            errors = 0
+            warnings = 0
+            Return True
         End Function
         ''' <summary>The file name with its extension, as SolidWorks shows it in the title bar.</summary>
         Public Function GetTitle() As String
@@ -56,10 +69,10 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         Public Function GetConfigurationByName(Name As String) As Object
             Dim conf = ConfigurationElement(Name)
-            Return If(conf Is Nothing, Nothing, New Configuration(conf))
+            Return If(conf Is Nothing, Nothing, New Configuration(Me, conf))
         End Function
         Public Function ConfigurationManager() As Object
-            Throw New NotImplementedException("ModelDoc2.ConfigurationManager")
+            Return New ConfigurationManager(Me)
         End Function
         Public Function Save2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.Save2")
@@ -98,10 +111,29 @@ Namespace SolidWorks.Interop.sldworks
             Dim index = all.Count - 1 - Position
             Return If(index >= 0 AndAlso index < all.Count, New Feature(Me, all(index)), Nothing)
         End Function
-        ''' <summary>A document preference toggle (element preference, id and value); False when unset.</summary>
+        ''' <summary>A document preference toggle; off when unset.</summary>
         Public Function GetUserPreferenceToggle(UserPreferenceValue As Integer) As Boolean
-            Dim p = Xml.Root.Elements("preference").FirstOrDefault(Function(e) CInt(e.@id) = UserPreferenceValue)
-            Return p IsNot Nothing AndAlso Flag(p, "value")
+            Return Preference(GetType(swUserPreferenceToggle_e), UserPreferenceValue) = "1"
+        End Function
+        ''' <summary>
+        ''' The value of the document preference &lt;preference name="…" value="…"/&gt;, named as the
+        ''' member of its enum (kind: swUserPreferenceToggle_e, swUserPreferenceIntegerValue_e) or by
+        ''' its number where the enum has none; Nothing when unset.
+        ''' </summary>
+        Friend Function Preference(kind As Type, id As Integer) As String
+            Return PreferenceElement(kind, id, False)?.@value
+        End Function
+        Friend Sub SetPreference(kind As Type, id As Integer, value As String)
+            PreferenceElement(kind, id, True).@value = value
+        End Sub
+        Private Function PreferenceElement(kind As Type, id As Integer, create As Boolean) As XElement
+            Dim name = If([Enum].GetName(kind, id), CStr(id))
+            Dim element = Xml.Root.Elements("preference").FirstOrDefault(Function(p) p.@name = name)
+            If element Is Nothing AndAlso create Then
+                element = New XElement("preference", New XAttribute("name", name))
+                Xml.Root.Add(element)
+            End If
+            Return element
         End Function
         Public Function GetEntityName(Entity As Object) As String
             Return CStr(CType(Entity, Entity).Element.@name)
@@ -115,12 +147,7 @@ Namespace SolidWorks.Interop.sldworks
             Return If(first Is Nothing, Nothing, New Feature(Me, first))
         End Function
         Public Function SetUserPreferenceToggle(UserPreferenceValue As Integer, OnFlag As Boolean) As Boolean
-            Dim p = Xml.Root.Elements("preference").FirstOrDefault(Function(e) CInt(e.@id) = UserPreferenceValue)
-            If p Is Nothing Then
-                p = New XElement("preference", New XAttribute("id", UserPreferenceValue))
-                Xml.Root.Add(p)
-            End If
-            SetFlag(p, "value", OnFlag)
+            SetPreference(GetType(swUserPreferenceToggle_e), UserPreferenceValue, If(OnFlag, "1", "0"))
             Return True
         End Function
         ''' <summary>
@@ -172,8 +199,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Sub Lock()
             Locked = True
         End Sub
-        Public Function Visible() As Object
-            Throw New NotImplementedException("ModelDoc2.Visible")
+        ''' <summary>True when the document is open in its own window (not only loaded as a reference).</summary>
+        Public Function Visible() As Boolean
+            Return SldWorks.Running.Documents.Contains(Me)
         End Function
     End Class
 End Namespace

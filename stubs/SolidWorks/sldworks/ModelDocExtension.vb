@@ -39,9 +39,9 @@ Namespace SolidWorks.Interop.sldworks
 
         ''' <summary>The properties of the named configuration; "" gives the file's.</summary>
         Public Function CustomPropertyManager(ConfigName As String) As CustomPropertyManager
-            If String.IsNullOrEmpty(ConfigName) Then Return New CustomPropertyManager(Doc.Xml.Root)
+            If String.IsNullOrEmpty(ConfigName) Then Return New CustomPropertyManager(Doc, Doc.Xml.Root)
             Dim conf = Doc.ConfigurationElement(ConfigName)
-            Return If(conf Is Nothing, Nothing, New CustomPropertyManager(conf))
+            Return If(conf Is Nothing, Nothing, New CustomPropertyManager(Doc, conf))
         End Function
 
         ''' <summary>
@@ -99,8 +99,17 @@ Namespace SolidWorks.Interop.sldworks
         Public Function PrintOut3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDocExtension.PrintOut3")
         End Function
-        Public Function GetUserPreferenceInteger(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDocExtension.GetUserPreferenceInteger")
+        ''' <summary>
+        ''' The document's integer preference (ModelDoc2.Preference); without one, the default of a
+        ''' new metric document: mm, grams, else 0.
+        ''' </summary>
+        Public Function GetUserPreferenceInteger(preference As Integer, Optional preferenceOption As Integer = 0) As Integer
+            Dim stored = Doc.Preference(GetType(swUserPreferenceIntegerValue_e), preference)
+            If stored IsNot Nothing Then Return CInt(stored)
+            Select Case preference
+                Case swUserPreferenceIntegerValue_e.swUnitsMassPropMass : Return 2
+                Case Else : Return 0
+            End Select
         End Function
     End Class
 End Namespace
