@@ -800,7 +800,8 @@ weiter:
             ' Rows.Count includes the empty new-row line the grid shows by default, so a count of
             ' 1 means no property row is left to remove.
             If dgvMainProp.Rows.Count > 1 Then
-                dgvMainProp.Rows.RemoveAt(dgvMainProp.CurrentRow.Index)
+                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
+                CType(dgvMainProp.CurrentRow.DataBoundItem, DataRowView).Delete()
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -809,7 +810,8 @@ weiter:
         End If
         If tcProperties.SelectedIndex = 1 Then
             If dgvCustomProp.Rows.Count > 1 Then
-                dgvCustomProp.Rows.RemoveAt(dgvCustomProp.CurrentRow.Index)
+                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
+                CType(dgvCustomProp.CurrentRow.DataBoundItem, DataRowView).Delete()
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -99,6 +99,8 @@ Public Class frmPartEasyProperties
         msgtext(9) = ReadFromLanguageFile(Me.Name, "*5324")
 
         'Hier Steuerelemente aus der Konstanten Mapping, die aber Auswirkungen haben - also Speichern in SW, speichern im CSV
+        OptionText(4) = "Yes"
+        OptionText(5) = "No"
         OptionText(6) = "Gleichung"
 
         'CBX2-DGV-Bereich
@@ -602,7 +604,8 @@ Public Class frmPartEasyProperties
             ' Rows.Count includes the empty row for new entries, so more than 1 means at least one
             ' real property row.
             If dgvMainProp.Rows.Count > 1 Then
-                dgvMainProp.Rows.RemoveAt(dgvMainProp.CurrentRow.Index)
+                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
+                CType(dgvMainProp.CurrentRow.DataBoundItem, DataRowView).Delete()
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -612,7 +615,8 @@ Public Class frmPartEasyProperties
 
         If tcProperties.SelectedIndex = 1 Then
             If dgvCustomProp.Rows.Count > 1 Then
-                dgvCustomProp.Rows.RemoveAt(dgvCustomProp.CurrentRow.Index)
+                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
+                CType(dgvCustomProp.CurrentRow.DataBoundItem, DataRowView).Delete()
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -7,6 +7,9 @@
 '     <configuration name="Default" active="1">                   (type: swCustomInfoType_e)
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
 '     </configuration>
+'     <component name="Bracket-1" file="Bracket.SLDPRT" configuration="Long"/>  assembly component:
+'       file relative to the assembly, referenced configuration; suppressed="1"; the components
+'       of a sub-assembly's own file are its children
 '     ...
 '   </document>
 '
@@ -43,6 +46,30 @@ Namespace SolidWorks.Interop.sldworks
             doc.Xml = xml
             doc.PathName = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
             Return doc
+        End Function
+
+        ''' <summary>
+        ''' Replaces each $PRP:"name" in a value by the resolved value of that property, looked up
+        ''' first among the owner's properties, then among the file's.
+        ''' </summary>
+        Friend Function ResolveLinks(owner As XElement, value As String, Optional depth As Integer = 0) As String
+            Return Text.RegularExpressions.Regex.Replace(If(value, ""), "\$PRP:""([^""]*)""",
+                Function(m)
+                    Dim p = FindProperty(owner, m.Groups(1).Value)
+                    If p Is Nothing Then p = FindProperty(owner.Document.Root, m.Groups(1).Value)
+                    If p Is Nothing OrElse depth > 10 Then Return ""
+                    Return ResolveLinks(p.Parent, CStr(p.@value), depth + 1)
+                End Function)
+        End Function
+
+        ''' <summary>The named property among the owner's children (name without regard to case).</summary>
+        Friend Function FindProperty(owner As XElement, name As String) As XElement
+            Return owner.Elements("property").FirstOrDefault(Function(p) String.Equals(CStr(p.@name), name, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        ''' <summary>An attribute read as a flag: "1" is set.</summary>
+        Friend Function Flag(e As XElement, name As String) As Boolean
+            Return CStr(e.Attribute(name)) = "1"
         End Function
 
     End Module

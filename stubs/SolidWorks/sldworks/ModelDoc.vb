@@ -6,6 +6,17 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>The full path, with backslashes; empty for a document never saved.</summary>
         Friend PathName As String = ""
 
+        ''' <summary>The configuration element of that name (without regard to case), or Nothing.</summary>
+        Friend Function ConfigurationElement(name As String) As XElement
+            Return Xml.Root.Elements("configuration").FirstOrDefault(Function(c) String.Equals(CStr(c.@name), name, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        ''' <summary>The active configuration (active="1"), else the first.</summary>
+        Friend Function ActiveConfigurationElement() As XElement
+            Dim all = Xml.Root.Elements("configuration")
+            Return If(all.FirstOrDefault(Function(c) Flag(c, "active")), all.FirstOrDefault)
+        End Function
+
         Public Function GetPathName() As String
             Return PathName
         End Function

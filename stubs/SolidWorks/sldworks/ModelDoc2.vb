@@ -15,7 +15,7 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
         End Function
         Public Function Extension() As Object
-            Throw New NotImplementedException("ModelDoc2.Extension")
+            Return New ModelDocExtension(Me)
         End Function
         Public Function DeleteSelection(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.DeleteSelection")
@@ -58,10 +58,12 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDoc2.GetConfigurationByName")
         End Function
         Public Function ConfigurationManager() As Object
-            Throw New NotImplementedException("ModelDoc2.ConfigurationManager")
+            Return New ConfigurationManager(Me)
         End Function
-        Public Function Save2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Save2")
+        ''' <summary>Writes the model back to its file.</summary>
+        Public Function Save2(Silent As Boolean) As Boolean
+            Xml.Save(NativePath(PathName))
+            Return True
         End Function
         Public Sub UnLock()
             Locked = False

@@ -28,11 +28,25 @@ Namespace SolidWorks.Interop.sldworks
             Return doc
         End Function
 
+        ''' <summary>Returns an open document, or loads one without making it active.</summary>
+        Friend Function Load(path As String) As ModelDoc2
+            Dim full = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
+            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, full, StringComparison.OrdinalIgnoreCase))
+            If doc Is Nothing Then
+                doc = LoadDocument(full)
+                Documents.Insert(0, doc)
+            End If
+            Return doc
+        End Function
+
         Public Function ActiveDoc() As ModelDoc2
             Return Documents.LastOrDefault
         End Function
-        Public Function GetActiveConfigurationName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetActiveConfigurationName")
+        ''' <summary>The active configuration of the open document with that path or title; "" if none.</summary>
+        Public Function GetActiveConfigurationName(FilePathName As String) As String
+            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, FilePathName, StringComparison.OrdinalIgnoreCase) OrElse
+                                                 String.Equals(d.GetTitle, FilePathName, StringComparison.OrdinalIgnoreCase))
+            Return If(CStr(doc?.ActiveConfigurationElement?.@name), "")
         End Function
         Public Function OpenDoc6(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.OpenDoc6")

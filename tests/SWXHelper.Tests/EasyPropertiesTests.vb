@@ -1,0 +1,154 @@
+Imports System.Reflection
+
+''' <summary>
+''' PartEasyProperties, ASMEasyProperties and their CSV export and import, each from the form its
+''' menu button opens, on the stand-in's documents.
+''' </summary>
+Public Class EasyPropertiesTests
+
+    ''' <summary>The properties of a set in the file as saved: name -> "type:value".</summary>
+    Private Shared Function Saved(doc As ModelDoc2, Optional configuration As String = Nothing) As Dictionary(Of String, String)
+        Return Properties(XDocument.Load(doc.GetPathName.Replace("\"c, "/"c)).Root, configuration)
+    End Function
+
+    ''' <summary>The same from a document's model in memory.</summary>
+    Private Shared Function Properties(root As XElement, Optional configuration As String = Nothing) As Dictionary(Of String, String)
+        Dim owner = If(configuration Is Nothing, root, root.Elements("configuration").Single(Function(c) CStr(c.Attribute("name")) = configuration))
+        Return owner.Elements("property").ToDictionary(Function(p) CStr(p.Attribute("name")), Function(p) CStr(p.Attribute("type")) & ":" & CStr(p.Attribute("value")))
+    End Function
+
+    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>
+    ''' Drives a tool form: runs the steps on the first form of that type after the driver's tick
+    ''' (Mono does not tick a timer again while its tick runs, so boxes that the steps open are
+    ''' answered only then), answers every message box with Yes or OK, hands other dialogs to
+    ''' <paramref name="dialog"/>, and returns the messages.
+    ''' </summary>
+    Private Shared Function Drive(Of T As Form)(steps As Action(Of T), Optional dialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim messages As New List(Of String)
+        DriveModal(Sub() Call Activator.CreateInstance(Of T)().ShowDialog(),
+            Sub(f)
+                Dim text = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                If text IsNot Nothing Then
+                    messages.Add(CStr(text.GetValue(f)))
+                    Dim buttons = AllControls(f).OfType(Of Button).ToList
+                    Dim answer = If(buttons.Find(Function(b) b.Text.Replace("&", "") = "Yes"), buttons.Find(Function(b) b.Text.Replace("&", "") = "OK"))
+                    answer.PerformClick()
+                ElseIf TypeOf f Is T Then
+                    f.BeginInvoke(Sub()
+                                      steps(CType(f, T))
+                                      If f.Visible Then CloseQuietly(f)
+                                  End Sub)
+                ElseIf dialog IsNot Nothing Then
+                    f.BeginInvoke(Sub() dialog(f))
+                End If
+            End Sub)
+        Return messages
+    End Function
+
+    ''' <summary>Types a value into a grid cell as the user does: current cell, edit, leave.</summary>
+    Private Shared Sub TypeIn(grid As DataGridView, row As Integer, column As Integer, value As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = value
+        grid.NotifyCurrentCellDirty(True)
+        grid.EndEdit()
+    End Sub
+
+    ''' <summary>Adds a row to the grid's bound table (Mono's grid cannot make its new-row line
+    ''' current); returns its index.</summary>
+    Private Shared Function AddRow(grid As DataGridView, name As String) As Integer
+        CType(grid.DataSource, DataTable).Rows.Add(name, "Text", "")
+        Return grid.Rows.Count - 2
+    End Function
+
+    Private Shared Function Tab(f As Form) As TabControl
+        Return AllControls(f).OfType(Of TabControl).Single
+    End Function
+
+    <Fact>
+    Sub PartEasyPropertiesEditsBothSetsAndApplyWritesThePart()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        doc.Xml.Root.Add(New XElement("property", New XAttribute("name", "Checked"), New XAttribute("type", 11), New XAttribute("value", "No")))
+        Dim messages = Drive(Of frmPartEasyProperties)(
+            Sub(form)
+                Dim grid = form.dgvMainProp
+                TypeIn(grid, 1, 2, "Aluminium")
+                grid.CurrentCell = grid.Rows(0).Cells(0)
+                form.btnDeleteSelectedRow.PerformClick()
+                Dim row = AddRow(grid, "Weight")
+                TypeIn(grid, row, 1, "Number")
+                TypeIn(grid, row, 2, "12")
+                Tab(form).SelectedIndex = 1
+                TypeIn(form.dgvCustomProp, 0, 2, "BR-150")
+                form.btnApply.PerformClick()
+            End Sub)
+        Assert.Empty(messages)
+        Dim props = Saved(doc)
+        Assert.Equal({"Material", "Checked", "Weight"}, props.Keys.ToArray)
+        Assert.Equal("30:Aluminium", props("Material"))
+        Assert.Equal("11:No", props("Checked"))
+        Assert.Equal("3:12", props("Weight"))
+        Assert.Equal("30:BR-150", Saved(doc, "Default")("PartNo"))
+        Assert.Equal("30:BR-200", Saved(doc, "Long")("PartNo"))
+    End Sub
+
+    <Fact>
+    Sub PartEasyPropertiesNormalisesDatesAndWarnsOfNumbersThatAreNoWholeNumbers()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim cells As New List(Of Object)
+        Dim messages = Drive(Of frmPartEasyProperties)(
+            Sub(form)
+                Dim grid = form.dgvMainProp
+                Dim released = AddRow(grid, "Released")
+                TypeIn(grid, released, 1, "Date")
+                TypeIn(grid, released, 2, "1/2/2024")
+                Dim revised = AddRow(grid, "Revised")
+                TypeIn(grid, revised, 1, "Date")
+                TypeIn(grid, revised, 2, "2024-02-01")
+                Dim count = AddRow(grid, "Count")
+                TypeIn(grid, count, 1, "Number")
+                TypeIn(grid, count, 2, "1,5")
+                grid.CurrentCell = grid.Rows(0).Cells(0)
+                cells.AddRange({grid.Rows(released).Cells(2).Value, grid.Rows(revised).Cells(2).Value, grid.Rows(count).Cells(2).Value})
+                form.btnApply.PerformClick()
+            End Sub)
+        Assert.Equal({"01.02.2024", DBNull.Value, "1,5"}, cells.ToArray)
+        Assert.Equal({"The date entered was not recognized!", "Only whole numbers are allowed for a value of type Number!"}, messages.ToArray)
+        Assert.Equal("64:01.02.2024", Saved(doc)("Released"))
+        Assert.Equal("64:", Saved(doc)("Revised"))
+    End Sub
+
+    <Fact>
+    Sub ASMEasyPropertiesEditsTheSelectedComponentsDocumentAndAsksWhenLeavingIt()
+        Dim asm = StartOn("Frame.SLDASM")
+        Dim tree As New List(Of String)
+        Dim shownForBracket2 As String = Nothing
+        Dim messages = Drive(Of frmASMEasyProperties)(
+            Sub(form)
+                Dim top = form.tvAssemblyTree.Nodes(0)
+                tree.Add(top.Text)
+                tree.AddRange(top.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                form.tvAssemblyTree.SelectedNode = top.Nodes(1)
+                shownForBracket2 = CStr(form.dgvCustomProp.Rows(0).Cells(2).Value)
+                TypeIn(form.dgvCustomProp, 0, 2, "BR-250")
+                form.tvAssemblyTree.SelectedNode = top
+                Tab(form).SelectedIndex = 0
+                TypeIn(form.dgvMainProp, 0, 2, "Welded frame")
+                form.btnApply.PerformClick()
+            End Sub)
+        Assert.Equal({"Frame", "Bracket-1", "Bracket-2"}, tree.ToArray)
+        Assert.Equal("BR-200", shownForBracket2)
+        Assert.Contains("not been applied", Assert.Single(messages))
+        Assert.Equal("30:Welded frame", Saved(asm)("Description"))
+        ' Leaving the node wrote the part's "Long" configuration in the model, without saving it.
+        Dim bracketPath = asm.GetPathName.Replace("Frame.SLDASM", "Bracket.SLDPRT")
+        Dim bracket = swApp.GetDocuments.Cast(Of ModelDoc2).Single(Function(d) d.GetPathName = bracketPath)
+        Assert.Equal("30:BR-250", Properties(bracket.Xml.Root, "Long")("PartNo"))
+        Assert.Equal("30:BR-200", Saved(bracket, "Long")("PartNo"))
+    End Sub
+
+End Class
