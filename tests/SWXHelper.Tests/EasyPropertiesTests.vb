@@ -82,16 +82,18 @@ Public Class EasyPropertiesTests
                 Dim row = AddRow(grid, "Weight")
                 TypeIn(grid, row, 1, "Number")
                 TypeIn(grid, row, 2, "12")
+                TypeIn(grid, AddRow(grid, "Painted"), 1, "Yes/No")
                 Tab(form).SelectedIndex = 1
                 TypeIn(form.dgvCustomProp, 0, 2, "BR-150")
                 form.btnApply.PerformClick()
             End Sub)
         Assert.Empty(messages)
         Dim props = Saved(doc)
-        Assert.Equal({"Material", "Checked", "Weight"}, props.Keys.ToArray)
+        Assert.Equal({"Material", "Checked", "Weight", "Painted"}, props.Keys.ToArray)
         Assert.Equal("30:Aluminium", props("Material"))
         Assert.Equal("11:No", props("Checked"))
         Assert.Equal("3:12", props("Weight"))
+        Assert.Equal("11:Yes", props("Painted"))
         Assert.Equal("30:BR-150", Saved(doc, "Default")("PartNo"))
         Assert.Equal("30:BR-200", Saved(doc, "Long")("PartNo"))
     End Sub
@@ -149,6 +151,108 @@ Public Class EasyPropertiesTests
         Dim bracket = swApp.GetDocuments.Cast(Of ModelDoc2).Single(Function(d) d.GetPathName = bracketPath)
         Assert.Equal("30:BR-250", Properties(bracket.Xml.Root, "Long")("PartNo"))
         Assert.Equal("30:BR-200", Saved(bracket, "Long")("PartNo"))
+    End Sub
+
+    <Fact>
+    Sub CSVExportWritesTheCheckedRowsOfTheGridWithSeparatorAndHeader()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim defaults As String = Nothing
+        Dim messages = Drive(Of frmPartEasyProperties)(
+            Sub(form) form.btnCSVexport.PerformClick(),
+            Sub(d)
+                Dim export = CType(d, frmASMEasyProperties_CSVexport)
+                defaults = export.txtFileName.Text
+                export.lstPropertySelection.Items(1).Checked = False
+                export.cboSeperator.SelectedIndex = 1
+                export.txtPropertyNameHeader.Text = "Property"
+                export.txtPropertyValueHeader.Text = "Value"
+                export.txtFileName.Text = "Bracket-properties"
+                export.btnApplyValues.PerformClick()
+                export.Close()
+            End Sub)
+        Assert.Equal("Bracket", defaults)
+        Assert.StartsWith("The CSV file was saved", Assert.Single(messages))
+        Dim csv = Path.Combine(Path.GetDirectoryName(doc.GetPathName.Replace("\"c, "/"c)), "Bracket-properties.csv")
+        Assert.Equal({"Property;Value", "Description;Bracket"}, File.ReadAllLines(csv))
+    End Sub
+
+    ''' <summary>Picks a file in Mono's file dialog: its file name box and Open button.</summary>
+    Private Shared Sub PickFile(dialog As Form, file As String)
+        AllControls(dialog).OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+        AllControls(dialog).OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+    End Sub
+
+    <Fact>
+    Sub CSVImportAddsTheChosenColumnsToTheGridAndApplyWritesThem()
+        Dim asm = StartOn("Frame.SLDASM")
+        Dim csv = Path.Combine(Path.GetDirectoryName(asm.GetPathName.Replace("\"c, "/"c)), "props.txt")
+        File.WriteAllLines(csv, {"Note;Name;Value", "a;Finish;Painted", "b;Mass;""12;5""", "c;Finish;Galvanised"})
+        Dim messages = Drive(Of frmASMEasyProperties)(
+            Sub(form)
+                form.btnCSVimport.PerformClick()
+                form.btnApply.PerformClick()
+            End Sub,
+            Sub(d)
+                If TypeOf d IsNot frmASMEasyProperties_CSVimport Then PickFile(d, csv) : Return
+                Dim import = CType(d, frmASMEasyProperties_CSVimport)
+                import.cboSeperator.SelectedIndex = 1
+                import.cmdGetCSVFile.PerformClick()
+                import.chkIgnoreHeader.Checked = True
+                import.cboPropertyName.SelectedItem = "Name"
+                import.cboPropertyValue.SelectedItem = "Value"
+                import.btnApplyValues.PerformClick()
+            End Sub)
+        Assert.Contains("Finish", Assert.Single(messages))
+        Dim props = Saved(asm, "Default")
+        Assert.Equal({"Finish", "Mass"}, props.Keys.ToArray)
+        Assert.Equal("30:Painted", props("Finish"))
+        Assert.Equal("30:12;5", props("Mass"))
+    End Sub
+
+    <Fact>
+    Sub CSVImportKeepsTheNameAndValueColumnsApart()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim csv = Path.Combine(Path.GetDirectoryName(doc.GetPathName.Replace("\"c, "/"c)), "props.csv")
+        File.WriteAllLines(csv, {"Name,Value", "Finish,Painted"})
+        Dim picked As String = Nothing
+        Dim messages = Drive(Of frmPartEasyProperties)(
+            Sub(form) form.btnCSVimport.PerformClick(),
+            Sub(d)
+                If TypeOf d IsNot frmASMEasyProperties_CSVimport Then PickFile(d, csv) : Return
+                Dim import = CType(d, frmASMEasyProperties_CSVimport)
+                import.cmdGetCSVFile.PerformClick()
+                import.chkIgnoreHeader.Checked = True
+                import.cboPropertyValue.SelectedItem = "Name"
+                import.cboPropertyName.SelectedItem = "Name"
+                picked = CStr(import.cboPropertyValue.SelectedItem)
+                import.Close()
+            End Sub)
+        Assert.Equal("The columns must not be identical.", Assert.Single(messages))
+        Assert.Equal("Value", picked)
+    End Sub
+
+    <Fact>
+    Sub CSVExportWithHeaderNeedsBothHeaderTexts()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim messages = Drive(Of frmPartEasyProperties)(
+            Sub(form) form.btnCSVexport.PerformClick(),
+            Sub(d)
+                Dim export = CType(d, frmASMEasyProperties_CSVexport)
+                export.txtPropertyNameHeader.Text = "Property"
+                export.btnApplyValues.PerformClick()
+                export.Close()
+            End Sub)
+        Assert.StartsWith("Please enter a header", Assert.Single(messages))
+        Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(doc.GetPathName.Replace("\"c, "/"c)), "*.csv"))
+    End Sub
+
+    <Fact>
+    Sub ASMEasyPropertiesLeavesSuppressedComponentsOutOfTheTree()
+        Dim asm = StartOn("Frame.SLDASM")
+        asm.Xml.Root.Elements("component").First.SetAttributeValue("suppressed", "1")
+        Dim tree As String() = Nothing
+        Drive(Of frmASMEasyProperties)(Sub(form) tree = form.tvAssemblyTree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
+        Assert.Equal({"Bracket-2"}, tree)
     End Sub
 
 End Class
