@@ -255,4 +255,23 @@ Public Class EasyPropertiesTests
         Assert.Equal({"Bracket-2"}, tree)
     End Sub
 
+    <Fact>
+    Sub ASMEasyPropertiesShowsAComponentInsideASubAssemblyByItsShortName()
+        Dim asm = StartOn("Frame.SLDASM")
+        Dim folder = Path.GetDirectoryName(asm.GetPathName.Replace("\"c, "/"c))
+        File.WriteAllText(Path.Combine(folder, "Sub.SLDASM"), "<document type=""assembly""><configuration name=""Default"" active=""1""/>" &
+                          "<component name=""Bracket-9"" file=""Bracket.SLDPRT"" configuration=""Long""/></document>")
+        asm.Xml.Root.Add(XElement.Parse("<component name=""Sub-1"" file=""Sub.SLDASM"" configuration=""Default""/>"))
+        Dim node As String = Nothing, shown As String = Nothing
+        Drive(Of frmASMEasyProperties)(
+            Sub(form)
+                Dim nested = form.tvAssemblyTree.Nodes(0).Nodes(2).Nodes(0)
+                node = nested.Text & " " & CStr(nested.Tag)
+                form.tvAssemblyTree.SelectedNode = nested
+                shown = CStr(form.dgvCustomProp.Rows(0).Cells(2).Value)
+            End Sub)
+        Assert.Equal("Bracket-9 Sub-1/Bracket-9", node)
+        Assert.Equal("BR-200", shown)
+    End Sub
+
 End Class
