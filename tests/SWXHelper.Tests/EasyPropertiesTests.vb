@@ -125,6 +125,21 @@ Public Class EasyPropertiesTests
     End Sub
 
     <Fact>
+    Sub PartEasyPropertiesRemovesAllRowsOnlyInTheGridUntilApplyAndResetReadsThemBack()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim counts As New List(Of Integer)
+        Drive(Of frmPartEasyProperties)(
+            Sub(form)
+                form.btnDeleteAllRows.PerformClick()
+                counts.Add(form.dgvMainProp.Rows.Count)
+                counts.Add(doc.Extension.CustomPropertyManager("").Count)
+                form.btnReset.PerformClick()
+                counts.Add(form.dgvMainProp.Rows.Count)
+            End Sub)
+        Assert.Equal({1, 2, 3}, counts.ToArray)
+    End Sub
+
+    <Fact>
     Sub ASMEasyPropertiesEditsTheSelectedComponentsDocumentAndAsksWhenLeavingIt()
         Dim asm = StartOn("Frame.SLDASM")
         Dim tree As New List(Of String)
