@@ -58,8 +58,8 @@ Public Class EasyPropertiesTests
         grid.EndEdit()
     End Sub
 
-    ''' <summary>Adds a row to the grid's bound table (Mono's grid cannot make its new-row line
-    ''' current); returns its index.</summary>
+    ''' <summary>Adds a row to the grid's bound table, as the CSV import does: Mono's grid, even a
+    ''' bare one bound to a DataTable, fails when its new-row line is edited. Returns its index.</summary>
     Private Shared Function AddRow(grid As DataGridView, name As String) As Integer
         CType(grid.DataSource, DataTable).Rows.Add(name, "Text", "")
         Return grid.Rows.Count - 2
