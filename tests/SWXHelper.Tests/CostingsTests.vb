@@ -12,31 +12,9 @@ Public Class CostingsTests
     ''' <summary>What the next message boxes are answered.</summary>
     Private Answer As DialogResult = DialogResult.Yes
 
-    ''' <summary>
-    ''' Shows the tool form modally and runs the script on it from the form's message loop, so that
-    ''' the message boxes it raises are answered (Answer); then closes the form quietly.
-    ''' </summary>
+    ''' <summary>Drives the tool form (TestHost.DriveTool), its message boxes answered with Answer.</summary>
     Private Sub Drive(Of T As Form)(make As Func(Of T), script As Action(Of T))
-        Dim failure As Exception = Nothing
-        DriveModal(Sub() make().ShowDialog(),
-                   Sub(f)
-                       If TypeOf f Is T Then
-                           f.BeginInvoke(New Action(
-                               Sub()
-                                   Try
-                                       script(CType(f, T))
-                                   Catch ex As Exception
-                                       failure = ex
-                                   Finally
-                                       CloseQuietly(f)
-                                   End Try
-                               End Sub))
-                       ElseIf f.GetType.Name = "MessageBoxForm" Then
-                           Messages.Add(MessageText(f))
-                           f.DialogResult = Answer
-                       End If
-                   End Sub)
-        If failure IsNot Nothing Then Throw New Exception("script failed", failure)
+        Messages.AddRange(DriveTool(make, script, Function() Answer))
     End Sub
 
     ''' <summary>Runs the message loop until the condition holds (at most 5 s).</summary>

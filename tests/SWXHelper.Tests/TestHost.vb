@@ -55,6 +55,46 @@ Module TestHost
     End Function
 
     ''' <summary>
+    ''' Drives a tool form: shows the form that make gives modally and runs the steps on it from
+    ''' its own message loop, so that the message boxes they raise are answered; then closes it
+    ''' quietly. Each message box is recorded and answered with answer(), or without one with its
+    ''' Yes or else OK button; other forms go to dialog. A failure in the steps fails the call.
+    ''' Returns the texts of the message boxes, in order.
+    ''' </summary>
+    Function DriveTool(Of T As Form)(make As Func(Of T), steps As Action(Of T), Optional answer As Func(Of DialogResult) = Nothing, Optional dialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim failure As Exception = Nothing
+        DriveModal(Sub() make().ShowDialog(),
+            Sub(f)
+                If f.GetType.Name = "MessageBoxForm" Then
+                    messages.Add(MessageText(f))
+                    If answer IsNot Nothing Then
+                        f.DialogResult = answer()
+                    Else
+                        Dim buttons = f.Controls.OfType(Of Button).ToList
+                        Dim choice = If(buttons.Find(Function(b) b.Text.Replace("&", "") = "Yes"), buttons.Find(Function(b) b.Text.Replace("&", "") = "OK"))
+                        choice.PerformClick()
+                    End If
+                ElseIf TypeOf f Is T Then
+                    f.BeginInvoke(New Action(
+                        Sub()
+                            Try
+                                steps(CType(f, T))
+                            Catch ex As Exception
+                                failure = ex
+                            Finally
+                                If f.Visible Then CloseQuietly(f)
+                            End Try
+                        End Sub))
+                ElseIf dialog IsNot Nothing Then
+                    f.BeginInvoke(New Action(Sub() dialog(f)))
+                End If
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("the steps failed", failure)
+        Return messages
+    End Function
+
+    ''' <summary>
     ''' Closes and disposes a form without its FormClosing handlers: the menus' handlers end the
     ''' process.
     ''' </summary>

@@ -7,6 +7,7 @@ Namespace SolidWorks.Interop.sldworks
     Public Class Component2
         Friend ReadOnly Owner As ModelDoc2
         Friend ReadOnly Element As XElement
+        ''' <summary>The names of the components above it, each with "/": "SubFrame-1/" in SubFrame-1.</summary>
         Friend ReadOnly Prefix As String
 
         Friend Sub New(owner As ModelDoc2, element As XElement, prefix As String)
@@ -21,11 +22,14 @@ Namespace SolidWorks.Interop.sldworks
             If Element.@suppressed = "1" Then Return Nothing
             Return SldWorks.Running.Reference(GetPathName)
         End Function
+        ''' <summary>The file the component references, as a full path with backslashes.</summary>
         Public Function GetPathName() As String
             If Element Is Nothing Then Return Owner.PathName
             Dim folder = IO.Path.GetDirectoryName(NativePath(Owner.PathName))
-            Return WindowsPath(IO.Path.Combine(folder, NativePath(Element.@file)))
+            Return WindowsPath(IO.Path.GetFullPath(IO.Path.Combine(folder, NativePath(Element.@file))))
         End Function
+        ''' <summary>"SubFrame-1/Bracket-1" for a component inside SubFrame-1; the root component's is the
+        ''' assembly's file name without extension. Setting it renames the component.</summary>
         Public Property Name2 As String
             Get
                 If Element Is Nothing Then Return IO.Path.GetFileNameWithoutExtension(NativePath(Owner.PathName))
@@ -35,10 +39,13 @@ Namespace SolidWorks.Interop.sldworks
                 Element.@name = value.Substring(value.LastIndexOf("/"c) + 1)
             End Set
         End Property
-        Public ReadOnly Property [Name] As String
+        Public Property [Name] As String
             Get
                 Return Name2
             End Get
+            Set(value As String)
+                Name2 = value
+            End Set
         End Property
         ''' <summary>The components of the referenced assembly; none for a part or a suppressed component.</summary>
         Public Function GetChildren() As Object

@@ -21,8 +21,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function CustomPropertyManager() As CustomPropertyManager
             Return New CustomPropertyManager(Doc, Element)
         End Function
-        ''' <summary>The assembly itself as the root of its component tree.</summary>
+        ''' <summary>The assembly itself as the root of its component tree; Nothing for a part or drawing.</summary>
         Public Function GetRootComponent() As Component2
+            If TypeOf Doc IsNot AssemblyDoc Then Return Nothing
             Return New Component2(Doc, Nothing, "")
         End Function
         ''' <summary>A derived configuration names its parent (attribute parent).</summary>

@@ -7,6 +7,7 @@ Namespace SolidWorks.Interop.sldworks
             Me.Doc = doc
         End Sub
 
+        ''' <summary>The active configuration (ModelDoc.GetActiveConfiguration).</summary>
         Public ReadOnly Property ActiveConfiguration As Configuration
             Get
                 Return CType(Doc.GetActiveConfiguration, Configuration)

@@ -54,11 +54,15 @@ Namespace SolidWorks.Interop.sldworks
                     Case Else : Return 1
                 End Select
             End If
-            Dim p = New XElement("property", New XAttribute("name", FieldName), New XAttribute("type", FieldType), New XAttribute("value", If(CStr(FieldValue), "")))
-            Dim last = Owner.Elements("property").LastOrDefault
-            If last Is Nothing Then Owner.AddFirst(p) Else last.AddAfterSelf(p)
+            Append(FieldName, FieldType, CStr(FieldValue))
             Return 0
         End Function
+        ''' <summary>A new property after the others.</summary>
+        Private Sub Append(name As String, type As Integer, value As String)
+            Dim p = New XElement("property", New XAttribute("name", name), New XAttribute("type", type), New XAttribute("value", If(value, "")))
+            Dim last = Owner.Elements("property").LastOrDefault
+            If last Is Nothing Then Owner.AddFirst(p) Else last.AddAfterSelf(p)
+        End Sub
         ''' <summary>Returns swCustomInfoDeleteResult_e: OK, or NotPresent.</summary>
         Public Function Delete2(FieldName As String) As Integer
             Dim p = FindProperty(Owner, FieldName)
@@ -87,17 +91,27 @@ Namespace SolidWorks.Interop.sldworks
             PropLink = props.Select(Function(p) 0).ToArray
             Return props.Count
         End Function
+        ''' <summary>The names of all properties; Nothing when there are none.</summary>
         Public Function GetNames() As Object
-            Throw New NotImplementedException("CustomPropertyManager.GetNames")
+            Dim names = Owner.Elements("property").Select(Function(p) CStr(p.@name)).ToArray
+            Return If(names.Length = 0, Nothing, names)
         End Function
-        Public Function GetType2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("CustomPropertyManager.GetType2")
+        ''' <summary>The type (swCustomInfoType_e) of the property; 0 (unknown) when there is none.</summary>
+        Public Function GetType2(FieldName As String) As Integer
+            Dim p = FindProperty(Owner, FieldName)
+            Return If(p Is Nothing, 0, CInt(p.@type))
         End Function
-        Public Function Add2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("CustomPropertyManager.Add2")
+        ''' <summary>Adds a new property after the others: 1 when added, -1 when one of that name
+        ''' exists, 0 when the name is empty.</summary>
+        Public Function Add2(FieldName As String, FieldType As Integer, FieldValue As String) As Integer
+            If String.IsNullOrEmpty(FieldName) Then Return 0
+            If FindProperty(Owner, FieldName) IsNot Nothing Then Return -1
+            Append(FieldName, FieldType, FieldValue)
+            Return 1
         End Function
-        Public Function [Delete](Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("CustomPropertyManager.[Delete]")
+        ''' <summary>As Delete2.</summary>
+        Public Function [Delete](FieldName As String) As Integer
+            Return Delete2(FieldName)
         End Function
         ''' <summary>
         ''' As documented: False (0) if the property is editable, True (1) if not. A property that a

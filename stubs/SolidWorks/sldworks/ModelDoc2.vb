@@ -74,8 +74,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ConfigurationManager() As Object
             Return New ConfigurationManager(Me)
         End Function
-        Public Function Save2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Save2")
+        ''' <summary>Writes the model back to its file.</summary>
+        Public Function Save2(Silent As Boolean) As Boolean
+            Return Save3(0, 0, 0)
         End Function
         Public Sub UnLock()
             Locked = False
