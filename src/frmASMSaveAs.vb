@@ -332,11 +332,11 @@ Public Class frmASMSaveAs
                 Return False
             End If
 
-            ' Fall 4: Pfad endet nicht mit einem Slash (auto-fix)
-            If Not folderPath.EndsWith("/") Then
+            ' Fall 4: Pfad endet nicht mit einem Backslash (auto-fix)
+            If Not folderPath.EndsWith("\") Then
                 ' The trimmed path with its suffix goes back into the box, and ExportAs joins
                 ' names directly onto it.
-                folderPath += "/"
+                folderPath += "\"
             End If
 
             ' Alles OK

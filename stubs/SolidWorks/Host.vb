@@ -2,11 +2,12 @@
 ' document is a text file with the usual extension (.SLDPRT, .SLDASM, .SLDDRW) holding this
 ' plain XML, and the API calls read and change it in memory; Save* write it back.
 '
-'   <document type="part|assembly|drawing">
+'   <document type="part|assembly|drawing" [toolbox="1|2"]>     toolbox: swToolboxPartType_e
 '     <property name="Material" type="30" value="Steel"/>         file custom properties
 '     <configuration name="Default" active="1">                   (type: swCustomInfoType_e)
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
 '     </configuration>
+'     <component name="Screw-1" file="Screw.sldprt" configuration="M8x20"/>   (file: relative path)
 '     ...
 '   </document>
 '

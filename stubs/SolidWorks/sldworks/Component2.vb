@@ -1,8 +1,21 @@
 ' Stand-in for the SolidWorks API type Component2: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Component2
+        ''' <summary>The assembly's &lt;component&gt; element (see AssemblyDoc.GetComponents).</summary>
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly Assembly As AssemblyDoc
+
+        Friend Sub New(element As XElement, assembly As AssemblyDoc)
+            Me.Element = element
+            Me.Assembly = assembly
+        End Sub
+
+        ''' <summary>The document of the component's file, loaded when not open yet; Nothing when
+        ''' the file is missing.</summary>
         Public Function GetModelDoc2() As Object
-            Throw New NotImplementedException("Component2.GetModelDoc2")
+            Dim file = Assembly.ComponentPath(Element)
+            If Not IO.File.Exists(NativePath(file)) Then Return Nothing
+            Return SldWorks.Running.OpenInBackground(file)
         End Function
         Public Function GetPathName() As Object
             Throw New NotImplementedException("Component2.GetPathName")

@@ -15,7 +15,7 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
         End Function
         Public Function Extension() As Object
-            Throw New NotImplementedException("ModelDoc2.Extension")
+            Return New ModelDocExtension(Me)
         End Function
         Public Function DeleteSelection(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.DeleteSelection")
@@ -47,8 +47,11 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SetSaveFlag() As Object
             Throw New NotImplementedException("ModelDoc2.SetSaveFlag")
         End Function
-        Public Function Save3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Save3")
+        ''' <summary>Writes the model back to its file.</summary>
+        Public Function Save3(Options As Integer, ByRef Errors As Integer, ByRef Warnings As Integer) As Boolean
+            Errors = 0 : Warnings = 0
+            Xml.Save(NativePath(PathName))
+            Return True
         End Function
         ''' <summary>The file name with its extension, as SolidWorks shows it in the title bar.</summary>
         Public Function GetTitle() As String
@@ -108,8 +111,13 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SetUserPreferenceToggle")
         End Function
-        Public Function DeleteConfiguration2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.DeleteConfiguration2")
+        ''' <summary>Removes the named configuration; False for the active one, which SolidWorks
+        ''' does not delete, and for a name the document lacks.</summary>
+        Public Function DeleteConfiguration2(ConfigName As String) As Boolean
+            Dim config = Xml.Root.Elements("configuration").FirstOrDefault(Function(c) CStr(c.Attribute("name")) = ConfigName)
+            If config Is Nothing OrElse CStr(config.Attribute("active")) = "1" Then Return False
+            config.Remove()
+            Return True
         End Function
         Public Function CustomInfo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.CustomInfo2")

@@ -1,12 +1,99 @@
 ' Stand-in for the SolidWorks API type ModelDocExtension: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class ModelDocExtension
+        Friend ReadOnly Doc As ModelDoc2
+
+        Friend Sub New(doc As ModelDoc2)
+            Me.Doc = doc
+        End Sub
+
         Public Function GetObjectId(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDocExtension.GetObjectId")
         End Function
-        Public Function SaveAs(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDocExtension.SaveAs")
+        ''' <summary>
+        ''' Saves the document as Name. To its own document extension it writes the XML there and,
+        ''' unless Options holds swSaveAsOptions_Copy (2), the document becomes that file and the
+        ''' open assemblies' components of the old file refer to the new one. An assembly saved as
+        ''' .SLDPRT gives a part holding its properties and the active configuration. An export
+        ''' format gives a text file naming format, document and active configuration. Errors:
+        ''' 1 (swGenericSaveError) for a missing folder or a file another open document is,
+        ''' 256 (swFileSaveAsInvalidFileExtension) for an extension it cannot write.
+        ''' </summary>
+        Public Function SaveAs(Name As String, Version As Integer, Options As Integer, ExportData As Object, ByRef Errors As Integer, ByRef Warnings As Integer) As Boolean
+            Errors = 0 : Warnings = 0
+            Dim target = IO.Path.GetFullPath(NativePath(Name))
+            Dim full = WindowsPath(target)
+            If Not IO.Directory.Exists(IO.Path.GetDirectoryName(target)) OrElse
+                SldWorks.Running.Documents.Exists(Function(d) d IsNot Doc AndAlso String.Equals(d.PathName, full, StringComparison.OrdinalIgnoreCase)) Then
+                Errors = 1
+                Return False
+            End If
+            Dim ext = IO.Path.GetExtension(target).ToLowerInvariant
+            Dim ownExt = {".sldprt", ".sldasm", ".slddrw"}(Doc.GetType - 1)
+            If ext = ownExt Then
+                Doc.Xml.Save(target)
+                If (Options And swSaveAsOptions_e.swSaveAsOptions_Copy) = 0 Then
+                    Dim oldPath = Doc.PathName
+                    Doc.PathName = full
+                    For Each assembly In SldWorks.Running.Documents.OfType(Of AssemblyDoc)
+                        assembly.ReplaceComponentFile(oldPath, full)
+                    Next
+                End If
+                Return True
+            End If
+            If ext = ".sldprt" AndAlso TypeOf Doc Is AssemblyDoc Then
+                Dim part As New XDocument(Doc.Xml)
+                part.Root.SetAttributeValue("type", "part")
+                part.Root.Elements("component").Remove()
+                part.Root.Elements("configuration").Where(Function(c) CStr(c.Attribute("active")) <> "1").Remove()
+                part.Save(target)
+                Return True
+            End If
+            Dim format = ExportFormat(ext, TryCast(ExportData, IExportPdfData))
+            If format Is Nothing Then
+                Errors = 256
+                Return False
+            End If
+            Dim config = TryCast(Doc.GetActiveConfiguration, Configuration)
+            IO.File.WriteAllText(target, "Export of the stand-in SolidWorks" & vbLf &
+                "Format: " & format & vbLf &
+                "Document: " & Doc.PathName & vbLf &
+                "Configuration: " & If(config Is Nothing, "", config.Name) & vbLf)
+            Return True
         End Function
+
+        ''' <summary>The export format of a file extension, Nothing for one SolidWorks does not
+        ''' export to; STEP takes its protocol from user preference 75 (swStepAP).</summary>
+        Private Shared Function ExportFormat(ext As String, pdfData As IExportPdfData) As String
+            Select Case ext
+                Case ".igs", ".iges" : Return "IGES"
+                Case ".step", ".stp" : Return "STEP AP" & SldWorks.Running.GetUserPreferenceIntegerValue(75)
+                Case ".x_t" : Return "Parasolid text (X_T)"
+                Case ".x_b" : Return "Parasolid binary (X_B)"
+                Case ".sat" : Return "ACIS (SAT)"
+                Case ".stl" : Return "STL"
+                Case ".eprt", ".easm", ".edrw" : Return "eDrawings"
+                Case ".pdf" : Return If(pdfData IsNot Nothing AndAlso CBool(pdfData.ExportAs3D), "3D PDF", "PDF")
+                Case ".dxf" : Return "DXF"
+                Case ".dwg" : Return "DWG"
+                Case ".tif", ".tiff" : Return "TIFF"
+                Case ".jpg", ".jpeg" : Return "JPEG"
+                Case ".png" : Return "PNG"
+                Case ".psd" : Return "PSD"
+            End Select
+            Return Nothing
+        End Function
+
+        ''' <summary>The document's toolbox flag, the root attribute toolbox (swToolboxPartType_e:
+        ''' 0 none, 1 standard toolbox part, 2 copied toolbox part); missing means 0.</summary>
+        Public Property ToolboxPartType As Integer
+            Get
+                Return CInt(If(CStr(Doc.Xml.Root.Attribute("toolbox")), "0"))
+            End Get
+            Set(value As Integer)
+                Doc.Xml.Root.SetAttributeValue("toolbox", If(value = 0, Nothing, CObj(value)))
+            End Set
+        End Property
         Public Function GetPrintSpecification() As Object
             Throw New NotImplementedException("ModelDocExtension.GetPrintSpecification")
         End Function
