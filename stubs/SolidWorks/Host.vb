@@ -2,7 +2,7 @@
 ' document is a text file with the usual extension (.SLDPRT, .SLDASM, .SLDDRW) holding this
 ' plain XML, and the API calls read and change it in memory; Save* write it back.
 '
-'   <document type="part|assembly|drawing">
+'   <document type="part|assembly|drawing" [toolbox="1|2"]>     toolbox: swToolboxPartType_e
 '     <property name="Material" type="30" value="Steel"/>         file custom properties
 '     <configuration name="Default" active="1">                   (type: swCustomInfoType_e)
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
@@ -27,8 +27,9 @@
 '     <equation value="1.25">"A" = "D1@Sketch1"*2</equation>  evaluated in document units;
 '                                                  value: a global variable's last result
 '     <component name="Bracket-1" file="Bracket.SLDPRT" configuration="Default" suppressed="1"/>
-'                                                  file relative to the assembly's folder; the
-'                                                  children of a sub-assembly come from its file
+'                                                  file relative to the assembly's folder (or a
+'                                                  full path); the children of a sub-assembly come
+'                                                  from its file
 '     ...
 '   </document>
 '

@@ -132,7 +132,7 @@ Public Class EasyPropertiesTests
                 TypeIn(form.dgvMainProp, 0, 2, "Welded frame")
                 form.btnApply.PerformClick()
             End Sub)
-        Assert.Equal({"Frame", "Bracket-1", "Bracket-2", "SubFrame-1"}, tree.ToArray)
+        Assert.Equal({"Frame", "Bracket-1", "Bracket-2", "SubFrame-1", "Screw-1", "Screw-2"}, tree.ToArray)
         Assert.Equal("BR-200", shownForBracket2)
         Assert.Contains("not been applied", Assert.Single(messages))
         Assert.Equal("30:Welded frame", Saved(asm)("Description"))
@@ -242,7 +242,7 @@ Public Class EasyPropertiesTests
         asm.Xml.Root.Elements("component").First.SetAttributeValue("suppressed", "1")
         Dim tree As String() = Nothing
         Drive(Of frmASMEasyProperties)(Sub(form) tree = form.tvAssemblyTree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
-        Assert.Equal({"Bracket-2", "SubFrame-1"}, tree)
+        Assert.Equal({"Bracket-2", "SubFrame-1", "Screw-1", "Screw-2"}, tree)
     End Sub
 
     <Fact>

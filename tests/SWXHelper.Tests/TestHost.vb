@@ -83,7 +83,7 @@ Module TestHost
                             Catch ex As Exception
                                 failure = ex
                             Finally
-                                If f.Visible Then CloseQuietly(f)
+                                If Not f.IsDisposed Then CloseQuietly(f)
                             End Try
                         End Sub))
                 ElseIf dialog IsNot Nothing Then

@@ -23,5 +23,16 @@ Namespace SolidWorks.Interop.sldworks
             walk(Component2.Components(Me, ""))
             Return found.ToArray
         End Function
+
+        ''' <summary>Lets the components of one file refer to another, by name alone when it lies in
+        ''' the assembly's folder.</summary>
+        Friend Sub ReplaceComponentFile(oldPath As String, newPath As String)
+            Dim sameFolder = String.Equals(Path.GetDirectoryName(NativePath(newPath)), Path.GetDirectoryName(NativePath(PathName)), StringComparison.OrdinalIgnoreCase)
+            For Each comp As Component2 In Component2.Components(Me, "")
+                If String.Equals(comp.GetPathName, oldPath, StringComparison.OrdinalIgnoreCase) Then
+                    comp.Element.SetAttributeValue("file", If(sameFolder, Path.GetFileName(NativePath(newPath)), newPath))
+                End If
+            Next
+        End Sub
     End Class
 End Namespace

@@ -16,10 +16,11 @@ Namespace SolidWorks.Interop.sldworks
             Me.Prefix = prefix
         End Sub
 
-        ''' <summary>The referenced document, loaded when needed; Nothing when suppressed.</summary>
+        ''' <summary>The referenced document, loaded when needed; Nothing when suppressed or when
+        ''' the file is missing.</summary>
         Public Function GetModelDoc2() As Object
             If Element Is Nothing Then Return Owner
-            If Element.@suppressed = "1" Then Return Nothing
+            If Element.@suppressed = "1" OrElse Not File.Exists(NativePath(GetPathName)) Then Return Nothing
             Return SldWorks.Running.Reference(GetPathName)
         End Function
         ''' <summary>The file the component references, as a full path with backslashes.</summary>

@@ -27,12 +27,20 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetPathName() As String
             Return PathName
         End Function
+        ''' <summary>The configuration marked active="1" (the first one when none is).</summary>
         Public Function GetActiveConfiguration() As Object
             Dim active = ActiveConfigurationElement()
             Return If(active Is Nothing, Nothing, New Configuration(CType(Me, ModelDoc2), active))
         End Function
-        Public Function ShowConfiguration(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.ShowConfiguration")
+        ''' <summary>Makes the named configuration the active one; False when the document has none
+        ''' of that name.</summary>
+        Public Function ShowConfiguration(Name As String) As Boolean
+            Dim target = ConfigurationElement(Name)
+            If target Is Nothing Then Return False
+            For Each c In Xml.Root.Elements("configuration")
+                c.SetAttributeValue("active", If(c Is target, "1", Nothing))
+            Next
+            Return True
         End Function
         Public Function SelectionManager() As Object
             Return New SelectionMgr(Me)
@@ -47,6 +55,7 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetConfigurationCount() As Integer
             Return Xml.Root.Elements("configuration").Count
         End Function
+        ''' <summary>The names of the configurations in document order.</summary>
         Public Function GetConfigurationNames() As Object
             Return Xml.Root.Elements("configuration").Select(Function(c) CStr(c.@name)).ToArray
         End Function

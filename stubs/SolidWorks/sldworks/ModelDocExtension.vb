@@ -7,27 +7,6 @@ Namespace SolidWorks.Interop.sldworks
             Me.Doc = doc
         End Sub
 
-        ''' <summary>The export format named by a file extension, or Nothing.</summary>
-        Friend Shared Function ExportFormat(ext As String) As String
-            Select Case ext
-                Case "STEP", "STP" : Return "STEP"
-                Case "IGS", "IGES" : Return "IGES"
-                Case "X_T" : Return "Parasolid text"
-                Case "X_B" : Return "Parasolid binary"
-                Case "SAT" : Return "ACIS"
-                Case "STL" : Return "STL"
-                Case "EPRT", "EASM", "EDRW" : Return "eDrawings"
-                Case "PDF" : Return "PDF"
-                Case "DXF" : Return "DXF"
-                Case "DWG" : Return "DWG"
-                Case "TIF" : Return "TIF"
-                Case "JPG" : Return "JPG"
-                Case "PNG" : Return "PNG"
-                Case "PSD" : Return "PSD"
-            End Select
-            Return Nothing
-        End Function
-
         ''' <summary>
         ''' Selects the feature of that name (any type; Append keeps the earlier selection).
         ''' </summary>
@@ -68,30 +47,86 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("ModelDocExtension.GetObjectId")
         End Function
         ''' <summary>
-        ''' Saves the document to Name: to a document extension the XML (and, unless Options holds
-        ''' swSaveAsOptions_Copy (2), the document takes the new path); to an export format a small
-        ''' text file naming source, configuration and format. Errors is 1 (and the result False)
-        ''' when the folder does not exist or the format is unknown.
+        ''' Saves the document as Name. To its own document extension it writes the XML there and,
+        ''' unless Options holds swSaveAsOptions_Copy (2), the document becomes that file and the
+        ''' open assemblies' components of the old file refer to the new one. An assembly saved as
+        ''' .SLDPRT gives a part holding its properties and the active configuration. An export
+        ''' format gives a text file naming source document, active configuration and format. Errors:
+        ''' 1 (swGenericSaveError) for a missing folder or a file another open document is,
+        ''' 256 (swFileSaveAsInvalidFileExtension) for an extension it cannot write.
         ''' </summary>
         Public Function SaveAs(Name As String, Version As Integer, Options As Integer, ExportData As Object, ByRef Errors As Integer, ByRef Warnings As Integer) As Boolean
-            Warnings = 0
-            Dim target = NativePath(Name)
-            Dim ext = IO.Path.GetExtension(target).TrimStart("."c).ToUpperInvariant
-            Dim format = ExportFormat(ext)
-            If Not Directory.Exists(IO.Path.GetDirectoryName(IO.Path.GetFullPath(target))) OrElse (format Is Nothing AndAlso Not {"SLDPRT", "SLDASM", "SLDDRW"}.Contains(ext)) Then
+            Errors = 0 : Warnings = 0
+            Dim target = IO.Path.GetFullPath(NativePath(Name))
+            Dim full = WindowsPath(target)
+            If Not IO.Directory.Exists(IO.Path.GetDirectoryName(target)) OrElse
+                SldWorks.Running.GetDocuments.Any(Function(d) d IsNot Doc AndAlso String.Equals(CType(d, ModelDoc2).PathName, full, StringComparison.OrdinalIgnoreCase)) Then
                 Errors = 1
                 Return False
             End If
-            If format Is Nothing Then
+            Dim ext = IO.Path.GetExtension(target).ToLowerInvariant
+            Dim ownExt = {".sldprt", ".sldasm", ".slddrw"}(Doc.GetType - 1)
+            If ext = ownExt Then
                 Doc.Xml.Save(target)
-                If (Options And 2) = 0 Then Doc.PathName = WindowsPath(IO.Path.GetFullPath(target))
-            Else
-                File.WriteAllText(target, "Exported by the stand-in SolidWorks" & vbLf & "Source: " & Doc.PathName & vbLf &
-                                  "Configuration: " & CStr(Doc.ActiveConfigurationElement?.@name) & vbLf & "Format: " & format & vbLf)
+                If (Options And swSaveAsOptions_e.swSaveAsOptions_Copy) = 0 Then
+                    Dim oldPath = Doc.PathName
+                    Doc.PathName = full
+                    For Each assembly In SldWorks.Running.GetDocuments.OfType(Of AssemblyDoc)
+                        assembly.ReplaceComponentFile(oldPath, full)
+                    Next
+                End If
+                Return True
             End If
-            Errors = 0
+            If ext = ".sldprt" AndAlso TypeOf Doc Is AssemblyDoc Then
+                Dim part As New XDocument(Doc.Xml)
+                part.Root.SetAttributeValue("type", "part")
+                part.Root.Elements("component").Remove()
+                part.Root.Elements("configuration").Where(Function(c) CStr(c.Attribute("active")) <> "1").Remove()
+                part.Save(target)
+                Return True
+            End If
+            Dim format = ExportFormat(ext, TryCast(ExportData, IExportPdfData))
+            If format Is Nothing Then
+                Errors = 256
+                Return False
+            End If
+            File.WriteAllText(target, "Exported by the stand-in SolidWorks" & vbLf & "Source: " & Doc.PathName & vbLf &
+                              "Configuration: " & CStr(Doc.ActiveConfigurationElement?.@name) & vbLf & "Format: " & format & vbLf)
             Return True
         End Function
+
+        ''' <summary>The export format of a file extension, Nothing for one SolidWorks does not
+        ''' export to; STEP takes its protocol from user preference 75 (swStepAP).</summary>
+        Friend Shared Function ExportFormat(ext As String, Optional pdfData As IExportPdfData = Nothing) As String
+            Select Case ext
+                Case ".igs", ".iges" : Return "IGES"
+                Case ".step", ".stp" : Return "STEP AP" & SldWorks.Running.GetUserPreferenceIntegerValue(75)
+                Case ".x_t" : Return "Parasolid text (X_T)"
+                Case ".x_b" : Return "Parasolid binary (X_B)"
+                Case ".sat" : Return "ACIS (SAT)"
+                Case ".stl" : Return "STL"
+                Case ".eprt", ".easm", ".edrw" : Return "eDrawings"
+                Case ".pdf" : Return If(pdfData IsNot Nothing AndAlso CBool(pdfData.ExportAs3D), "3D PDF", "PDF")
+                Case ".dxf" : Return "DXF"
+                Case ".dwg" : Return "DWG"
+                Case ".tif", ".tiff" : Return "TIFF"
+                Case ".jpg", ".jpeg" : Return "JPEG"
+                Case ".png" : Return "PNG"
+                Case ".psd" : Return "PSD"
+            End Select
+            Return Nothing
+        End Function
+
+        ''' <summary>The document's toolbox flag, the root attribute toolbox (swToolboxPartType_e:
+        ''' 0 none, 1 standard toolbox part, 2 copied toolbox part); missing means 0.</summary>
+        Public Property ToolboxPartType As Integer
+            Get
+                Return CInt(If(CStr(Doc.Xml.Root.Attribute("toolbox")), "0"))
+            End Get
+            Set(value As Integer)
+                Doc.Xml.Root.SetAttributeValue("toolbox", If(value = 0, Nothing, CObj(value)))
+            End Set
+        End Property
         Public Function GetPrintSpecification() As Object
             Throw New NotImplementedException("ModelDocExtension.GetPrintSpecification")
         End Function

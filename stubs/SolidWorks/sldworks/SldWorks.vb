@@ -27,13 +27,14 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>Documents loaded only as references of open assemblies (or closed since).</summary>
         Friend ReadOnly References As New List(Of ModelDoc2)
 
-        ''' <summary>The document in memory with that path or title, the most recently active first.</summary>
+        ''' <summary>The document in memory with that path or title (with or without its extension), the most recently active first.</summary>
         Private Function Loaded(name As String) As ModelDoc2
             Return Named(Enumerable.Reverse(Documents).Concat(Enumerable.Reverse(References)), name)
         End Function
 
         Private Shared Function Named(docs As IEnumerable(Of ModelDoc2), name As String) As ModelDoc2
-            Return docs.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase))
+            Return docs.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase) OrElse
+                                           String.Equals(IO.Path.GetFileNameWithoutExtension(d.GetTitle), name, StringComparison.OrdinalIgnoreCase))
         End Function
 
         ''' <summary>The document in memory for the path, loaded as a reference when it is not yet.</summary>
@@ -63,15 +64,16 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetActiveConfigurationName(filePathName As String) As String
             Return If(CStr(Loaded(filePathName)?.ActiveConfigurationElement?.@name), "")
         End Function
-        ''' <summary>Opens the file in its own window and makes it active; Nothing and error 2 (file not found) when it is missing.</summary>
-        Public Function OpenDoc6(fileName As String, docType As Integer, options As Integer, configuration As String, ByRef errors As Integer, ByRef warnings As Integer) As Object
-            warnings = 0
-            If Not File.Exists(NativePath(fileName)) Then
-                errors = 2
-                Return Nothing
-            End If
-            errors = 0
-            Return Open(fileName)
+        ''' <summary>Returns the document in memory that FileName names (full path, or title with or
+        ''' without extension) or loads the file, and makes it the active document. A name that is
+        ''' neither open nor a file gives Nothing and Errors = 2 (swFileNotFoundError).</summary>
+        Public Function OpenDoc6(FileName As String, Type As Integer, Options As Integer, Configuration As String, ByRef Errors As Integer, ByRef Warnings As Integer) As ModelDoc2
+            Errors = 0 : Warnings = 0
+            Dim doc = Loaded(FileName)
+            If doc IsNot Nothing Then Return Open(doc.PathName)
+            If IO.File.Exists(NativePath(FileName)) Then Return Open(FileName)
+            Errors = 2
+            Return Nothing
         End Function
         ''' <summary>Makes the open document with that path or title the active one.</summary>
         Public Function ActivateDoc3(name As String, useUserPreferences As Boolean, options As Integer, ByRef errors As Integer) As Object
@@ -87,17 +89,26 @@ Namespace SolidWorks.Interop.sldworks
             Documents.Remove(doc)
             References.Add(doc)
         End Sub
-        Public Function GetUserPreferenceIntegerValue(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetUserPreferenceIntegerValue")
+        ''' <summary>The application's integer options by swUserPreferenceIntegerValue_e number;
+        ''' 75 (swStepAP) starts at SolidWorks' default, AP214, and the STEP export reads it.</summary>
+        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Integer) From {{75, 214}}
+        ''' <summary>The application's on/off options by swUserPreferenceToggle_e number.</summary>
+        Friend ReadOnly TogglePreferences As New Dictionary(Of Integer, Boolean)
+
+        Public Function GetUserPreferenceIntegerValue(UserPreferenceValue As Integer) As Integer
+            Dim value As Integer
+            IntegerPreferences.TryGetValue(UserPreferenceValue, value)
+            Return value
         End Function
-        Public Function GetExportFileData(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetExportFileData")
+        ''' <summary>The export options of a file type: 1 (swExportPdfData) gives the PDF options;
+        ''' no other type has any here.</summary>
+        Public Function GetExportFileData(FileType As Integer) As Object
+            If FileType = swExportDataFileType_e.swExportPdfData Then Return New ExportPdfData
+            Return Nothing
         End Function
-        Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.SetUserPreferenceToggle")
-        End Function
-        ''' <summary>The program's integer preferences (swUserPreferenceIntegerValue_e), e.g. 75 the STEP AP.</summary>
-        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Integer)
+        Public Sub SetUserPreferenceToggle(UserPreferenceValue As Integer, OnFlag As Boolean)
+            TogglePreferences(UserPreferenceValue) = OnFlag
+        End Sub
         Public Function SetUserPreferenceIntegerValue(UserPreferenceValue As Integer, Value As Integer) As Boolean
             IntegerPreferences(UserPreferenceValue) = Value
             Return True
