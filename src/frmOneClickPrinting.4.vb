@@ -51,11 +51,14 @@ Partial Public Class frmOneClickPrinting
         ' The placeholder must be added first. The format handler treats index 0 as "no format",
         ' and every real paper name sits at index 1 or higher.
         FormatCombobox.Items.Add(NoFormat)                                              ' Add placeholder format to combobox
+        ' The placeholder at index 0 names no printer, so it has no formats to ask for.
+        If PrinterCombobox.SelectedIndex > 0 Then
         Dim pdStandard As New PrintDocument()                                           ' Get format from printer that is selected in paperformat combobox
         pdStandard.PrinterSettings.PrinterName = CStr(PrinterCombobox.SelectedItem)     ' Set name of printer
         For Each paperSize In pdStandard.PrinterSettings.PaperSizes                     ' Add formats to combobox
             FormatCombobox.Items.Add(paperSize.PaperName)                               ' Add format
         Next paperSize
+        End If
         ' Selecting index 0 raises the format combobox's SelectedIndexChanged, so changing the
         ' printer always clears that size's paper code until a real format is picked.
         FormatCombobox.SelectedIndex = 0                                                ' Select first format

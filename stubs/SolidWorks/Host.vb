@@ -45,6 +45,25 @@ Namespace SolidWorks.Interop.sldworks
             Return doc
         End Function
 
+        ''' <summary>
+        ''' A file named by a document (a view's model, a component's file): relative names are
+        ''' taken from the folder of the document that names them.
+        ''' </summary>
+        Friend Function ReferencedPath(owner As ModelDoc, file As String) As String
+            Return IO.Path.Combine(IO.Path.GetDirectoryName(NativePath(owner.PathName)), NativePath(file))
+        End Function
+
+        ''' <summary>A number attribute read with the invariant culture, or the default.</summary>
+        Friend Function Num(el As XElement, name As String, Optional [default] As Double = 0) As Double
+            Dim a = el.Attribute(name)
+            Return If(a Is Nothing, [default], Double.Parse(a.Value, Globalization.CultureInfo.InvariantCulture))
+        End Function
+
+        ''' <summary>Writes a number attribute with the invariant culture.</summary>
+        Friend Sub SetNum(el As XElement, name As String, value As Double)
+            el.SetAttributeValue(name, value.ToString(Globalization.CultureInfo.InvariantCulture))
+        End Sub
+
     End Module
 End Namespace
 

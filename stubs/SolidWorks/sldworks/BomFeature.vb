@@ -8,9 +8,22 @@ Namespace SolidWorks.Interop.sldworks
         Public Function IGetTableAnnotations(Optional arg1 As Object = Nothing) As Object Implements IBomFeature.IGetTableAnnotations
             Throw New NotImplementedException("BomFeature.IGetTableAnnotations")
         End Function
-        Public Function GetTableAnnotations() As Object
-            Throw New NotImplementedException("BomFeature.GetTableAnnotations")
+        Friend Sub New(feature As Feature)
+            Me.Feature = feature
+        End Sub
+        Friend ReadOnly Feature As Feature
+
+        ''' <summary>The BOM's tables: each &lt;table&gt; of the feature.</summary>
+        Public Function GetTableAnnotations() As Object()
+            Return Feature.Element.Elements("table").Select(Function(t) New BomTableAnnotation(Feature.Doc, t)).ToArray
         End Function
-        Public Property [Name] As Object
+        Public Property [Name] As String
+            Get
+                Return Feature.Name
+            End Get
+            Set(value As String)
+                Feature.Name = value
+            End Set
+        End Property
     End Class
 End Namespace

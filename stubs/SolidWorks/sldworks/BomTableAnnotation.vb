@@ -2,11 +2,19 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class BomTableAnnotation
         Inherits TableAnnotation
-        Public Function GetComponents(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("BomTableAnnotation.GetComponents")
+        Friend Sub New(doc As ModelDoc2, el As XElement)
+            MyBase.New(doc, el)
+        End Sub
+
+        ''' <summary>The components a row counts, or Nothing (the header row).</summary>
+        Public Function GetComponents(Optional row As Integer = 0) As Object()
+            Dim components = Rows()(row).Elements("component").Select(Function(c) New Component2(Doc, c)).ToArray
+            Return If(components.Length = 0, Nothing, components)
         End Function
-        Public Function GetColumnType(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("BomTableAnnotation.GetColumnType")
+        ''' <summary>The column's swTableColumnTypes_e (201 part number, 202 item number, 203
+        ''' quantity) from its header cell's type attribute; 0 when it has none.</summary>
+        Public Function GetColumnType(Optional column As Integer = 0) As Integer
+            Return CInt(Num(Cell(0, column), "type", 0))
         End Function
     End Class
 End Namespace

@@ -1,6 +1,15 @@
 ' Stand-in for the SolidWorks API type Component2: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Component2
+        ''' <summary>A component &lt;component name file configuration suppression&gt; of an
+        ''' assembly or a BOM row; file is taken from the folder of the document naming it.</summary>
+        Friend Sub New(owner As ModelDoc2, el As XElement)
+            Me.Owner = owner
+            Element = el
+        End Sub
+        Friend ReadOnly Owner As ModelDoc2
+        Friend ReadOnly Element As XElement
+
         Public Function GetModelDoc2() As Object
             Throw New NotImplementedException("Component2.GetModelDoc2")
         End Function
@@ -11,8 +20,8 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetChildren() As Object
             Throw New NotImplementedException("Component2.GetChildren")
         End Function
-        Public Function ReferencedConfiguration() As Object
-            Throw New NotImplementedException("Component2.ReferencedConfiguration")
+        Public Function ReferencedConfiguration() As String
+            Return If(CStr(Element.Attribute("configuration")), "")
         End Function
         Public Function IGetChildrenCount() As Object
             Throw New NotImplementedException("Component2.IGetChildrenCount")
@@ -27,11 +36,16 @@ Namespace SolidWorks.Interop.sldworks
         Public Function Select4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
             Throw New NotImplementedException("Component2.Select4")
         End Function
-        Public Function SetSuppression(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("Component2.SetSuppression")
+        ''' <summary>swComponentSuppressionState_e, kept as the suppression attribute.</summary>
+        Public Function SetSuppression(Optional state As Integer = 2) As Boolean
+            Element.SetAttributeValue("suppression", state)
+            Return True
         End Function
-        Public Function GetModelDoc() As Object
-            Throw New NotImplementedException("Component2.GetModelDoc")
+        ''' <summary>The component's document, loaded unseen when it is not open; Nothing while the
+        ''' component is suppressed (0).</summary>
+        Public Function GetModelDoc() As ModelDoc2
+            If Num(Element, "suppression", 2) = 0 Then Return Nothing
+            Return SldWorks.Running.Load(ReferencedPath(Owner, CStr(Element.Attribute("file"))))
         End Function
     End Class
 End Namespace

@@ -21,8 +21,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function EditRebuild3() As Object
             Throw New NotImplementedException("ModelDoc.EditRebuild3")
         End Function
-        Public Function ForceRebuild3(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.ForceRebuild3")
+        ''' <summary>The stand-in keeps no geometry to rebuild: the model is always up to date.</summary>
+        Public Function ForceRebuild3(Optional topOnly As Boolean = False) As Boolean
+            Return True
         End Function
         Public Function GetConfigurationCount() As Object
             Throw New NotImplementedException("ModelDoc.GetConfigurationCount")

@@ -8,18 +8,38 @@ Namespace SolidWorks.Interop.sldworks
             If TypeOf Me Is AssemblyDoc Then Return swDocumentTypes_e.swDocASSEMBLY
             Return swDocumentTypes_e.swDocDRAWING
         End Function
-        Public Function ActiveView() As Object
-            Throw New NotImplementedException("ModelDoc2.ActiveView")
+        ''' <summary>The document's window view (graphics updates on or off).</summary>
+        Public Function ActiveView() As ModelView
+            Return WindowView
         End Function
-        Public Function GetCurrentSheet() As Object
-            Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
+        Friend ReadOnly WindowView As New ModelView With {.EnableGraphicsUpdate = True}
+        ''' <summary>Drawing: the active &lt;sheet&gt; (see SheetElement).</summary>
+        Public Function GetCurrentSheet() As Sheet
+            Return New Sheet(Me, SheetElement())
+        End Function
+        ''' <summary>Drawing: the &lt;sheet&gt; elements in their order.</summary>
+        Friend Function Sheets() As List(Of XElement)
+            Return Xml.Root.Elements("sheet").ToList
+        End Function
+        ''' <summary>Drawing: the sheet marked active="1", else the first.</summary>
+        Friend Function SheetElement() As XElement
+            Return If(Sheets.Find(Function(s) CStr(s.Attribute("active")) = "1"), Sheets.FirstOrDefault)
         End Function
         Public Function Extension() As Object
-            Throw New NotImplementedException("ModelDoc2.Extension")
+            Return New ModelDocExtension(Me)
         End Function
-        Public Function DeleteSelection(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.DeleteSelection")
+        ''' <summary>Removes the selected annotations (notes, symbols) from the model.</summary>
+        Public Function DeleteSelection(Optional confirm As Boolean = False) As Boolean
+            Dim deleted = Selection.Where(Function(el) el.Name <> "sheet" AndAlso el.Name <> "view").ToList
+            For Each el In deleted
+                el.Remove()
+            Next
+            Selection.Clear()
+            Return deleted.Count > 0
         End Function
+        ''' <summary>The selected elements of the model, and the point picked with the last one.</summary>
+        Friend ReadOnly Selection As New List(Of XElement)
+        Friend PickPoint As Double() = {0, 0, 0}
         Public Function ViewZoomTo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.ViewZoomTo2")
         End Function
@@ -29,8 +49,9 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>The stand-in has no graphics area, so there is nothing to zoom.</summary>
         Public Sub ViewZoomtofit()
         End Sub
-        Public Function GetFirstView() As Object
-            Throw New NotImplementedException("ModelDoc2.GetFirstView")
+        ''' <summary>Drawing: the current sheet, as SolidWorks gives it, is the first view.</summary>
+        Public Function GetFirstView() As View
+            Return New View(Me, SheetElement())
         End Function
         Public Function GraphicsRedraw2() As Object
             Throw New NotImplementedException("ModelDoc2.GraphicsRedraw2")
@@ -75,17 +96,26 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SaveAs4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SaveAs4")
         End Function
-        Public Function ActivateSheet(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.ActivateSheet")
+        ''' <summary>Drawing: marks the named sheet active="1".</summary>
+        Public Function ActivateSheet(Optional name As String = "") As Boolean
+            Dim target = Sheets.Find(Function(s) String.Equals(CStr(s.Attribute("name")), name, StringComparison.OrdinalIgnoreCase))
+            If target Is Nothing Then Return False
+            For Each s In Sheets()
+                s.SetAttributeValue("active", If(s Is target, "1", Nothing))
+            Next
+            Return True
         End Function
-        Public Function PageSetup() As Object
-            Throw New NotImplementedException("ModelDoc2.PageSetup")
+        ''' <summary>The document's page setup, read by PrintOut3.</summary>
+        Public Function PageSetup() As PageSetup
+            Return DocPageSetup
         End Function
-        Public Function GetSheetCount() As Object
-            Throw New NotImplementedException("ModelDoc2.GetSheetCount")
+        Friend ReadOnly DocPageSetup As New PageSetup
+        Friend ReadOnly DocPrintSpecification As New PrintSpecification
+        Public Function GetSheetCount() As Integer
+            Return Sheets.Count
         End Function
-        Public Function GetSheetNames() As Object
-            Throw New NotImplementedException("ModelDoc2.GetSheetNames")
+        Public Function GetSheetNames() As String()
+            Return Sheets.Select(Function(s) CStr(s.Attribute("name"))).ToArray
         End Function
         Public Function GetFeatureCount() As Object
             Throw New NotImplementedException("ModelDoc2.GetFeatureCount")
@@ -99,11 +129,14 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetEntityName(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.GetEntityName")
         End Function
-        Public Function ClearSelection2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.ClearSelection2")
+        Public Function ClearSelection2(Optional all As Boolean = True) As Boolean
+            Selection.Clear()
+            Return True
         End Function
-        Public Function FirstFeature() As Object
-            Throw New NotImplementedException("ModelDoc2.FirstFeature")
+        ''' <summary>The first top-level &lt;feature&gt; of the document.</summary>
+        Public Function FirstFeature() As Feature
+            Dim el = Xml.Root.Element("feature")
+            Return If(el Is Nothing, Nothing, New Feature(Me, el))
         End Function
         Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SetUserPreferenceToggle")
@@ -111,23 +144,58 @@ Namespace SolidWorks.Interop.sldworks
         Public Function DeleteConfiguration2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.DeleteConfiguration2")
         End Function
-        Public Function CustomInfo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.CustomInfo2")
+        ''' <summary>The value of a configuration's &lt;property&gt; ("" when it has none).</summary>
+        Public Function CustomInfo2(Optional configuration As String = "", Optional fieldName As String = "") As String
+            Return Extension.CustomPropertyManager(configuration).Get(fieldName)
         End Function
-        Public Function EditSheet() As Object
-            Throw New NotImplementedException("ModelDoc2.EditSheet")
+        ''' <summary>Leaves any view being edited: the notes inserted next go onto the sheet.</summary>
+        Public Sub EditSheet()
+            Selection.RemoveAll(Function(el) el.Name = "view")
+        End Sub
+        ''' <summary>Selects a sheet or view by name ("SHEET", "DRAWINGVIEW") at the point x, y
+        ''' (metres, on the sheet), where the notes and symbols inserted next are placed.</summary>
+        Public Function SelectByID(Optional selectString As String = "", Optional objectType As String = "", Optional x As Double = 0, Optional y As Double = 0, Optional z As Double = 0) As Boolean
+            Dim found As XElement = Nothing
+            Select Case objectType.ToUpperInvariant
+                Case "SHEET" : found = Sheets.Find(Function(s) String.Equals(CStr(s.Attribute("name")), selectString, StringComparison.OrdinalIgnoreCase))
+                Case "DRAWINGVIEW" : found = Xml.Root.Descendants("view").FirstOrDefault(Function(v) CStr(v.Attribute("name")) = selectString)
+            End Select
+            Selection.Clear()
+            If found Is Nothing Then Return False
+            Selection.Add(found)
+            PickPoint = {x, y, z}
+            Return True
         End Function
-        Public Function SelectByID(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SelectByID")
+        ''' <summary>Where inserted annotations go: the selected sheet or view, else the current sheet.</summary>
+        Friend Function AnnotationOwner() As XElement
+            Return If(Selection.FirstOrDefault(Function(el) el.Name = "sheet" OrElse el.Name = "view"), SheetElement())
         End Function
-        Public Function InsertNote(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.InsertNote")
+        ''' <summary>Adds &lt;note text x y&gt; (metres) at the picked point of the selected sheet or
+        ''' view; also angle, balloon, fit, name, font, points, bold as they are set.</summary>
+        Public Function InsertNote(Optional text As String = "") As Note
+            Dim el As New XElement("note", New XAttribute("text", text))
+            SetNum(el, "x", PickPoint(0))
+            SetNum(el, "y", PickPoint(1))
+            AnnotationOwner.Add(el)
+            Return New Note(Me, el)
         End Function
         Public Function ShowConfiguration2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.ShowConfiguration2")
         End Function
-        Public Function InsertSurfaceFinishSymbol2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing, Optional arg8 As Object = Nothing, Optional arg9 As Object = Nothing, Optional arg10 As Object = Nothing, Optional arg11 As Object = Nothing, Optional arg12 As Object = Nothing, Optional arg13 As Object = Nothing, Optional arg14 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.InsertSurfaceFinishSymbol2")
+        ''' <summary>Adds &lt;sfsymbol type x y&gt; with its texts (allowance, other, method, sampling,
+        ''' maxrough, minrough, spacing) to the selected sheet or view; at the picked point when the
+        ''' location given is 0, 0.</summary>
+        Public Function InsertSurfaceFinishSymbol2(Optional symType As Integer = 0, Optional leaderType As Integer = 0, Optional locX As Double = 0, Optional locY As Double = 0, Optional locZ As Double = 0, Optional laySymbol As Integer = 0, Optional arrowType As Integer = 0, Optional machAllowText As String = "", Optional otherValText As String = "", Optional prodMethText As String = "", Optional sampleLenText As String = "", Optional maxRoughText As String = "", Optional minRoughText As String = "", Optional roughSpacingText As String = "") As Boolean
+            Dim el As New XElement("sfsymbol", New XAttribute("type", symType),
+                New XAttribute("allowance", If(machAllowText, "")), New XAttribute("other", If(otherValText, "")),
+                New XAttribute("method", If(prodMethText, "")), New XAttribute("sampling", If(sampleLenText, "")),
+                New XAttribute("maxrough", If(maxRoughText, "")), New XAttribute("minrough", If(minRoughText, "")),
+                New XAttribute("spacing", If(roughSpacingText, "")))
+            Dim atPick = locX = 0 AndAlso locY = 0
+            SetNum(el, "x", If(atPick, PickPoint(0), locX))
+            SetNum(el, "y", If(atPick, PickPoint(1), locY))
+            AnnotationOwner.Add(el)
+            Return True
         End Function
         Public Function EditTemplate() As Object
             Throw New NotImplementedException("ModelDoc2.EditTemplate")

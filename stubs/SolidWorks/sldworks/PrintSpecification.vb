@@ -11,11 +11,24 @@ Namespace SolidWorks.Interop.sldworks
         Public Property ScaleMethod As Object
         Public Property XOrigin As Object
         Public Property YOrigin As Object
-        Public Function RestoreDefaults() As Object
-            Throw New NotImplementedException("PrintSpecification.RestoreDefaults")
-        End Function
-        Public Function ResetPrintRange() As Object
-            Throw New NotImplementedException("PrintSpecification.ResetPrintRange")
-        End Function
+        ''' <summary>Sets the specification back to SolidWorks' defaults.</summary>
+        Public Sub RestoreDefaults()
+            Collate = True
+            ConvertToHighQuality = False
+            FromScale = 1.0
+            ToScale = 1.0
+            NumberOfCopies = 1
+            PrintCrossHatchOnOutOfDateViews = False
+            PrinterQueue = ""
+            ScaleMethod = 0
+            XOrigin = 0
+            YOrigin = 0
+        End Sub
+        ''' <summary>Prints all sheets again next time (no page range).</summary>
+        Public Sub ResetPrintRange()
+            PrintRange = Nothing
+        End Sub
+        ''' <summary>Pairs of from/to sheet numbers, or Nothing for all sheets.</summary>
+        Friend PrintRange As Integer()
     End Class
 End Namespace

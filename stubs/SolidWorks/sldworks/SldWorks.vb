@@ -28,6 +28,18 @@ Namespace SolidWorks.Interop.sldworks
             Return doc
         End Function
 
+        ''' <summary>Returns a referenced document (a view's model, a component's file), loading it
+        ''' unseen when it is not open yet; the active document stays active.</summary>
+        Friend Function Load(path As String) As ModelDoc2
+            Dim full = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
+            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, full, StringComparison.OrdinalIgnoreCase))
+            If doc Is Nothing Then
+                doc = LoadDocument(full)
+                Documents.Insert(0, doc)
+            End If
+            Return doc
+        End Function
+
         Public Function ActiveDoc() As ModelDoc2
             Return Documents.LastOrDefault
         End Function

@@ -1,14 +1,29 @@
 ' Stand-in for the SolidWorks API type View: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class View
-        Public Function GetNextView() As Object
-            Throw New NotImplementedException("View.GetNextView")
+        ''' <summary>A drawing view &lt;view name model configuration scale&gt; of a sheet, or the
+        ''' sheet itself (GetFirstView); display mode attributes: displaymode (swDisplayMode_e),
+        ''' useparent, facetted (draft quality) and edges, each 0/1.</summary>
+        Friend Sub New(doc As ModelDoc2, el As XElement)
+            Me.Doc = doc
+            Element = el
+        End Sub
+        Friend ReadOnly Doc As ModelDoc2
+        Friend ReadOnly Element As XElement
+
+        ''' <summary>After the sheet its first view, after a view the next one of its sheet.</summary>
+        Public Function GetNextView() As View
+            Dim el = If(Element.Name = "sheet", Element.Element("view"), Element.ElementsAfterSelf("view").FirstOrDefault)
+            Return If(el Is Nothing, Nothing, New View(Doc, el))
         End Function
-        Public Function ReferencedDocument() As Object
-            Throw New NotImplementedException("View.ReferencedDocument")
+        ''' <summary>The model the view shows, loaded unseen when it is not open.</summary>
+        Public Function ReferencedDocument() As ModelDoc2
+            Dim file = CStr(Element.Attribute("model"))
+            If file Is Nothing Then Return Nothing
+            Return SldWorks.Running.Load(ReferencedPath(Doc, file))
         End Function
-        Public Function ReferencedConfiguration() As Object
-            Throw New NotImplementedException("View.ReferencedConfiguration")
+        Public Function ReferencedConfiguration() As String
+            Return If(CStr(Element.Attribute("configuration")), "")
         End Function
         Public Function GetFirstDisplayDimension() As Object
             Throw New NotImplementedException("View.GetFirstDisplayDimension")
@@ -44,17 +59,23 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetFacettedHlrDisplay() As Object
             Throw New NotImplementedException("View.GetFacettedHlrDisplay")
         End Function
-        Public Function GetUseParentDisplayMode() As Object
-            Throw New NotImplementedException("View.GetUseParentDisplayMode")
+        Public Function GetUseParentDisplayMode() As Boolean
+            Return Num(Element, "useparent", 1) <> 0
         End Function
-        Public Function GetDisplayMode() As Object
-            Throw New NotImplementedException("View.GetDisplayMode")
+        ''' <summary>swDisplayMode_e: 2 hidden lines removed is what a new view shows.</summary>
+        Public Function GetDisplayMode() As Integer
+            Return CInt(Num(Element, "displaymode", 2))
         End Function
-        Public Function GetDisplayEdgesInShadedMode() As Object
-            Throw New NotImplementedException("View.GetDisplayEdgesInShadedMode")
+        Public Function GetDisplayEdgesInShadedMode() As Boolean
+            Return Num(Element, "edges", 0) <> 0
         End Function
-        Public Function SetDisplayMode3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("View.SetDisplayMode3")
+        ''' <summary>Sets the view's display mode; facetted False makes it high quality.</summary>
+        Public Function SetDisplayMode3(Optional useParent As Boolean = True, Optional mode As Integer = 2, Optional facetted As Boolean = False, Optional edges As Boolean = False) As Boolean
+            Element.SetAttributeValue("useparent", If(useParent, 1, 0))
+            Element.SetAttributeValue("displaymode", mode)
+            Element.SetAttributeValue("facetted", If(facetted, 1, 0))
+            Element.SetAttributeValue("edges", If(edges, 1, 0))
+            Return True
         End Function
         Public Property [Name] As Object
         Public Function SetName2(Optional arg1 As Object = Nothing) As Object
@@ -67,5 +88,10 @@ Namespace SolidWorks.Interop.sldworks
             Throw New NotImplementedException("View.UseParentScale")
         End Function
         Public Property UseSheetScale As Object
+        ''' <summary>The first surface finish symbol &lt;sfsymbol&gt; of the view (or sheet).</summary>
+        Public Function GetFirstSFSymbol() As SFSymbol
+            Dim el = Element.Element("sfsymbol")
+            Return If(el Is Nothing, Nothing, New SFSymbol(Doc, el))
+        End Function
     End Class
 End Namespace

@@ -1,0 +1,241 @@
+Imports System.Diagnostics
+Imports System.Reflection
+
+''' <summary>
+''' Drawing menu, tools II: 1-Click-Printing, Pos|Qty and SurfaceFinish on the sample drawing.
+''' </summary>
+Public Class DrawingToolsIITests
+
+    ''' <summary>Pumps the UI until the condition holds (the tools work in background workers).</summary>
+    Private Shared Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 30)
+        Dim until = DateTime.Now.AddSeconds(seconds)
+        Do Until condition()
+            Assert.True(DateTime.Now < until, "timed out")
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Runs code that may show message boxes (also from a worker thread), closes each one and
+    ''' returns their texts in order (Mono's message box keeps them in its string fields).
+    ''' </summary>
+    Private Shared Function Answering(code As Action) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim seen As New HashSet(Of Form)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f In Application.OpenForms.Cast(Of Form).ToList
+                    If f.Visible AndAlso f.GetType.Name.Contains("MessageBox") AndAlso seen.Add(f) Then
+                        messages.Add(String.Join("|", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).
+                            Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f)))))
+                        f.BeginInvoke(New Action(AddressOf f.Close))
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            code()
+        Finally
+            timer.Stop()
+        End Try
+        Return messages
+    End Function
+
+    Private Shared Function Sheet(doc As ModelDoc2, name As String) As XElement
+        Return doc.Xml.Root.Elements("sheet").Single(Function(s) CStr(s.Attribute("name")) = name)
+    End Function
+
+    Private Shared Function Num(el As XElement, name As String) As Double
+        Return Double.Parse(CStr(el.Attribute(name)), Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ' ---- OneClickPrinting ----
+
+    ''' <summary>
+    ''' Print ends the program (End), so the printing run goes on in a child test process; this
+    ''' process then finds the job as a PDF of the cups-pdf printer and the choices kept.
+    ''' </summary>
+    <Fact>
+    Sub OneClickPrintingPrintsThePaperGroupToThePdfPrinter()
+        If Environment.GetEnvironmentVariable("SWXHELPER_PRINT_CHILD") = "1" Then
+            PrintBothSheetsInBlackAndWhite()
+            Return
+        End If
+        Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf"), {})
+        Dim test = MethodBase.GetCurrentMethod
+        Dim child As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -noshadow -method ""{2}.{3}""",
+            Environment.GetCommandLineArgs()(0), test.DeclaringType.Assembly.Location, test.DeclaringType.FullName, test.Name)) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        child.EnvironmentVariables("SWXHELPER_PRINT_CHILD") = "1"
+        Using p = Process.Start(child)
+            Dim output = p.StandardOutput.ReadToEnd
+            p.WaitForExit()
+            ' The child reaches the program's End after sending the jobs: no xunit summary.
+            Assert.True(p.ExitCode = 0 AndAlso Not output.Contains("Total:"), output)
+        End Using
+        Dim pdf As String = Nothing
+        WaitFor(Function()
+                    pdf = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Except(before).FirstOrDefault, Nothing)
+                    Return pdf IsNot Nothing AndAlso New FileInfo(pdf).Length > 0
+                End Function, 60)
+        Threading.Thread.Sleep(1000)
+        ' One job for the A4 landscape group: both sheets, one A4 landscape page each.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(File.ReadAllText(pdf), "/MediaBox\s*\[0 0 84[12] 59[45]\]").Count)
+        SetUserINIPath()
+        Assert.Equal("PDF", ReadSingleUserSettings("frmOneClickPrinting", "cmbA4PrinterL"))
+    End Sub
+
+    Private Shared Sub PrintBothSheetsInBlackAndWhite()
+        StartOn("Bracket.SLDDRW")
+        Dim handler As Action(Of Form) =
+            Sub(f)
+                Dim form = TryCast(f, frmOneClickPrinting)
+                If form Is Nothing Then Return
+                WaitFor(Function() form.lstSheetnames.Items.Count = 2 AndAlso form.cmbA4PrinterL.Items.Count > 1)
+                form.cmbA4PrinterL.SelectedItem = "PDF"
+                form.cmbA4FormatL.SelectedItem = form.cmbA4FormatL.Items.Cast(Of String).First(Function(n) n.StartsWith("A4"))
+                form.obA4SWL.Checked = True
+                form.cmdDrucken.PerformClick()
+            End Sub
+        DriveModal(Function() New frmOneClickPrinting().ShowDialog(), handler)
+    End Sub
+
+    <Fact>
+    Sub OneClickPrintingAsksForASheetAPrinterAndAFormatFirst()
+        StartOn("Bracket.SLDDRW")
+        Dim messages As List(Of String) = Nothing
+        Dim handler As Action(Of Form) =
+            Sub(f)
+                Dim form = TryCast(f, frmOneClickPrinting)
+                If form Is Nothing Then Return
+                WaitFor(Function() form.lstSheetnames.Items.Count = 2 AndAlso form.cmbA4PrinterL.Items.Count > 1)
+                messages = Answering(
+                    Sub()
+                        form.cmdUncheckAll.PerformClick()
+                        Assert.False(form.cmbA4PrinterL.Enabled)
+                        form.cmdDrucken.PerformClick()
+                        form.btnCurrentSheet.PerformClick()
+                        Assert.Equal({True, False}, form.lstSheetnames.Items.Cast(Of ListViewItem).Select(Function(i) i.Checked))
+                        Assert.True(form.cmbA4PrinterL.Enabled)
+                        form.cmbA4PrinterL.SelectedIndex = 0
+                        form.cmdDrucken.PerformClick()
+                        form.cmbA4PrinterL.SelectedItem = "PDF"
+                        form.cmdDrucken.PerformClick()
+                    End Sub)
+                form.cmdAllFarb.PerformClick()
+                Assert.True(form.obA4FarbeL.Checked AndAlso form.obA0Farbe.Checked)
+                CloseQuietly(form)
+            End Sub
+        DriveModal(Function() New frmOneClickPrinting().ShowDialog(), handler)
+        Assert.Equal(3, messages.Count)
+        Assert.Contains(ReadFromLanguageFile("frmOneClickPrinting", "*2316"), messages(0))
+        Assert.Contains(ReadFromLanguageFile("frmOneClickPrinting", "*2313"), messages(1))
+        Assert.Contains(ReadFromLanguageFile("frmOneClickPrinting", "*2314"), messages(2))
+    End Sub
+
+    ' ---- PosQty ----
+
+    <Fact>
+    Sub PosQtyBoxesItemAndQuantityOnTheSheetsOfBomModels()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim afterSet As XElement() = Nothing, onSheet1 As XElement() = Nothing, afterSecondSet As XElement() = Nothing
+        Dim handler As Action(Of Form) =
+            Sub(f)
+                Dim form = TryCast(f, frmPosQty)
+                If form Is Nothing Then Return
+                form.cboBOMList.SelectedItem = "Bill of Materials1"
+                form.cmdSetPosAndQty.PerformClick()
+                WaitFor(Function() form.Enabled)
+                afterSet = doc.Xml.Root.Descendants("note").ToArray
+                onSheet1 = Sheet(doc, "Sheet1").Elements("note").ToArray
+                form.cmdSetPosAndQty.PerformClick()
+                WaitFor(Function() form.Enabled)
+                afterSecondSet = doc.Xml.Root.Descendants("note").ToArray
+                form.cmdDeleteNotes.PerformClick()
+                WaitFor(Function() form.Enabled)
+                CloseQuietly(form)
+            End Sub
+        DriveModal(Function() New frmPosQty().ShowDialog(), handler)
+        ' Sheet1 shows the bracket (BOM item 1); Sheet2's assembly is no BOM row.
+        Dim note = afterSet.Single
+        Assert.Same(note, onSheet1.Single)
+        Assert.Equal("Pos: 1 / Qty: 1x", CStr(note.Attribute("text")))
+        Assert.Equal("PQ-SWXHelper", CStr(note.Attribute("name")))
+        Assert.Equal("4", CStr(note.Attribute("balloon")))
+        Assert.Equal({"0.2", "0.09"}, {CStr(note.Attribute("x")), CStr(note.Attribute("y"))})
+        Assert.Single(afterSecondSet)
+        Assert.Empty(doc.Xml.Root.Descendants("note"))
+        ' The carrier properties are gone from the bracket again.
+        Dim bracket = SldWorks.Running.Documents.Single(Function(d) d.PathName.EndsWith("Bracket.SLDPRT"))
+        Assert.DoesNotContain(bracket.Xml.Root.Descendants("property"), Function(p) CStr(p.Attribute("name")).StartsWith("<SWXHelper>"))
+    End Sub
+
+    <Fact>
+    Sub PosQtyWithoutAChosenBomSaysSoAndWritesNothing()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim messages As List(Of String) = Nothing
+        Dim handler As Action(Of Form) =
+            Sub(f)
+                Dim form = TryCast(f, frmPosQty)
+                If form Is Nothing Then Return
+                form.cboBOMList.SelectedIndex = -1
+                messages = Answering(
+                    Sub()
+                        form.cmdSetPosAndQty.PerformClick()
+                        WaitFor(Function() form.Enabled)
+                    End Sub)
+                CloseQuietly(form)
+            End Sub
+        DriveModal(Function() New frmPosQty().ShowDialog(), handler)
+        Assert.Contains(ReadFromLanguageFile("frmPosQty", "*2506"), messages.Single)
+        Assert.Empty(doc.Xml.Root.Descendants("note"))
+    End Sub
+
+    ' ---- SurfaceFinish ----
+
+    <Fact>
+    Sub SurfaceFinishPutsTheGeneralSymbolAndTheSheetsSymbolsInBrackets()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim sheet1 = Sheet(doc, "Sheet1")
+        Dim placed As XElement() = Nothing, placedAgain As XElement() = Nothing, notes As XElement() = Nothing
+        Dim handler As Action(Of Form) =
+            Sub(f)
+                Dim form = TryCast(f, frmSurfaceFinish)
+                If form Is Nothing OrElse placed IsNot Nothing Then Return
+                form.txtRoughness.Text = "6.3"
+                form.stdSFSMet.Text = "ground"
+                form.cmdSetSurfaceSymbols.PerformClick()
+                placed = sheet1.Elements("sfsymbol").ToArray
+                notes = sheet1.Elements("note").ToArray
+                form.cmdSetSurfaceSymbols.PerformClick()
+                placedAgain = sheet1.Elements("sfsymbol").ToArray
+                form.cmdDeleteSurfaceFinish.PerformClick()
+                CloseQuietly(form)
+            End Sub
+        DriveModal(Function() New frmSurfaceFinish().ShowDialog(), handler)
+        ' The general symbol, then one copy of each of the two distinct symbols of the view.
+        Dim general = placed.Single(Function(s) CStr(s.Attribute("method")) = "ground")
+        Assert.Equal("1", CStr(general.Attribute("type")))
+        Assert.Contains("6.3", CStr(general.Attribute("sampling")))
+        Dim copies = placed.Except({general}).ToArray
+        Assert.Equal({"Ra 3.2", "Rz 25"}, copies.Select(Function(s) CStr(s.Attribute("sampling"))).OrderBy(Function(t) t))
+        Assert.All(placed, Sub(s) Assert.StartsWith("SWXHelperSurfaceFinishSymbol_", CStr(s.Attribute("name"))))
+        ' Brackets: ")" at the position for A4 landscape (200 mm), "(" left of the copies, and
+        ' the general symbol left of that.
+        Dim closing = notes.Single(Function(n) CStr(n.Attribute("name")) = "SWXHelperSurfaceFinishNoteR")
+        Dim opening = notes.Single(Function(n) CStr(n.Attribute("name")) = "SWXHelperSurfaceFinishNoteL")
+        Assert.Equal({")", "("}, {CStr(closing.Attribute("text")), CStr(opening.Attribute("text"))})
+        Assert.Equal(0.2, Num(closing, "x"), 6)
+        Assert.All(copies, Sub(s) Assert.InRange(Num(s, "x"), Num(opening, "x"), Num(closing, "x")))
+        Assert.True(Num(general, "x") < Num(opening, "x"))
+        Assert.Equal(3, placedAgain.Length)
+        ' Delete takes the tool's output away and leaves the view's own symbols.
+        Assert.Empty(sheet1.Elements("sfsymbol"))
+        Assert.Empty(sheet1.Elements("note"))
+        Assert.Equal(3, sheet1.Element("view").Elements("sfsymbol").Count)
+    End Sub
+
+End Class
