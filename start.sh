@@ -8,6 +8,12 @@ doc=${1:-Bracket.SLDPRT}; shift || true
 work=${SWXHELPER_WORK:-$HOME/SWXHelper-documents}
 mkdir -p "$work"
 cp -n stubs/SolidWorks/samples/* "$work"/
+# The PDF printer of 1-Click-Printing: start CUPS and add the cups-pdf queue when they are missing
+# and this user may (printed pages land in ~/PDF).
+if [ -x /usr/sbin/cupsd ] && ! lpstat -p PDF >/dev/null 2>&1; then
+  lpstat -r 2>/dev/null | grep -qx "scheduler is running" || /usr/sbin/cupsd 2>/dev/null || true
+  lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null || true
+fi
 [ -f "$doc" ] || doc="$work/$doc"
 export SLDWORKS_OPEN=${SLDWORKS_OPEN:-$doc} MONO_IOMAP=all
 cd src/bin/Debug/net48

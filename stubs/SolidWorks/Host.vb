@@ -7,6 +7,16 @@
 '     <configuration name="Default" active="1">                   (type: swCustomInfoType_e)
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
 '     </configuration>
+'     <feature name="Bill of Materials1" type="BomFeat"><table>     a drawing's BOM (Feature.vb)
+'       <row><cell type="202">ITEM NO.</cell>...</row>            header row: column types
+'       <row><cell>1</cell>...<component file configuration/></row>  rows and their components
+'     </table></feature>
+'     <sheet name paper scale active>                              drawing sheets (Sheet.vb)
+'       <view name model configuration scale displaymode ...>      views (View.vb)
+'       <note name text x y balloon .../>                          notes of a sheet or view (Note.vb)
+'       <sfsymbol name type x y sampling method .../>              surface finish symbols (SFSymbol.vb)
+'     </sheet>
+'     <textformat of="surfacefinish" font points/>                 text format preference
 '     ...
 '   </document>
 '
