@@ -73,31 +73,49 @@ Namespace SolidWorks.Interop.sldworks
         ''' </summary>
         Private Sub DrawSheet(e As Drawing.Printing.PrintPageEventArgs, page As XElement, fit As Boolean, color As Boolean, highQuality As Boolean)
             Dim g = e.Graphics
-            g.PageUnit = Drawing.GraphicsUnit.Millimeter
+            g.ResetTransform()
+            g.PageUnit = Drawing.GraphicsUnit.Point
             Dim size = Sheet.PaperSize(page)
             Dim w = CSng(size(0) * 1000), h = CSng(size(1) * 1000)
-            Dim bounds = e.MarginBounds
+            ' Page units are points: k of them to a millimetre of the sheet (margins come in
+            ' hundredths of an inch).
+            Dim k = 72 / 25.4F, ox = 0F, oy = 0F
             If fit Then
-                ' Margin bounds are in hundredths of an inch.
-                Dim scale = Math.Min(bounds.Width * 0.254F / w, bounds.Height * 0.254F / h)
-                g.TranslateTransform(bounds.Left * 0.254F, bounds.Top * 0.254F)
-                g.ScaleTransform(scale, scale)
+                Dim bounds = e.MarginBounds
+                k = Math.Min(bounds.Width / w, bounds.Height / h) * 0.72F
+                ox = bounds.Left * 0.72F
+                oy = bounds.Top * 0.72F
             End If
+            Dim at = Function(x As Single, y As Single) New Drawing.PointF(ox + x * k, oy + y * k)
             Dim ink = If(color, Drawing.Brushes.DarkBlue, Drawing.Brushes.Black)
-            Using pen As New Drawing.Pen(ink, 0.5F), font As New Drawing.Font("Sans", 3.5F, Drawing.GraphicsUnit.Millimeter)
-                g.DrawRectangle(pen, 0, 0, w, h)
-                g.DrawString(Doc.GetTitle & " - " & CStr(page.Attribute("name")) & " (paper " & Sheet.PaperCode(page) & ", " &
-                             If(color, "colour", "black and white") & If(highQuality, ", high quality", ", draft") & ")", font, ink, 5, 5)
+            Using pen As New Drawing.Pen(ink, 0.35F * k), font As New Drawing.Font("Sans", 3.5F * k, Drawing.GraphicsUnit.Point)
+                Dim write = Sub(text As String, x As Single, y As Single) g.DrawString(text, font, ink, at(x, y))
+                g.DrawRectangle(pen, ox, oy, w * k, h * k)
+                write(Doc.GetTitle & " - " & CStr(page.Attribute("name")) & " (paper " & Sheet.PaperCode(page) & ", " &
+                      If(color, "colour", "black and white") & If(highQuality, ", high quality", ", draft") & ")", 5, 5)
                 Dim top = 15.0F
                 For Each v In page.Elements("view")
-                    g.DrawRectangle(pen, 10, top, w / 2, 20)
-                    g.DrawString(CStr(v.Attribute("name")) & ": " & CStr(v.Attribute("model")) & " (" & CStr(v.Attribute("configuration")) & ")" &
-                                 If(Num(v, "facetted", 0) = 0, "", " draft"), font, ink, 12, top + 2)
-                    top += 25
+                    g.DrawRectangle(pen, at(10, top).X, at(10, top).Y, w / 2 * k, 10 * k)
+                    write(CStr(v.Attribute("name")) & ": " & CStr(v.Attribute("model")) & " (" & CStr(v.Attribute("configuration")) & ")" &
+                          If(Num(v, "facetted", 0) = 0, "", " draft"), 12, top + 2)
+                    top += 15
                 Next
-                For Each a In page.Descendants.Where(Function(el) el.Name = "note" OrElse el.Name = "sfsymbol")
-                    Dim text = If(a.Name = "note", CStr(a.Attribute("text")), "\/ " & CStr(a.Attribute("sampling")) & " " & CStr(a.Attribute("method")))
-                    g.DrawString(text, font, ink, CSng(Num(a, "x") * 1000), h - CSng(Num(a, "y") * 1000))
+                For Each a In page.Descendants("note")
+                    Dim x = CSng(Num(a, "x") * 1000), y = h - CSng(Num(a, "y") * 1000)
+                    write(CStr(a.Attribute("text")), x, y - 5)
+                    If Num(a, "balloon", 0) = 4 Then
+                        g.DrawRectangle(pen, at(x, y - 5).X, at(x, y - 5).Y, g.MeasureString(CStr(a.Attribute("text")), font).Width, 5.5F * k)
+                    End If
+                Next
+                ' A surface finish symbol at its point: its tick (with a bar when machining is
+                ' required, a circle when it is prohibited), the roughness and the method above.
+                For Each a In page.Descendants("sfsymbol")
+                    Dim x = CSng(Num(a, "x") * 1000), y = h - CSng(Num(a, "y") * 1000)
+                    g.DrawLines(pen, {at(x, y - 3), at(x + 2, y), at(x + 5, y - 7), at(x + 15, y - 7)})
+                    If Num(a, "type", 0) = 1 Then g.DrawLine(pen, at(x, y - 3), at(x + 3.5F, y - 3))
+                    If Num(a, "type", 0) = 2 Then g.DrawEllipse(pen, at(x + 1, y - 3.5F).X, at(x + 1, y - 3.5F).Y, 2 * k, 2 * k)
+                    write(CStr(a.Attribute("method")), x + 5, y - 12)
+                    write(CStr(a.Attribute("sampling")), x + 5, y - 6.5F)
                 Next
             End Using
         End Sub
