@@ -55,12 +55,12 @@ Public Class DrawingToolsIITests
 
     ''' <summary>
     ''' Print ends the program (End), so the printing run goes on in a child test process; this
-    ''' process then finds the job as a PDF of the cups-pdf printer and the choices kept.
+    ''' process then finds one PDF per paper group from the cups-pdf printer, and the choices kept.
     ''' </summary>
     <Fact>
-    Sub OneClickPrintingPrintsThePaperGroupToThePdfPrinter()
+    Sub OneClickPrintingPrintsEachPaperGroupAsAJobToThePdfPrinter()
         If Environment.GetEnvironmentVariable("SWXHELPER_PRINT_CHILD") = "1" Then
-            PrintBothSheetsInBlackAndWhite()
+            PrintTheA4AndTheLetterSheet()
             Return
         End If
         Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
@@ -76,28 +76,38 @@ Public Class DrawingToolsIITests
             ' The child reaches the program's End after sending the jobs: no xunit summary.
             Assert.True(p.ExitCode = 0 AndAlso Not output.Contains("Total:"), output)
         End Using
-        Dim pdf As String = Nothing
+        ' One job per paper group, each a page in its own paper: A4 and US Letter, landscape.
+        Dim pages As String() = Nothing
         WaitFor(Function()
-                    pdf = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Except(before).FirstOrDefault, Nothing)
-                    Return pdf IsNot Nothing AndAlso New FileInfo(pdf).Length > 0
+                    Dim jobs = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Except(before).ToArray, {})
+                    If jobs.Length < 2 OrElse jobs.Any(Function(j) Not File.ReadAllText(j).Contains("%%EOF")) Then Return False
+                    pages = jobs.SelectMany(Function(j) Text.RegularExpressions.Regex.Matches(File.ReadAllText(j), "/MediaBox\s*\[0 0 (\d+) (\d+)\]").
+                        Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value & "x" & m.Groups(2).Value)).OrderBy(Function(b) b).ToArray
+                    Return True
                 End Function, 60)
-        Threading.Thread.Sleep(1000)
-        ' One job for the A4 landscape group: both sheets, one A4 landscape page each.
-        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(File.ReadAllText(pdf), "/MediaBox\s*\[0 0 84[12] 59[45]\]").Count)
+        Assert.Equal(2, pages.Length)
+        Assert.Equal("792x612", pages(0))
+        Assert.Matches("84[12]x59[45]", pages(1))
         SetUserINIPath()
         Assert.Equal("PDF", ReadSingleUserSettings("frmOneClickPrinting", "cmbA4PrinterL"))
+        Assert.Equal("US Letter", ReadSingleUserSettings("frmOneClickPrinting", "cmbAFormatL"))
     End Sub
 
-    Private Shared Sub PrintBothSheetsInBlackAndWhite()
-        StartOn("Bracket.SLDDRW")
+    ''' <summary>Sheet1 is A4 landscape; Sheet2 is made A landscape (US Letter) for a second group.</summary>
+    Private Shared Sub PrintTheA4AndTheLetterSheet()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Sheet(doc, "Sheet2").SetAttributeValue("paper", 0)
         Dim handler As Action(Of Form) =
             Sub(f)
                 Dim form = TryCast(f, frmOneClickPrinting)
                 If form Is Nothing Then Return
                 WaitFor(Function() form.lstSheetnames.Items.Count = 2 AndAlso form.cmbA4PrinterL.Items.Count > 1)
                 form.cmbA4PrinterL.SelectedItem = "PDF"
-                form.cmbA4FormatL.SelectedItem = form.cmbA4FormatL.Items.Cast(Of String).First(Function(n) n.StartsWith("A4"))
+                form.cmbA4FormatL.SelectedItem = "A4"
                 form.obA4SWL.Checked = True
+                form.cmbAPrinterL.SelectedItem = "PDF"
+                form.cmbAFormatL.SelectedItem = "US Letter"
+                form.obAFarbeL.Checked = True
                 form.cmdDrucken.PerformClick()
             End Sub
         DriveModal(Function() New frmOneClickPrinting().ShowDialog(), handler)
