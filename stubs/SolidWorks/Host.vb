@@ -21,7 +21,9 @@
 '                                                                 surface="1", sheetmetal="1"
 '     <preference name="swUnitsLinear" value="0"/>                 a document user preference, named
 '                                                                 as in its enum (swUserPreferenceIntegerValue_e,
-'                                                                 ..Toggle_e), or by number (684)
+'                                                                 ..Toggle_e), or by number (684); a
+'                                                                 text format one (..TextFormat_e) has
+'                                                                 font and points instead of value
 '     <mass value="0.3925"/>                        the part's mass in kg (sw-mass in equations)
 '     <dimension name="D1@Sketch1" value="0.1"/>    full name, system value (m)
 '     <equation value="1.25">"A" = "D1@Sketch1"*2</equation>  evaluated in document units;
@@ -30,6 +32,15 @@
 '                                                  file relative to the assembly's folder (or a
 '                                                  full path); the children of a sub-assembly come
 '                                                  from its file
+'     <feature name="Bill of Materials1" type="BomFeat"><table>     a drawing's BOM (Feature.vb)
+'       <row><cell type="202">ITEM NO.</cell>...</row>            header row: column types
+'       <row><cell>1</cell>...<component file configuration/></row>  rows and their components
+'     </table></feature>
+'     <sheet name paper scale active>                              drawing sheets (Sheet.vb)
+'       <view name model configuration scale displaymode ...>      views (View.vb)
+'       <note name text x y balloon .../>                          notes of a sheet or view (Note.vb)
+'       <sfsymbol name type x y sampling method .../>              surface finish symbols (SFSymbol.vb)
+'     </sheet>
 '     ...
 '   </document>
 '
@@ -130,6 +141,26 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>Sets or clears a flag attribute.</summary>
         Friend Sub SetFlag(e As XElement, name As String, value As Object)
             e.SetAttributeValue(name, If(CBool(value), "1", "0"))
+        End Sub
+
+        ''' <summary>
+        ''' The full Windows-style path of a file a document names (a component's file, a view's
+        ''' model): a relative name is taken from the document's folder.
+        ''' </summary>
+        Friend Function ReferencedPath(owner As ModelDoc, file As String) As String
+            Dim folder = IO.Path.GetDirectoryName(NativePath(owner.PathName))
+            Return WindowsPath(IO.Path.GetFullPath(IO.Path.Combine(folder, NativePath(file))))
+        End Function
+
+        ''' <summary>A number attribute read with the invariant culture, or the default.</summary>
+        Friend Function Num(el As XElement, name As String, Optional [default] As Double = 0) As Double
+            Dim a = el.Attribute(name)
+            Return If(a Is Nothing, [default], Double.Parse(a.Value, Globalization.CultureInfo.InvariantCulture))
+        End Function
+
+        ''' <summary>Writes a number attribute with the invariant culture.</summary>
+        Friend Sub SetNum(el As XElement, name As String, value As Double)
+            el.SetAttributeValue(name, value.ToString(Globalization.CultureInfo.InvariantCulture))
         End Sub
 
     End Module

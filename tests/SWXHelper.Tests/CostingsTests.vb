@@ -17,15 +17,6 @@ Public Class CostingsTests
         Messages.AddRange(DriveTool(make, script, Function() Answer))
     End Sub
 
-    ''' <summary>Runs the message loop until the condition holds (at most 5 s).</summary>
-    Private Shared Sub PumpUntil(condition As Func(Of Boolean))
-        Dim deadline = Date.Now.AddSeconds(5)
-        While Not condition() AndAlso Date.Now < deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     Private Shared Function Equations(doc As ModelDoc2) As String()
         Return doc.Xml.Root.Elements("equation").Select(Function(e) e.Value).ToArray
     End Function
@@ -48,10 +39,10 @@ Public Class CostingsTests
                       f.cbLengthUnit.SelectedItem = "m"
                       f.NumPricePerLength.Value = 12.5D
                       f.txtSelectedDimension.Focus()
-                      PumpUntil(Function() doc.GetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions))
+                      WaitFor(Function() doc.GetUserPreferenceToggle(swUserPreferenceToggle_e.swDisplayFeatureDimensions))
                       Threading.Thread.Sleep(300)
                       File.AppendAllText(pick, "D1@Sketch1" & vbLf)
-                      PumpUntil(Function() f.txtSelectedDimension.Text <> "")
+                      WaitFor(Function() f.txtSelectedDimension.Text <> "")
                       f.btnGenerateEquation.PerformClick()
                       f.rbAddAllConfigurations.Checked = True
                       f.btnSetProperties.PerformClick()
@@ -175,7 +166,7 @@ Public Class CostingsTests
                   f.txtSelectedDimension.Focus()
                   Threading.Thread.Sleep(300)
                   File.AppendAllText(pick, "D1@Sketch1@Bracket-1" & vbLf)
-                  PumpUntil(Function() f.txtSelectedDimension.Text <> "")
+                  WaitFor(Function() f.txtSelectedDimension.Text <> "")
                   f.tvAssemblyTree.Focus()
                   Environment.SetEnvironmentVariable("SLDWORKS_PICK", Nothing)
                   f.btnGenerateEquation.PerformClick()

@@ -94,6 +94,16 @@ Module TestHost
         Return messages
     End Function
 
+    ''' <summary>Pumps the UI until the condition holds (tools work in background workers and timers); fails after the seconds given.</summary>
+    Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 30)
+        Dim deadline = Date.Now.AddSeconds(seconds)
+        Do Until condition()
+            Assert.True(Date.Now < deadline, "timed out")
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     ''' <summary>
     ''' Closes and disposes a form without its FormClosing handlers: the menus' handlers end the
     ''' process.

@@ -1,8 +1,9 @@
 ' Stand-in for the SolidWorks API type Component2: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     ''' <summary>
-    ''' A &lt;component&gt; of an assembly (Element in Owner's XML), named by its path from the top
-    ''' assembly (Prefix, e.g. "SubFrame-1/"); with no Element, the root component: Owner itself.
+    ''' A &lt;component&gt; of an assembly or of a drawing's BOM row (Element in Owner's XML), named
+    ''' by its path from the top assembly (Prefix, e.g. "SubFrame-1/"); with no Element, the root
+    ''' component: Owner itself.
     ''' </summary>
     Public Class Component2
         Friend ReadOnly Owner As ModelDoc2
@@ -26,8 +27,7 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>The file the component references, as a full path with backslashes.</summary>
         Public Function GetPathName() As String
             If Element Is Nothing Then Return Owner.PathName
-            Dim folder = IO.Path.GetDirectoryName(NativePath(Owner.PathName))
-            Return WindowsPath(IO.Path.GetFullPath(IO.Path.Combine(folder, NativePath(Element.@file))))
+            Return ReferencedPath(Owner, Element.@file)
         End Function
         ''' <summary>"SubFrame-1/Bracket-1" for a component inside SubFrame-1; the root component's is the
         ''' assembly's file name without extension. Setting it renames the component.</summary>
@@ -61,7 +61,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         Public Function ReferencedConfiguration() As String
             If Element Is Nothing Then Return CType(Owner.GetActiveConfiguration, Configuration).Name
-            Return Element.@configuration
+            Return If(Element.@configuration, "")
         End Function
         Public Function IGetChildrenCount() As Integer
             Return CType(GetChildren(), Object()).Length
@@ -81,11 +81,14 @@ Namespace SolidWorks.Interop.sldworks
         Public Function Select4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
             Throw New NotImplementedException("Component2.Select4")
         End Function
-        Public Function SetSuppression(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("Component2.SetSuppression")
+        ''' <summary>swComponentSuppressionState_e: suppressed (0) sets suppressed="1", any other state clears it.</summary>
+        Public Function SetSuppression(state As Integer) As Boolean
+            Element.SetAttributeValue("suppressed", If(state = swComponentSuppressionState_e.swComponentSuppressed, "1", Nothing))
+            Return True
         End Function
-        Public Function GetModelDoc() As Object
-            Throw New NotImplementedException("Component2.GetModelDoc")
+        ''' <summary>As GetModelDoc2.</summary>
+        Public Function GetModelDoc() As ModelDoc2
+            Return CType(GetModelDoc2(), ModelDoc2)
         End Function
     End Class
 End Namespace

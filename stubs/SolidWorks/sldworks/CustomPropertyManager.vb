@@ -131,8 +131,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function Set2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("CustomPropertyManager.Set2")
         End Function
-        Public Function [Get](Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("CustomPropertyManager.[Get]")
+        ''' <summary>The property's value as written ("" when there is none).</summary>
+        Public Function [Get](FieldName As String) As String
+            Return If(CStr(FindProperty(Owner, FieldName)?.@value), "")
         End Function
         Public Function GetAll2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
             Throw New NotImplementedException("CustomPropertyManager.GetAll2")

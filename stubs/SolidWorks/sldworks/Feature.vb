@@ -26,9 +26,11 @@ Namespace SolidWorks.Interop.sldworks
                 Element.SetAttributeValue("name", value)
             End Set
         End Property
-        ''' <summary>The reference plane of a RefPlane feature.</summary>
+        ''' <summary>The feature's own data object: the reference plane of a RefPlane, the BomFeature of a
+        ''' BomFeat (its &lt;table&gt;).</summary>
         Public Function GetSpecificFeature2() As Object
             If GetTypeName() = "RefPlane" Then Return New RefPlane(Element)
+            If GetTypeName() = "BomFeat" Then Return New BomFeature(Me)
             Throw New NotImplementedException("Feature.GetSpecificFeature2 of " & GetTypeName())
         End Function
         ''' <summary>The next feature on the same level of the tree, or Nothing.</summary>
