@@ -168,7 +168,7 @@ Public Class frmDeletePartColors
 
     Private Sub frmDeletePartColors_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Send analytic data
-        Dim analytic_thread1 As New System.Threading.Thread(AddressOf AnalyticDataSender) With {.IsBackground = True}
+        Dim analytic_thread1 As New System.Threading.Thread(Sub(a0) AnalyticDataSender(CStr(a0))) With {.IsBackground = True}
         ' Runs as a background thread, so it cannot keep the process alive at exit. The form name
         ' is passed as its argument.
         analytic_thread1.Start(Me.Name)

@@ -175,7 +175,7 @@ Public Class frmPartDestroy
 
     Private Sub frmPartDestroy_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A background thread does not keep the process alive after the forms close.
-        Dim t As New Threading.Thread(AddressOf AnalyticDataSender)
+        Dim t As New Threading.Thread(Sub(a0) AnalyticDataSender(CStr(a0)))
         t.IsBackground = True
         t.Start(Me.Name)
 

@@ -54,7 +54,7 @@ Public Class frmPartIsFastener
     Private Sub frmPartIsFastener_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Background thread, so it does not keep the process alive after the forms close.
-        Dim analyticThread As New Threading.Thread(AddressOf AnalyticDataSender)
+        Dim analyticThread As New Threading.Thread(Sub(a0) AnalyticDataSender(CStr(a0)))
         analyticThread.IsBackground = True
         analyticThread.Start(Name)
 

@@ -408,7 +408,7 @@ Public Class frmPartSaveAs
     End Sub
 
     Private Sub frmPartSaveAs_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim AnalyticsSender As New Threading.Thread(AddressOf AnalyticDataSender) With {
+        Dim AnalyticsSender As New Threading.Thread(Sub(a0) AnalyticDataSender(CStr(a0))) With {
             .IsBackground = True
         }
         AnalyticsSender.Start(Me.Name)

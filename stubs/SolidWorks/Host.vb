@@ -7,8 +7,16 @@
 '     <configuration name="Default" active="1">                   (type: swCustomInfoType_e)
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
 '     </configuration>
+'     <feature name="Fillet1" type="Fillet" color="0 0 255"/>     features (sub-features nested),
+'                                                                 own colour; type="BaseBody" for
+'                                                                 a plain body, "Stock" (path=)
+'                                                                 for a derived part
+'     <body name="Boss-Extrude1" min=".." max=".." color="..">    bodies, named after the feature
+'       <face name="Face1" color="0 255 0"/>                      that made them, and their faces
+'     </body>
 '     ...
 '   </document>
+' New documents start from the templates in templates/ beside the library (Part.PRTDOT).
 '
 ' The elements below <document> grow with the callers: each member that reads the model says at
 ' its place which elements and attributes it uses.
@@ -26,6 +34,15 @@ Namespace SolidWorks.Interop.sldworks
 
         Friend Function NativePath(path As String) As String
             Return path.Replace("\"c, "/"c)
+        End Function
+
+        ''' <summary>
+        ''' A property value with each $PRP:"Name" replaced by the value of the document's file
+        ''' property Name ("" when there is none).
+        ''' </summary>
+        Friend Function ResolveLinks(doc As ModelDoc, value As String) As String
+            Return Text.RegularExpressions.Regex.Replace(If(value, ""), "\$PRP:""([^""]*)""",
+                Function(m) New CustomPropertyManager(doc.Xml.Root, doc).Get(m.Groups(1).Value))
         End Function
 
         ''' <summary>

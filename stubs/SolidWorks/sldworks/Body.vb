@@ -1,11 +1,25 @@
 ' Stand-in for the SolidWorks API type Body: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Body
-        Public Function RemoveMaterialProperty(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("Body.RemoveMaterialProperty")
+        ''' <summary>The &lt;body name min max color&gt; element (with its &lt;face name color&gt;
+        ''' children) and the document holding it; a copy not yet in a document has no parent.</summary>
+        Friend ReadOnly Element As XElement
+        Friend ReadOnly Model As ModelDoc
+
+        Friend Sub New(element As XElement, model As ModelDoc)
+            Me.Element = element
+            Me.Model = model
+        End Sub
+
+        ''' <summary>Removes the body's own colour (color="r g b"); the stand-in keeps one colour
+        ''' for all configurations.</summary>
+        Public Function RemoveMaterialProperty(Config_opt As Integer, Config_names As Object) As Boolean
+            Element.SetAttributeValue("color", Nothing)
+            Return True
         End Function
-        Public Function GetFirstFace() As Object
-            Throw New NotImplementedException("Body.GetFirstFace")
+        Public Function GetFirstFace() As Face
+            Dim first = Element.Element("face")
+            Return If(first Is Nothing, Nothing, New Face(first, Model))
         End Function
     End Class
 End Namespace

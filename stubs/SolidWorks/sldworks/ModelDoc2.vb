@@ -8,14 +8,17 @@ Namespace SolidWorks.Interop.sldworks
             If TypeOf Me Is AssemblyDoc Then Return swDocumentTypes_e.swDocASSEMBLY
             Return swDocumentTypes_e.swDocDRAWING
         End Function
+        ''' <summary>The one view of the document (the stand-in draws nothing in it).</summary>
         Public Function ActiveView() As Object
-            Throw New NotImplementedException("ModelDoc2.ActiveView")
+            If View Is Nothing Then View = New ModelView
+            Return View
         End Function
+        Private View As ModelView
         Public Function GetCurrentSheet() As Object
             Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
         End Function
         Public Function Extension() As Object
-            Throw New NotImplementedException("ModelDoc2.Extension")
+            Return New ModelDocExtension(Me)
         End Function
         Public Function DeleteSelection(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.DeleteSelection")
@@ -54,23 +57,57 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetTitle() As String
             Return IO.Path.GetFileName(NativePath(PathName))
         End Function
-        Public Function GetConfigurationByName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.GetConfigurationByName")
+        Public Function GetConfigurationByName(Name As String) As Object
+            Dim element = FindConfiguration(Name)
+            Return If(element Is Nothing, Nothing, New Configuration(element, Me))
         End Function
         Public Function ConfigurationManager() As Object
             Throw New NotImplementedException("ModelDoc2.ConfigurationManager")
         End Function
-        Public Function Save2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.Save2")
+        Public Function Save2(Silent As Boolean) As Boolean
+            Return SaveTo(PathName, True, Nothing)
         End Function
         Public Sub UnLock()
             Locked = False
         End Sub
-        Public Function SaveAs3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SaveAs3")
+        ''' <summary>Writes the document to NewName (see SaveTo); without swSaveAsOptions_Copy a
+        ''' document file becomes this document's file. Returns swFileSaveError_e: 0 or 1.</summary>
+        Public Function SaveAs3(NewName As String, SaveAsVersion As Integer, Options As Integer) As Integer
+            Return If(SaveTo(NewName, (Options And swSaveAsOptions_e.swSaveAsOptions_Copy) <> 0, Nothing), 0, 1)
         End Function
-        Public Function Save() As Object
-            Throw New NotImplementedException("ModelDoc2.Save")
+        Public Function Save() As Boolean
+            Return SaveTo(PathName, True, Nothing)
+        End Function
+        ''' <summary>
+        ''' Writes the model's XML to a path with a document extension (.SLDPRT, .SLDASM, .SLDDRW;
+        ''' unless asCopy the document then lives there), or for an export format a small text
+        ''' file naming format, source document and configuration. False when the folder is
+        ''' missing or the extension is no format the stand-in knows.
+        ''' </summary>
+        Friend Function SaveTo(path As String, asCopy As Boolean, exportData As Object) As Boolean
+            Dim target = NativePath(path)
+            If path = "" OrElse Not Directory.Exists(IO.Path.GetDirectoryName(IO.Path.GetFullPath(target))) Then Return False
+            Dim ext = IO.Path.GetExtension(target).ToUpperInvariant
+            If {".SLDPRT", ".SLDASM", ".SLDDRW"}.Contains(ext) Then
+                Xml.Save(target)
+                If Not asCopy Then PathName = WindowsPath(IO.Path.GetFullPath(target))
+                Return True
+            End If
+            Dim format As String = Nothing
+            Select Case ext
+                Case ".IGS", ".IGES" : format = "IGES"
+                Case ".STEP", ".STP" : format = "STEP AP" & SldWorks.Running.GetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP)
+                Case ".X_T" : format = "Parasolid text"
+                Case ".X_B" : format = "Parasolid binary"
+                Case ".SAT" : format = "ACIS SAT"
+                Case ".EPRT", ".EASM", ".EDRW" : format = "eDrawings"
+                Case ".PDF" : format = If(TypeOf exportData Is ExportPdfData AndAlso CBool(exportData.ExportAs3D), "3D PDF", "PDF")
+                Case ".STL", ".DXF", ".DWG", ".TIF", ".JPG", ".PNG", ".PSD" : format = ext.Substring(1)
+            End Select
+            If format Is Nothing Then Return False
+            Dim config = GetActiveConfiguration()
+            File.WriteAllLines(target, {"format: " & format, "source: " & PathName, "configuration: " & If(config Is Nothing, "", config.Name)})
+            Return True
         End Function
         Public Function SaveAs4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SaveAs4")
@@ -99,17 +136,23 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetEntityName(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.GetEntityName")
         End Function
-        Public Function ClearSelection2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.ClearSelection2")
+        Public Function ClearSelection2(All As Boolean) As Boolean
+            Selection.Clear()
+            Return True
         End Function
         Public Function FirstFeature() As Object
-            Throw New NotImplementedException("ModelDoc2.FirstFeature")
+            Dim first = Xml.Root.Element("feature")
+            Return If(first Is Nothing, Nothing, New Feature(first, Me))
         End Function
         Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SetUserPreferenceToggle")
         End Function
-        Public Function DeleteConfiguration2(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.DeleteConfiguration2")
+        ''' <summary>Deletes a configuration; the active one cannot be deleted.</summary>
+        Public Function DeleteConfiguration2(ConfigName As String) As Boolean
+            Dim element = FindConfiguration(ConfigName)
+            If element Is Nothing OrElse element Is GetActiveConfiguration().Element Then Return False
+            element.Remove()
+            Return True
         End Function
         Public Function CustomInfo2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.CustomInfo2")
