@@ -40,7 +40,13 @@ Public Class PartToolsTests
                     other(f)
                 End If
             End Sub)
+        ' A closed modal form stays undisposed, and Mono's finalizer fails on it.
+        form.Dispose()
         Return messages
+    End Function
+
+    Private Shared Function NativePath(path As String) As String
+        Return path.Replace("\"c, "/"c)
     End Function
 
     Private Shared Function Props(doc As ModelDoc2, config As String) As CustomPropertyManager
@@ -62,6 +68,99 @@ Public Class PartToolsTests
         Assert.Equal({False, True}, shown)
         Assert.Equal("1", Props(doc, "Default").Get("IsFastener"))
         Assert.Equal(1, Props(doc, "Long").Delete2("IsFastener"))
+    End Sub
+
+    <Fact>
+    Sub DeletePartColorsRemovesTheColoursOfTheTickedKinds()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Drive(Of frmDeletePartColors)(
+            Sub(f)
+                f.chkRemoveFromFaces.Checked = True
+                f.chkRemoveFromFeatures.Checked = True
+                f.chkRemoveFromBody.Checked = False
+                f.btnDeleteColors.PerformClick()
+            End Sub)
+        Dim root = doc.Xml.Root
+        Assert.Empty(root.Descendants("face").Where(Function(e) e.Attribute("color") IsNot Nothing))
+        Assert.Empty(root.Descendants("feature").Where(Function(e) e.Attribute("color") IsNot Nothing))
+        Assert.Equal("255 0 0", CStr(root.Element("body").Attribute("color")))
+    End Sub
+
+    <Fact>
+    Sub DeletePartColorsWithNothingTickedOnlySaysSo()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim before = doc.Xml.ToString
+        Dim messages = Drive(Of frmDeletePartColors)(
+            Sub(f)
+                f.chkRemoveFromFaces.Checked = False
+                f.chkRemoveFromFeatures.Checked = False
+                f.chkRemoveFromBody.Checked = False
+                f.btnDeleteColors.PerformClick()
+            End Sub)
+        Assert.Equal({ReadFromLanguageFile("frmDeletePartColors", "*3907")}, messages)
+        Assert.Equal(before, doc.Xml.ToString)
+    End Sub
+
+    <Fact>
+    Sub PartDestroyWritesACopyOfPlainBodiesAndLeavesThePartAlone()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim before = File.ReadAllText(NativePath(doc.PathName))
+        Drive(Of frmPartDestroy)(
+            Sub(f)
+                f.chkShowAfterGenerate.Checked = False
+                f.cmdDestroyFile.PerformClick()
+            End Sub)
+        Dim copy = XDocument.Load(Path.Combine(Path.GetDirectoryName(NativePath(doc.PathName)), "Bracket_destroyed.sldprt"))
+        Assert.Equal({"Origin", "Imported1"}, copy.Root.Elements("feature").Select(Function(e) CStr(e.Attribute("name"))))
+        Assert.Equal({"Imported1"}, copy.Root.Elements("body").Select(Function(e) CStr(e.Attribute("name"))))
+        Assert.Equal(before, File.ReadAllText(NativePath(doc.PathName)))
+        Assert.Same(doc, swApp.ActiveDoc)
+    End Sub
+
+    <Fact>
+    Sub PartDestroyOfAPartWithoutHistorySaysSoAndWritesNothing()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        doc.Xml.Root.Elements("feature").Skip(1).Remove()
+        Dim messages = Drive(Of frmPartDestroy)(Sub(f) f.cmdDestroyFile.PerformClick())
+        Assert.Equal({ReadFromLanguageFile("frmPartDestroy", "*2707")}, messages)
+        Assert.False(File.Exists(Path.Combine(Path.GetDirectoryName(NativePath(doc.PathName)), "Bracket_destroyed.sldprt")))
+    End Sub
+
+    ''' <summary>Takes the form's FormClosing handlers away: the tools that close themselves
+    ''' after their work would end the process.</summary>
+    Private Shared Sub KeepRunning(f As Form)
+        Dim key = GetType(Form).GetField("FormClosingEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim handlers = CType(GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ComponentModel.EventHandlerList)
+        handlers.RemoveHandler(key, handlers(key))
+    End Sub
+
+    <Fact>
+    Sub CAMPartIsANewPartHoldingTheOriginalAsDerivedPart()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Drive(Of frmCAMPart)(
+            Sub(f)
+                f.chkSubFolder.Checked = True
+                KeepRunning(f)
+                f.btnGenerateCAMPart.PerformClick()
+            End Sub)
+        Dim camFile = Path.Combine(Path.GetDirectoryName(NativePath(doc.PathName)), "CAM", "Bracket_CAM.sldprt")
+        Dim cam = XDocument.Load(camFile)
+        Dim derived = cam.Root.Elements("feature").Single(Function(e) CStr(e.Attribute("type")) = "Stock")
+        Assert.Equal(doc.PathName, CStr(derived.Attribute("path")))
+        Assert.Equal(doc.Xml.Root.Elements("body").Count, cam.Root.Elements("body").Count)
+        Assert.Equal(camFile, NativePath(swApp.ActiveDoc.GetPathName))
+        Assert.False(doc.Locked)
+    End Sub
+
+    <Fact>
+    Sub CAMPartRefusesAPartThatIsACAMPartAlready()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim camPath = NativePath(doc.PathName).Replace("Bracket.", "Bracket_CAM.")
+        File.Copy(NativePath(doc.PathName), camPath)
+        swApp.Open(camPath)
+        Dim messages = Drive(Of frmCAMPart)(Sub(f) f.btnGenerateCAMPart.PerformClick())
+        Assert.Equal({ReadFromLanguageFile("frmCAMPart", "*4005")}, messages)
+        Assert.Equal(0, Directory.GetFiles(Path.GetDirectoryName(camPath), "*_CAM_CAM*", SearchOption.AllDirectories).Length)
     End Sub
 
 End Class
