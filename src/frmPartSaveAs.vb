@@ -166,11 +166,12 @@ Public Class frmPartSaveAs
 
                 Me.Hide()
                 Dim fVarStateSpecificPartProperties As New frmPartSaveAs_PropList
-                ' ShowDialog blocks, so SavingProcedur only starts after this dialog has closed.
+                ' PropList exports each configuration under its own name itself; its ShowDialog
+                ' returns only on Back, when there is nothing left to export.
                 fVarStateSpecificPartProperties.ShowDialog()
+            Else
+                SavingProcedur()
             End If
-
-            SavingProcedur()
 
 
         End If

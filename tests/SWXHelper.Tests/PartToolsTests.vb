@@ -163,4 +163,142 @@ Public Class PartToolsTests
         Assert.Equal(0, Directory.GetFiles(Path.GetDirectoryName(camPath), "*_CAM_CAM*", SearchOption.AllDirectories).Length)
     End Sub
 
+    ''' <summary>Sets the PartSaveAs form to write the given formats with the given name options.</summary>
+    Private Shared Sub SetFormats(f As frmPartSaveAs, formatFolders As Boolean, ParamArray ticked As CheckBox())
+        For Each c In {f.IgesCheck, f.StepCheck203, f.StepCheck214, f.X_BCheck, f.X_TCheck, f.SatCheck, f.StlCheck, f.SldprtCheck, f.EprtCheck, f.DDPdfCheck}
+            c.Checked = ticked.Contains(c)
+        Next
+        f.chkFormatFolders.Checked = formatFolders
+        f.chkFilenameFromProps.Checked = False
+        f.cmdGetOldPath.PerformClick()
+        f.cmdGetOldName.PerformClick()
+    End Sub
+
+    <Fact>
+    Sub PartSaveAsExportsEachTickedConfigurationInEachTickedFormat()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.PathName))
+        Drive(Of frmPartSaveAs)(
+            Sub(f)
+                SetFormats(f, True, f.StepCheck214, f.SldprtCheck, f.DDPdfCheck)
+                f.cmdCheckAll.PerformClick()
+                f.cmdSaveFiles.PerformClick()
+            End Sub)
+        Assert.Equal({"format: STEP AP214", "source: " & doc.PathName, "configuration: Long"}, File.ReadAllLines(Path.Combine(folder, "STEP_AP214", "Bracket - Long_AP214.step")))
+        Assert.Contains("format: 3D PDF", File.ReadAllLines(Path.Combine(folder, "3DPDF", "Bracket - Default.pdf")))
+        Dim copy = XDocument.Load(Path.Combine(folder, "SLDPRT", "Bracket - Long.sldprt"))
+        Assert.Equal({"Long"}, copy.Root.Elements("configuration").Select(Function(c) CStr(c.Attribute("name"))))
+        Assert.Equal({"Default", "Long"}, doc.GetConfigurationNames)
+        Assert.Equal("Default", doc.GetActiveConfiguration.Name)
+        Assert.Equal(6, Directory.GetFiles(folder, "Bracket - *", SearchOption.AllDirectories).Length)
+    End Sub
+
+    <Fact>
+    Sub PartSaveAsOfTheCurrentConfigurationAloneUsesTheFileNameOnly()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.PathName))
+        Drive(Of frmPartSaveAs)(
+            Sub(f)
+                SetFormats(f, False, f.X_TCheck)
+                f.btnCurrentConf.PerformClick()
+                f.cmdSaveFiles.PerformClick()
+            End Sub)
+        Assert.Contains("configuration: Default", File.ReadAllLines(Path.Combine(folder, "Bracket.x_t")))
+    End Sub
+
+    <Fact>
+    Sub PartSaveAsWithoutAFormatOrConfigurationSaysSoAndWritesNothing()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.PathName))
+        Dim count = Directory.GetFiles(folder).Length
+        Dim messages = Drive(Of frmPartSaveAs)(
+            Sub(f)
+                SetFormats(f, False)
+                f.cmdSaveFiles.PerformClick()
+                SetFormats(f, False, f.IgesCheck)
+                f.cmdUncheckAll.PerformClick()
+                f.cmdSaveFiles.PerformClick()
+            End Sub)
+        Assert.Equal({ReadFromLanguageFile("frmPartSaveAs", "*2906"), ReadFromLanguageFile("frmPartSaveAs", "*2909")}, messages)
+        Assert.Equal(count, Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Length)
+    End Sub
+
+    ''' <summary>Runs an action once the current timer tick is over, so that the forms it opens
+    ''' are driven too.</summary>
+    Private Shared Sub Later(action As Action)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                timer.Stop()
+                action()
+            End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>Runs PartSaveAs in property mode with the pattern and IGES ticked, on both
+    ''' configurations or the current one; PropList, when it shows, goes to the handler.</summary>
+    Private Shared Function DrivePropList(pattern As String, handler As Action(Of frmPartSaveAs_PropList), Optional allConfigurations As Boolean = True) As List(Of String)
+        Return Drive(Of frmPartSaveAs)(
+            Sub(f)
+                SetFormats(f, False, f.IgesCheck)
+                f.chkFilenameFromProps.Checked = True
+                f.txtFilenameFromProps.Text = pattern
+                f.cmdUncheckAll.PerformClick()
+                If allConfigurations Then f.cmdCheckAll.PerformClick() Else f.btnCurrentConf.PerformClick()
+                f.cmdSaveFiles.PerformClick()
+            End Sub,
+            other:=Sub(f)
+                       If TypeOf f Is frmPartSaveAs_PropList Then Later(Sub() handler(CType(f, frmPartSaveAs_PropList)))
+                   End Sub)
+    End Function
+
+    <Fact>
+    Sub PropListWritesEditsBackAndExportsEachConfigurationUnderItsOwnName()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.PathName))
+        Dim rows As String()
+        DrivePropList("<PartNo>_<$CN>",
+            Sub(p)
+                Dim grid = p.dgvProperties
+                rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) $"{r.Cells(0).Value}:{r.Cells(1).Value}:{r.Cells(2).Value}").ToArray
+                grid.CurrentCell = grid.Rows(0).Cells(1)
+                grid.BeginEdit(False)
+                grid.EditingControl.Text = "BR-101"
+                grid.EndEdit()
+                p.cmdSaveFiles.PerformClick()
+                TestHost.CloseQuietly(p)
+            End Sub)
+        Assert.Equal({"Default:BR-100:Default", "Long:BR-200:Long"}, rows)
+        Assert.Equal("BR-101", Props(doc, "Default").Get("PartNo"))
+        Assert.Contains("configuration: Default", File.ReadAllLines(Path.Combine(folder, "BR-101_Default.igs")))
+        Assert.Contains("configuration: Long", File.ReadAllLines(Path.Combine(folder, "BR-200_Long.igs")))
+        Assert.Equal(2, Directory.GetFiles(folder, "*.igs").Length)
+    End Sub
+
+    <Fact>
+    Sub PropListBlocksTheExportOfDuplicateOrEmptyNames()
+        StartOn("Bracket.SLDPRT")
+        Dim enabled As New List(Of Boolean)
+        For Each pattern In {"<$FN>", "<Weight>_<$CN>"}
+            DrivePropList(pattern,
+                Sub(p)
+                    enabled.Add(p.cmdSaveFiles.Enabled)
+                    TestHost.CloseQuietly(p)
+                End Sub)
+        Next
+        Assert.Equal({False, False}, enabled)
+    End Sub
+
+    <Fact>
+    Sub LeavingPropListExportsNothingMore()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.PathName))
+        DrivePropList("<PartNo>",
+            Sub(p)
+                p.cmdSaveFiles.PerformClick()
+                TestHost.CloseQuietly(p)
+            End Sub, allConfigurations:=False)
+        Assert.Equal({"BR-100.igs"}, Directory.GetFiles(folder, "*.igs").Select(Function(f) Path.GetFileName(f)))
+    End Sub
+
 End Class
