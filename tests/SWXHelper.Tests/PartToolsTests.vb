@@ -113,6 +113,7 @@ Public Class PartToolsTests
         Dim copy = XDocument.Load(Path.Combine(Path.GetDirectoryName(NativePath(doc.PathName)), "Bracket_destroyed.sldprt"))
         Assert.Equal({"Origin", "Imported1"}, copy.Root.Elements("feature").Select(Function(e) CStr(e.Attribute("name"))))
         Assert.Equal({"Imported1"}, copy.Root.Elements("body").Select(Function(e) CStr(e.Attribute("name"))))
+        Assert.Empty(copy.Root.Elements("dimension").Concat(copy.Root.Elements("equation")))
         Assert.Equal(before, File.ReadAllText(NativePath(doc.PathName)))
         Assert.Same(doc, swApp.ActiveDoc)
     End Sub
@@ -299,6 +300,24 @@ Public Class PartToolsTests
                 TestHost.CloseQuietly(p)
             End Sub, allConfigurations:=False)
         Assert.Equal({"BR-100.igs"}, Directory.GetFiles(folder, "*.igs").Select(Function(f) Path.GetFileName(f)))
+    End Sub
+
+    <Fact>
+    Sub PartSaveAsRefusesAMissingFolderOrAFileAsFolder()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.PathName))
+        Dim count = Directory.GetFiles(folder).Length
+        Dim messages = Drive(Of frmPartSaveAs)(
+            Sub(f)
+                SetFormats(f, False, f.IgesCheck)
+                f.chkManualPath.Checked = True
+                For Each wrong In {folder & "/missing/", NativePath(doc.PathName)}
+                    f.txtFolderPath.Text = wrong
+                    f.cmdSaveFiles.PerformClick()
+                Next
+            End Sub)
+        Assert.Equal({ReadFromLanguageFile("frmPartSaveAs", "*2925"), ReadFromLanguageFile("frmPartSaveAs", "*2924")}, messages)
+        Assert.Equal(count, Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Length)
     End Sub
 
 End Class

@@ -18,7 +18,8 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>
         ''' Deletes the selected features with their sub-features (so absorbed sketches and
         ''' children go with them, whatever the swDeleteSelectionOptions_e), the bodies named after
-        ''' one of them and their dimensions ("D1@Sketch1" belongs to Sketch1).
+        ''' one of them, their dimensions ("D1@Sketch1" belongs to Sketch1) and the equations
+        ''' that name one of those dimensions.
         ''' </summary>
         Public Function DeleteSelection2(DeleteOptions As Integer) As Boolean
             Dim features = Model.Selection.OfType(Of Feature).Where(Function(f) f.Model Is Model).ToList
@@ -26,7 +27,9 @@ Namespace SolidWorks.Interop.sldworks
             For Each f In features
                 Dim names = f.Element.DescendantsAndSelf("feature").Select(Function(e) CStr(e.Attribute("name"))).ToList
                 Model.Xml.Root.Elements("body").Where(Function(b) names.Contains(CStr(b.Attribute("name")))).Remove()
-                Model.Xml.Root.Elements("dimension").Where(Function(d) names.Contains(CStr(d.Attribute("name")).Split("@"c).Last)).Remove()
+                Dim dimensions = Model.Xml.Root.Elements("dimension").Where(Function(d) names.Contains(CStr(d.Attribute("name")).Split("@"c).Last)).ToList
+                Model.Xml.Root.Elements("equation").Where(Function(q) dimensions.Any(Function(d) q.Value.Contains("""" & CStr(d.Attribute("name")) & """"))).Remove()
+                dimensions.Remove()
                 f.Element.Remove()
             Next
             Model.Selection.Clear()
