@@ -320,4 +320,24 @@ Public Class PartToolsTests
         Assert.Equal(count, Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Length)
     End Sub
 
+    <Fact>
+    Sub PropListOnAReadOnlyPartKeepsEditsOutOfThePart()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim folder = Path.GetDirectoryName(NativePath(doc.PathName))
+        File.SetAttributes(NativePath(doc.PathName), FileAttributes.ReadOnly)
+        Dim messages = DrivePropList("<PartNo>",
+            Sub(p)
+                Dim grid = p.dgvProperties
+                grid.CurrentCell = grid.Rows(0).Cells(1)
+                grid.BeginEdit(False)
+                grid.EditingControl.Text = "BR-101"
+                grid.EndEdit()
+                p.cmdSaveFiles.PerformClick()
+                TestHost.CloseQuietly(p)
+            End Sub, allConfigurations:=False)
+        Assert.Equal({ReadFromLanguageFile("frmPartSaveAs_PropList", "*0006")}, messages)
+        Assert.Equal("BR-100", Props(doc, "Default").Get("PartNo"))
+        Assert.True(File.Exists(Path.Combine(folder, "BR-101.igs")))
+    End Sub
+
 End Class
