@@ -340,4 +340,19 @@ Public Class PartToolsTests
         Assert.True(File.Exists(Path.Combine(folder, "BR-101.igs")))
     End Sub
 
+    <Fact>
+    Sub CAMPartLeavesAnExistingFileWhenTheOverwriteIsDeclined()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim camFile = Path.Combine(Path.GetDirectoryName(NativePath(doc.PathName)), "Bracket_CAM.sldprt")
+        File.WriteAllText(camFile, "older")
+        Dim messages = Drive(Of frmCAMPart)(
+            Sub(f)
+                f.chkSubFolder.Checked = False
+                f.btnGenerateCAMPart.PerformClick()
+            End Sub, answer:="No")
+        Assert.Equal({ReadFromLanguageFile("frmCAMPart", "*4006")}, messages)
+        Assert.Equal("older", File.ReadAllText(camFile))
+        Assert.Same(doc, swApp.ActiveDoc)
+    End Sub
+
 End Class
