@@ -19,6 +19,12 @@
 '     <property ... source="Bounding Box"/>                        written by that feature, not editable
 '     <body name="B1" min="0 0 0" max="0.1 0.05 0.01"/>           extents in metres; hidden="1",
 '                                                                 surface="1", sheetmetal="1"
+'     <feature name="Fillet1" type="Fillet" color="0 0 255"/>     own colour of a feature or body;
+'     <body name="Boss-Extrude1" ... color="..">                  bodies are named after the
+'       <face name="Face1" color="0 255 0"/>                      feature that made them; faces
+'     </body>                                                     with their own colour
+'     <feature name="Imported1" type="BaseBody"/>                 a plain body; type="Stock" (path=)
+'                                                                 a derived part
 '     <preference name="swUnitsLinear" value="0"/>                 a document user preference, named
 '                                                                 as in its enum (swUserPreferenceIntegerValue_e,
 '                                                                 ..Toggle_e), or by number (684); a
@@ -43,6 +49,7 @@
 '     </sheet>
 '     ...
 '   </document>
+' New documents start from the templates in templates/ beside the library (Part.PRTDOT).
 '
 ' The elements below <document> grow with the callers: each member that reads the model says at
 ' its place which elements and attributes it uses.

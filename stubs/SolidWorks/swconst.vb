@@ -138,7 +138,7 @@ Namespace SolidWorks.Interop.swconst
     Public Enum swUserPreferenceIntegerValue_e
         swUnitsLinear = 0
         swUnitSystem = 1
-        swStepAP = 2
+        swStepAP = 75
         swUnitsMassPropMass = 3
     End Enum
 

@@ -12,10 +12,6 @@ Public Class PartToolsIITests
         f.Close()
     End Sub
 
-    Private Shared Function NativePath(p As String) As String
-        Return p.Replace("\"c, "/"c)
-    End Function
-
     Private Shared Function WindowsPath(p As String) As String
         Return p.Replace("/"c, "\"c)
     End Function

@@ -109,12 +109,28 @@ Module TestHost
     ''' process.
     ''' </summary>
     Sub CloseQuietly(f As Form)
-        Dim key = GetType(Form).GetField("FormClosingEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim handlers = CType(GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ComponentModel.EventHandlerList)
-        handlers.RemoveHandler(key, handlers(key))
+        DropClosingHandlers(f)
         f.Close()
         f.Dispose()
     End Sub
+
+    ''' <summary>Takes the form's FormClosing handlers away, so that a tool that closes itself
+    ''' after its work does not end the process.</summary>
+    Sub DropClosingHandlers(f As Form)
+        Dim key = GetType(Form).GetField("FormClosingEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim handlers = CType(GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ComponentModel.EventHandlerList)
+        handlers.RemoveHandler(key, handlers(key))
+    End Sub
+
+    ''' <summary>A path the stand-in reports (with backslashes) as this system writes it.</summary>
+    Function NativePath(p As String) As String
+        Return p.Replace("\"c, "/"c)
+    End Function
+
+    ''' <summary>The folder of the document's file (the test's copy of the samples).</summary>
+    Function Folder(doc As ModelDoc2) As String
+        Return Path.GetDirectoryName(NativePath(doc.PathName))
+    End Function
 
     ''' <summary>
     ''' The text of a message box the program shows (Mono's message box form keeps it in a field).

@@ -128,8 +128,13 @@ Namespace SolidWorks.Interop.sldworks
             ResolvedValOut = If(p Is Nothing, "", ResolveValue(ValOut))
             Return p IsNot Nothing
         End Function
-        Public Function Set2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("CustomPropertyManager.Set2")
+        ''' <summary>Sets the value of an existing property. Returns swCustomInfoSetResult_e:
+        ''' 0 set, 1 not present.</summary>
+        Public Function Set2(FieldName As String, FieldValue As String) As Integer
+            Dim p = FindProperty(Owner, FieldName)
+            If p Is Nothing Then Return 1
+            p.SetAttributeValue("value", FieldValue)
+            Return 0
         End Function
         ''' <summary>The property's value as written ("" when there is none).</summary>
         Public Function [Get](FieldName As String) As String

@@ -38,8 +38,10 @@ Namespace SolidWorks.Interop.sldworks
             Dim nxt = Element.ElementsAfterSelf("feature").FirstOrDefault
             Return If(nxt Is Nothing, Nothing, New Feature(Doc, nxt))
         End Function
-        Public Function RemoveMaterialProperty2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("Feature.RemoveMaterialProperty2")
+        ''' <summary>Removes the feature's own colour (color="r g b"), kept for all configurations.</summary>
+        Public Function RemoveMaterialProperty2(Config_opt As Integer, Config_names As Object) As Boolean
+            Element.SetAttributeValue("color", Nothing)
+            Return True
         End Function
         Public Function IGetSpecificFeature() As Object
             Throw New NotImplementedException("Feature.IGetSpecificFeature")

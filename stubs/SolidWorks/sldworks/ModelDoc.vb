@@ -59,26 +59,34 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetConfigurationNames() As Object
             Return Xml.Root.Elements("configuration").Select(Function(c) CStr(c.@name)).ToArray
         End Function
-        Public Function SelectedFaceProperties(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing, Optional arg8 As Object = Nothing, Optional arg9 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.SelectedFaceProperties")
+        ''' <summary>Colours the selected faces (color="r g b" on &lt;face&gt;), or with UsePartProps
+        ''' removes their own colour so that they show the part's.</summary>
+        Public Function SelectedFaceProperties(RgbColor As Integer, Ambient As Double, Diffuse As Double, Specular As Double, Shininess As Double, Transparency As Double, Emission As Double, UsePartProps As Boolean, Name As String) As Boolean
+            Dim faces = Selection.OfType(Of Face).ToList
+            For Each f In faces
+                f.Element.SetAttributeValue("color", If(UsePartProps, Nothing, $"{RgbColor And 255} {(RgbColor >> 8) And 255} {(RgbColor >> 16) And 255}"))
+            Next
+            Return faces.Count > 0
         End Function
-        Public Function ClearSelection() As Object
-            Throw New NotImplementedException("ModelDoc.ClearSelection")
-        End Function
+        Public Sub ClearSelection()
+            Selection.Clear()
+        End Sub
         ''' <summary>
         ''' The bodies of a type (swBodyType_e: 0 solid, 1 sheet i.e. surface="1", -1 all), without
         ''' hidden ones when BVisibleOnly; Nothing when there are none.
         ''' </summary>
         Public Function GetBodies2(BodyType As Integer, BVisibleOnly As Boolean) As Object
             Dim bodies = Xml.Root.Elements("body").Where(Function(b) (BodyType = -1 OrElse Flag(b, "surface") = (BodyType = 1)) AndAlso
-                                                             Not (BVisibleOnly AndAlso Flag(b, "hidden"))).Select(Function(b) CObj(New Body2(b))).ToArray
+                                                             Not (BVisibleOnly AndAlso Flag(b, "hidden"))).Select(Function(b) CObj(New Body2(CType(Me, ModelDoc2), b))).ToArray
             Return If(bodies.Length = 0, Nothing, bodies)
         End Function
         Public Function FeatureManager() As Object
             Return New FeatureManager(CType(Me, ModelDoc2))
         End Function
-        Public Function Body() As Object
-            Throw New NotImplementedException("ModelDoc.Body")
+        ''' <summary>The first body (the API of old, single-body parts).</summary>
+        Public Function Body() As Body
+            Dim first = Xml.Root.Element("body")
+            Return If(first Is Nothing, Nothing, New Body2(CType(Me, ModelDoc2), first))
         End Function
     End Class
 End Namespace

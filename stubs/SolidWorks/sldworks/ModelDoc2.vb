@@ -101,11 +101,14 @@ Namespace SolidWorks.Interop.sldworks
         Public Sub UnLock()
             Locked = False
         End Sub
-        Public Function SaveAs3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SaveAs3")
+        ''' <summary>Saves as ModelDocExtension.SaveAs does. Returns swFileSaveError_e (0 when saved).</summary>
+        Public Function SaveAs3(NewName As String, SaveAsVersion As Integer, Options As Integer) As Integer
+            Dim errors, warnings As Integer
+            CType(Extension, ModelDocExtension).SaveAs(NewName, SaveAsVersion, Options, Nothing, errors, warnings)
+            Return errors
         End Function
-        Public Function Save() As Object
-            Throw New NotImplementedException("ModelDoc2.Save")
+        Public Function Save() As Boolean
+            Return Save3(0, 0, 0)
         End Function
         Public Function SaveAs4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SaveAs4")

@@ -35,14 +35,22 @@ Namespace SolidWorks.Interop.sldworks
         End Function
 
         ''' <summary>
-        ''' Deletes the selected features with their sub-features (and the properties they wrote).
+        ''' Deletes the selected features with their sub-features (so absorbed sketches and
+        ''' children go with them, whatever the swDeleteSelectionOptions_e), the properties they
+        ''' wrote, the bodies named after one of them, their dimensions ("D1@Sketch1" belongs to
+        ''' Sketch1) and the equations that name one of those dimensions.
         ''' </summary>
         Public Function DeleteSelection2(Options As Integer) As Boolean
-            Dim features = Doc.Selection.OfType(Of Feature).ToList
+            Dim features = Doc.Selection.OfType(Of Feature).Where(Function(f) f.Doc Is Doc).ToList
             For Each f In features
                 For Each p In Doc.Xml.Root.Descendants("property").Where(Function(e) CStr(e.@source) = f.Name).ToList
                     p.Remove()
                 Next
+                Dim names = f.Element.DescendantsAndSelf("feature").Select(Function(e) CStr(e.@name)).ToList
+                Doc.Xml.Root.Elements("body").Where(Function(b) names.Contains(CStr(b.@name))).Remove()
+                Dim dimensions = Doc.Xml.Root.Elements("dimension").Where(Function(d) names.Contains(CStr(d.@name).Split("@"c).Last)).ToList
+                Doc.Xml.Root.Elements("equation").Where(Function(q) dimensions.Any(Function(d) q.Value.Contains("""" & CStr(d.@name) & """"))).Remove()
+                dimensions.Remove()
                 f.Element.Remove()
             Next
             Doc.Selection.Clear()
@@ -111,7 +119,7 @@ Namespace SolidWorks.Interop.sldworks
         Friend Shared Function ExportFormat(ext As String, Optional pdfData As IExportPdfData = Nothing) As String
             Select Case ext
                 Case ".igs", ".iges" : Return "IGES"
-                Case ".step", ".stp" : Return "STEP AP" & SldWorks.Running.GetUserPreferenceIntegerValue(75)
+                Case ".step", ".stp" : Return "STEP AP" & SldWorks.Running.GetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP)
                 Case ".x_t" : Return "Parasolid text (X_T)"
                 Case ".x_b" : Return "Parasolid binary (X_B)"
                 Case ".sat" : Return "ACIS (SAT)"

@@ -66,14 +66,21 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>Returns the document in memory that FileName names (full path, or title with or
         ''' without extension) or loads the file, and makes it the active document. A name that is
-        ''' neither open nor a file gives Nothing and Errors = 2 (swFileNotFoundError).</summary>
+        ''' neither open nor a file gives Nothing and Errors = 2 (swFileNotFoundError). A Configuration
+        ''' other than "" is shown.</summary>
         Public Function OpenDoc6(FileName As String, Type As Integer, Options As Integer, Configuration As String, ByRef Errors As Integer, ByRef Warnings As Integer) As ModelDoc2
             Errors = 0 : Warnings = 0
             Dim doc = Loaded(FileName)
-            If doc IsNot Nothing Then Return Open(doc.PathName)
-            If IO.File.Exists(NativePath(FileName)) Then Return Open(FileName)
-            Errors = 2
-            Return Nothing
+            If doc IsNot Nothing Then
+                doc = Open(doc.PathName)
+            ElseIf IO.File.Exists(NativePath(FileName)) Then
+                doc = Open(FileName)
+            Else
+                Errors = 2
+                Return Nothing
+            End If
+            If Not String.IsNullOrEmpty(Configuration) Then doc.ShowConfiguration(Configuration)
+            Return doc
         End Function
         ''' <summary>Makes the open document with that path or title the active one.</summary>
         Public Function ActivateDoc3(name As String, useUserPreferences As Boolean, options As Integer, ByRef errors As Integer) As Object
@@ -91,7 +98,7 @@ Namespace SolidWorks.Interop.sldworks
         End Sub
         ''' <summary>The application's integer options by swUserPreferenceIntegerValue_e number;
         ''' 75 (swStepAP) starts at SolidWorks' default, AP214, and the STEP export reads it.</summary>
-        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Integer) From {{75, 214}}
+        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Integer) From {{swUserPreferenceIntegerValue_e.swStepAP, swStepAP_e.swStepAP214_CD}}
         ''' <summary>The application's on/off options by swUserPreferenceToggle_e number.</summary>
         Friend ReadOnly TogglePreferences As New Dictionary(Of Integer, Boolean)
 
@@ -116,11 +123,19 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetUserPreferenceToggle(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.GetUserPreferenceToggle")
         End Function
-        Public Function GetDocumentTemplate(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetDocumentTemplate")
+        ''' <summary>The default template for a swDocumentTypes_e: Part.PRTDOT, Assembly.ASMDOT or
+        ''' Drawing.DRWDOT in the folder templates beside this library (the stand-in's own XML).</summary>
+        Public Function GetDocumentTemplate(Mode As Integer, TemplateName As String, PaperSize As Integer, Width As Double, Height As Double) As String
+            If TemplateName <> "" Then Return TemplateName
+            Dim file = {"", "Part.PRTDOT", "Assembly.ASMDOT", "Drawing.DRWDOT"}(Mode)
+            Return WindowsPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SldWorks).Assembly.Location), "templates", file))
         End Function
-        Public Function NewDocument(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.NewDocument")
+        ''' <summary>A new, unsaved document made from a template file, made active.</summary>
+        Public Function NewDocument(TemplateName As String, PaperSize As Integer, Width As Double, Height As Double) As ModelDoc2
+            Dim doc = LoadDocument(TemplateName)
+            doc.PathName = ""
+            Documents.Add(doc)
+            Return doc
         End Function
         Public Function GetCurrentMacroPathName() As Object
             Throw New NotImplementedException("SldWorks.GetCurrentMacroPathName")
@@ -129,21 +144,22 @@ Namespace SolidWorks.Interop.sldworks
         Public Function RevisionNumber() As String
             Return If(Environment.GetEnvironmentVariable("SLDWORKS_REVISION"), "32.1.0")
         End Function
-        Public Function IActiveDoc() As Object
-            Throw New NotImplementedException("SldWorks.IActiveDoc")
+        Public Function IActiveDoc() As ModelDoc2
+            Return ActiveDoc()
         End Function
-        Public Function ActivateDoc2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.ActivateDoc2")
+        ''' <summary>As ActivateDoc3.</summary>
+        Public Function ActivateDoc2(Name As String, Silent As Boolean, ByRef Errors As Integer) As ModelDoc2
+            Return CType(ActivateDoc3(Name, False, 0, Errors), ModelDoc2)
         End Function
         ''' <summary>SLDWORKS_LANGUAGE, default english.</summary>
         Public Function GetCurrentLanguage() As String
             Return If(Environment.GetEnvironmentVariable("SLDWORKS_LANGUAGE"), "english")
         End Function
-        Public Function OpenDoc4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.OpenDoc4")
+        Public Function OpenDoc4(FileName As String, Type As Integer, Options As Integer, Configuration As String, ByRef Errors As Integer) As ModelDoc2
+            Return OpenDoc6(FileName, Type, Options, Configuration, Errors, 0)
         End Function
-        Public Function IActiveDoc2() As Object
-            Throw New NotImplementedException("SldWorks.IActiveDoc2")
+        Public Function IActiveDoc2() As ModelDoc2
+            Return ActiveDoc()
         End Function
         Public Function OpenDoc(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.OpenDoc")
