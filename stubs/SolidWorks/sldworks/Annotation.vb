@@ -1,8 +1,21 @@
 ' Stand-in for the SolidWorks API type Annotation: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
+    ''' <summary>
+    ''' An annotation: a note, dimension, tolerance or surface finish element (Host.AnnotationElements)
+    ''' under its sheet, sheet format or view, with its position x, y (metres) and the flags
+    ''' leader and dangling ("1").
+    ''' </summary>
     Public Class Annotation
+        Friend ReadOnly Doc As ModelDoc2
+        Friend ReadOnly Xml As XElement
+
+        Friend Sub New(doc As ModelDoc2, xml As XElement)
+            Me.Doc = doc
+            Me.Xml = xml
+        End Sub
+
         Public Function GetPosition() As Object
-            Throw New NotImplementedException("Annotation.GetPosition")
+            Return New Double() {Number(Xml, "x"), Number(Xml, "y"), 0}
         End Function
         Public Function SetName(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("Annotation.SetName")
@@ -16,23 +29,39 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetTextFormat(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("Annotation.GetTextFormat")
         End Function
-        Public Function SetLeader2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
-            Throw New NotImplementedException("Annotation.SetLeader2")
+        ''' <summary>Shows or hides the leader (the other options shape a leader the stand-in does not draw).</summary>
+        Public Function SetLeader2(Leader As Boolean, LeaderSide As Integer, SmartArrowHeadStyle As Boolean, Perpendicular As Boolean, AllAround As Boolean, Multi As Boolean) As Integer
+            SetFlag(Xml, "leader", Leader)
+            Return 0
         End Function
-        Public Function SetPosition(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("Annotation.SetPosition")
+        Public Function SetPosition(X As Double, Y As Double, Z As Double) As Boolean
+            Xml.SetAttributeValue("x", Invariant(X))
+            Xml.SetAttributeValue("y", Invariant(Y))
+            Return True
         End Function
-        Public Function IsDangling() As Object
-            Throw New NotImplementedException("Annotation.IsDangling")
+        ''' <summary>True when the geometry the annotation was attached to is gone.</summary>
+        Public Function IsDangling() As Boolean
+            Return Flag(Xml, "dangling")
         End Function
-        Public Function Select3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("Annotation.Select3")
+        Public Function Select3(AllowMultiSelect As Boolean, Data As Object) As Boolean
+            If Not AllowMultiSelect Then Doc.Selection.Clear()
+            If Not Doc.Selection.Contains(Xml) Then Doc.Selection.Add(Xml)
+            Return True
         End Function
+        ''' <summary>The next annotation of the same sheet, format or view, or Nothing.</summary>
         Public Function GetNext3() As Object
-            Throw New NotImplementedException("Annotation.GetNext3")
+            Dim [next] = Xml.ElementsAfterSelf.FirstOrDefault(AddressOf IsAnnotation)
+            Return If([next] Is Nothing, Nothing, New Annotation(Doc, [next]))
         End Function
-        Public Function SetTextFormat(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("Annotation.SetTextFormat")
+        ''' <summary>Applies a text format (font, height, bold, italic, angle) to the annotation.</summary>
+        Public Function SetTextFormat(TextFormatType As Integer, UseDoc As Boolean, TextFormat As Object) As Boolean
+            Dim format = CType(TextFormat, TextFormat)
+            Xml.SetAttributeValue("font", CStr(format.TypeFaceName))
+            Xml.SetAttributeValue("height", Invariant(CDbl(format.CharHeightInPts)))
+            SetFlag(Xml, "bold", CBool(format.Bold))
+            SetFlag(Xml, "italic", CBool(format.Italic))
+            Xml.SetAttributeValue("angle", Invariant(CDbl(format.Escapement)))
+            Return True
         End Function
     End Class
 End Namespace

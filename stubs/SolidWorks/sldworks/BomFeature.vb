@@ -11,6 +11,18 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetTableAnnotations() As Object
             Throw New NotImplementedException("BomFeature.GetTableAnnotations")
         End Function
-        Public Property [Name] As Object
+        Friend ReadOnly Doc As ModelDoc2
+        Friend ReadOnly Xml As XElement
+
+        Friend Sub New(doc As ModelDoc2, xml As XElement)
+            Me.Doc = doc
+            Me.Xml = xml
+        End Sub
+
+        Public ReadOnly Property [Name] As String
+            Get
+                Return CStr(Xml.Attribute("name"))
+            End Get
+        End Property
     End Class
 End Namespace

@@ -1,6 +1,21 @@
 ' Stand-in for the SolidWorks API type DrSection: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
+    ''' <summary>A section view's settings, kept on its &lt;view type="2"&gt; element.</summary>
     Public Class DrSection
-        Public Property ExcludeFasteners As Object
+        Friend ReadOnly Xml As XElement
+
+        Friend Sub New(xml As XElement)
+            Me.Xml = xml
+        End Sub
+
+        ''' <summary>Fasteners are left uncut in the section (attribute excludefasteners="1").</summary>
+        Public Property ExcludeFasteners As Boolean
+            Get
+                Return Flag(Xml, "excludefasteners")
+            End Get
+            Set(value As Boolean)
+                SetFlag(Xml, "excludefasteners", value)
+            End Set
+        End Property
     End Class
 End Namespace

@@ -11,11 +11,19 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetViews() As Object
             Throw New NotImplementedException("DrawingDoc.GetViews")
         End Function
-        Public Function SuppressView() As Object
-            Throw New NotImplementedException("DrawingDoc.SuppressView")
+        ''' <summary>Hides the selected views (suppressed="1").</summary>
+        Public Function SuppressView() As Boolean
+            Return SetSuppressed(True)
         End Function
-        Public Function UnsuppressView() As Object
-            Throw New NotImplementedException("DrawingDoc.UnsuppressView")
+        Public Function UnsuppressView() As Boolean
+            Return SetSuppressed(False)
+        End Function
+        Private Function SetSuppressed(value As Boolean) As Boolean
+            Dim views = Selection.Where(Function(el) el.Name.LocalName = "view").ToList
+            For Each view In views
+                SetFlag(view, "suppressed", value)
+            Next
+            Return views.Count > 0
         End Function
         Public Function Item(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("DrawingDoc.Item")

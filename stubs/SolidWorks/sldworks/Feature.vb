@@ -1,15 +1,34 @@
 ' Stand-in for the SolidWorks API type Feature: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
+    ''' <summary>A &lt;feature name= type=&gt; element at the top of the document's tree.</summary>
     Public Class Feature
-        Public Function GetTypeName() As Object
-            Throw New NotImplementedException("Feature.GetTypeName")
+        Friend ReadOnly Doc As ModelDoc2
+        Friend ReadOnly Xml As XElement
+
+        Friend Sub New(doc As ModelDoc2, xml As XElement)
+            Me.Doc = doc
+            Me.Xml = xml
+        End Sub
+
+        Public Function GetTypeName() As String
+            Return CStr(Xml.Attribute("type"))
         End Function
-        Public Property [Name] As Object
+        Public Property [Name] As String
+            Get
+                Return CStr(Xml.Attribute("name"))
+            End Get
+            Set(value As String)
+                Xml.SetAttributeValue("name", value)
+            End Set
+        End Property
+        ''' <summary>The feature's own type: a BomFeature for a "BomFeat".</summary>
         Public Function GetSpecificFeature2() As Object
-            Throw New NotImplementedException("Feature.GetSpecificFeature2")
+            If GetTypeName() = "BomFeat" Then Return New BomFeature(Doc, Xml)
+            Return Nothing
         End Function
         Public Function GetNextFeature() As Object
-            Throw New NotImplementedException("Feature.GetNextFeature")
+            Dim [next] = Xml.ElementsAfterSelf("feature").FirstOrDefault
+            Return If([next] Is Nothing, Nothing, New Feature(Doc, [next]))
         End Function
         Public Function RemoveMaterialProperty2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("Feature.RemoveMaterialProperty2")

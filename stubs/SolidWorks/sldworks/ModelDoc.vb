@@ -15,14 +15,18 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ShowConfiguration(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc.ShowConfiguration")
         End Function
+        ''' <summary>The selected entities, each the element of the model that stands for it.</summary>
+        Friend ReadOnly Selection As New List(Of XElement)
+
         Public Function SelectionManager() As Object
-            Throw New NotImplementedException("ModelDoc.SelectionManager")
+            Return New SelectionMgr(Me)
         End Function
-        Public Function EditRebuild3() As Object
-            Throw New NotImplementedException("ModelDoc.EditRebuild3")
+        ''' <summary>The stand-in keeps no geometry to regenerate: the model is always up to date.</summary>
+        Public Function EditRebuild3() As Boolean
+            Return True
         End Function
-        Public Function ForceRebuild3(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.ForceRebuild3")
+        Public Function ForceRebuild3(TopOnly As Boolean) As Boolean
+            Return True
         End Function
         Public Function GetConfigurationCount() As Object
             Throw New NotImplementedException("ModelDoc.GetConfigurationCount")
@@ -33,9 +37,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SelectedFaceProperties(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing, Optional arg8 As Object = Nothing, Optional arg9 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc.SelectedFaceProperties")
         End Function
-        Public Function ClearSelection() As Object
-            Throw New NotImplementedException("ModelDoc.ClearSelection")
-        End Function
+        Public Sub ClearSelection()
+            Selection.Clear()
+        End Sub
         Public Function GetBodies2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc.GetBodies2")
         End Function

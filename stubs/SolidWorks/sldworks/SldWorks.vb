@@ -28,6 +28,22 @@ Namespace SolidWorks.Interop.sldworks
             Return doc
         End Function
 
+        ''' <summary>A document another one refers to (a drawing view's model): opened when it is not
+        ''' open yet, without becoming the active document.</summary>
+        Friend Function Reference(path As String) As ModelDoc2
+            Dim full = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
+            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, full, StringComparison.OrdinalIgnoreCase))
+            If doc Is Nothing AndAlso IO.File.Exists(NativePath(full)) Then
+                doc = LoadDocument(full)
+                Documents.Insert(0, doc)
+            End If
+            Return doc
+        End Function
+
+        ''' <summary>The user preferences set so far (system options, kept while the stand-in runs).</summary>
+        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Object)
+        Friend ReadOnly TogglePreferences As New Dictionary(Of Integer, Object)
+
         Public Function ActiveDoc() As ModelDoc2
             Return Documents.LastOrDefault
         End Function
@@ -46,14 +62,18 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetUserPreferenceIntegerValue(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.GetUserPreferenceIntegerValue")
         End Function
-        Public Function GetExportFileData(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetExportFileData")
+        ''' <summary>Export options for a file type; only PDF (swExportPdfData = 1) has any.</summary>
+        Public Function GetExportFileData(FileType As Integer) As Object
+            If FileType = swExportDataFileType_e.swExportPdfData Then Return New ExportPdfData
+            Return Nothing
         End Function
-        Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.SetUserPreferenceToggle")
+        Public Function SetUserPreferenceToggle(UserPreferenceValue As Integer, OnFlag As Boolean) As Boolean
+            TogglePreferences(UserPreferenceValue) = OnFlag
+            Return True
         End Function
-        Public Function SetUserPreferenceIntegerValue(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.SetUserPreferenceIntegerValue")
+        Public Function SetUserPreferenceIntegerValue(UserPreferenceValue As Integer, Value As Integer) As Boolean
+            IntegerPreferences(UserPreferenceValue) = Value
+            Return True
         End Function
         Public Function GetUserPreferenceToggle(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.GetUserPreferenceToggle")
@@ -64,8 +84,10 @@ Namespace SolidWorks.Interop.sldworks
         Public Function NewDocument(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.NewDocument")
         End Function
-        Public Function GetCurrentMacroPathName() As Object
-            Throw New NotImplementedException("SldWorks.GetCurrentMacroPathName")
+        ''' <summary>The macro that runs SWXHelper: SWXHelper.swp beside the program (the program
+        ''' restarts itself through it).</summary>
+        Public Function GetCurrentMacroPathName() As String
+            Return WindowsPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SWXHelper.swp"))
         End Function
         ''' <summary>SLDWORKS_REVISION, default 32.1.0 (SolidWorks 2024 SP1).</summary>
         Public Function RevisionNumber() As String

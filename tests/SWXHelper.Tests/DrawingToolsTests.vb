@@ -1,0 +1,112 @@
+Imports System.Reflection
+Imports Microsoft.Win32
+
+''' <summary>
+''' The drawing tools DRWSaveAs, RenameSheets, Watermark and ViewManager, each opened from the
+''' drawing menu on a copy of the sample drawing.
+''' </summary>
+Public Class DrawingToolsTests
+
+    ''' <summary>
+    ''' Opens the drawing menu, clicks its button of the given name and hands the tool form that
+    ''' opens to act, then closes it. Message boxes met on the way are closed; their texts are
+    ''' returned.
+    ''' </summary>
+    Private Shared Function RunTool(Of T As Form)(button As String, act As Action(Of T), Optional onMessage As Action(Of String) = Nothing) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim failure As Exception = Nothing
+        ' Each form is handled from the message loop, not inside DriveModal's timer tick, so
+        ' that forms the handling opens in turn (the tool, message boxes) are seen as well.
+        Dim handle =
+            Sub(f As Form)
+                Try
+                    If TypeOf f Is frmDrawing Then
+                        CType(f.Controls.Find(button, True).Single, Button).PerformClick()
+                        If Not f.IsDisposed Then CloseQuietly(f)
+                    ElseIf TypeOf f Is T Then
+                        act(CType(f, T))
+                        If Not f.IsDisposed Then CloseQuietly(f)
+                    ElseIf f.GetType.Name.Contains("MessageBox") Then
+                        Dim text = MessageText(f)
+                        messages.Add(text)
+                        onMessage?.Invoke(text)
+                        f.Close()
+                    End If
+                Catch ex As Exception
+                    failure = If(failure, ex)
+                End Try
+            End Sub
+        DriveModal(AddressOf OpenMenuForCurrentFileType, Sub(f) f.BeginInvoke(New MethodInvoker(Sub() handle(f))))
+        If failure IsNot Nothing Then Throw New Exception("The tool failed: " & failure.Message, failure)
+        Return messages
+    End Function
+
+    ''' <summary>The text of a message box form (Mono keeps it in a private field).</summary>
+    Private Shared Function MessageText(f As Form) As String
+        For Each field In f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
+            If field.FieldType Is GetType(String) Then
+                Dim value = CStr(field.GetValue(f))
+                If Not String.IsNullOrEmpty(value) AndAlso value <> f.Text Then Return value
+            End If
+        Next
+        Return f.Text
+    End Function
+
+    ''' <summary>Lets the form's background work and messages run until done (at most 20 s).</summary>
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim deadline = Date.Now.AddSeconds(20)
+        Do Until done() OrElse Date.Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Function Folder(doc As ModelDoc2) As String
+        Return Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
+    End Function
+
+    Private Shared Function Sheet(doc As ModelDoc2, name As String) As XElement
+        Return XDocument.Load(doc.GetPathName.Replace("\", "/")).Root.Elements("sheet").Single(Function(s) s.@name = name)
+    End Function
+
+    <Fact>
+    Sub DRWSaveAsExportsTheCheckedSheetsAndReturnsToTheActiveOne()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        doc.ActivateSheet("Sheet2")
+        Dim out = Path.Combine(Folder(doc), "out")
+        Directory.CreateDirectory(out)
+        Dim messages = RunTool(Of frmDRWSaveAs)("btnDRWSaveAs",
+            Sub(f)
+                f.cmdCheckAll.PerformClick()
+                f.lstSheetnames.Items(1).Checked = False
+                For Each box In {f.chkDXF, f.chkDWG, f.chkTIF, f.chkJPG, f.chkPSD}
+                    box.Checked = False
+                Next
+                f.chkPDF.Checked = True
+                f.chkPNG.Checked = True
+                f.cmdAllFarb.PerformClick()
+                f.obPDFSW.Checked = True
+                f.cboPNGdpi.SelectedItem = "300"
+                f.chkFormatFolders.Checked = True
+                f.chkPrefix.Checked = True
+                f.txtPrefix.Text = "P_"
+                f.chkSuffix.Checked = True
+                f.txtSuffix.Text = "_rev:A"
+                f.chkManualPath.Checked = True
+                f.txtFolderPath.Text = out
+                f.cmdSaveFiles.PerformClick()
+                WaitFor(Function() Not f.bgwSaveFiles.IsBusy AndAlso f.Enabled)
+            End Sub)
+        Assert.Empty(messages)
+        Assert.Equal({"P_Sheet1_rev_A.PNG"}, Directory.GetFiles(Path.Combine(out, "PNG")).Select(AddressOf Path.GetFileName))
+        Dim png = File.ReadAllLines(Path.Combine(out, "PNG", "P_Sheet1_rev_A.PNG"))
+        Assert.Contains("sheets: Sheet1", png)
+        Assert.Contains("color: 1", png)
+        Assert.Contains("dpi: 300", png)
+        Dim pdf = File.ReadAllLines(Path.Combine(out, "PDF", "P_Sheet1_rev_A.PDF"))
+        Assert.Contains("format: PDF", pdf)
+        Assert.Contains("color: False", pdf)
+        Assert.Equal("Sheet2", CType(doc.GetCurrentSheet, Sheet).GetName)
+    End Sub
+
+End Class
