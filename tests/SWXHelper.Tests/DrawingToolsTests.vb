@@ -12,7 +12,7 @@ Public Class DrawingToolsTests
     ''' opens to act, then closes it. Message boxes met on the way are closed; their texts are
     ''' returned.
     ''' </summary>
-    Private Shared Function RunTool(Of T As Form)(button As String, act As Action(Of T), Optional onMessage As Action(Of String) = Nothing) As List(Of String)
+    Private Shared Function RunTool(Of T As Form)(button As String, act As Action(Of T)) As List(Of String)
         Dim messages As New List(Of String)
         Dim failure As Exception = Nothing
         ' Each form is handled from the message loop, not inside DriveModal's timer tick, so
@@ -27,9 +27,7 @@ Public Class DrawingToolsTests
                         act(CType(f, T))
                         If Not f.IsDisposed Then CloseQuietly(f)
                     ElseIf f.GetType.Name.Contains("MessageBox") Then
-                        Dim text = MessageText(f)
-                        messages.Add(text)
-                        onMessage?.Invoke(text)
+                        messages.Add(MessageText(f))
                         f.Close()
                     End If
                 Catch ex As Exception
@@ -107,6 +105,60 @@ Public Class DrawingToolsTests
         Assert.Contains("format: PDF", pdf)
         Assert.Contains("color: False", pdf)
         Assert.Equal("Sheet2", CType(doc.GetCurrentSheet, Sheet).GetName)
+    End Sub
+
+    <Fact>
+    Sub RenameSheetsNamesEachSheetByNumberPropertyAndPaperSize()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim properties As Object() = Nothing
+        RunTool(Of frmRenameSheets)("btnRenameSheets",
+            Sub(f)
+                WaitFor(Function() f.Enabled)
+                properties = f.cboProperties.Items.Cast(Of Object).ToArray
+                f.cboProperties.SelectedItem = "PartNo"
+                f.cboSign.SelectedItem = "_"
+                f.cmdRenameSheets.PerformClick()
+                WaitFor(Function() f.Enabled)
+            End Sub)
+        Assert.Equal({"PartNo"}, properties)
+        ' Sheet2 shows the assembly, whose configuration has no PartNo.
+        Assert.Equal({"01_BR-100_A4", "02__A4"}, CType(doc.GetSheetNames, String()))
+        Assert.Equal("01_BR-100_A4", CType(doc.GetCurrentSheet, Sheet).GetName)
+    End Sub
+
+    <Fact>
+    Sub WatermarkSetsOneCentredNoteOnTheCheckedSheetsFormatAndDeletesIt()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        WritePrivateProfileStringA("frmWatermark", "TypeFaceName", "Arial", UserINIPath)
+        WritePrivateProfileStringA("frmWatermark", "Color", "65280", UserINIPath)
+        Dim listed, afterSet, afterDelete As String()
+        Dim marks As List(Of XElement) = Nothing
+        Dim owners As String() = Nothing
+        RunTool(Of frmWatermark)("btnWatermarks",
+            Sub(f)
+                WaitFor(Function() f.Enabled)
+                listed = f.lstSheetnames.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray
+                f.txtWatermark.Text = "CONFIDENTIAL"
+                f.lstSheetnames.Items(1).Checked = True
+                f.cmdWatermark.PerformClick()
+                f.cmdWatermark.PerformClick()
+                afterSet = f.lstSheetnames.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray
+                marks = doc.Xml.Descendants("note").Where(Function(n) n.@name = "WM-SWXHelper").ToList
+                owners = marks.Select(Function(n) n.Parent.Parent.@name & "/" & n.Parent.Name.LocalName).ToArray
+                f.cmdDeleteSelected.PerformClick()
+                afterDelete = f.lstSheetnames.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray
+            End Sub)
+        Assert.Equal({"NONE", "NONE"}, listed)
+        Assert.Equal({"NONE", "CONFIDENTIAL"}, afterSet)
+        Assert.Equal({"Sheet2/format"}, owners)
+        Dim mark = marks.Single
+        Assert.Equal({"CONFIDENTIAL", "65280", "Arial", "1"}, {mark.@text, mark.@color, mark.@font, mark.@behindsheet})
+        Assert.Equal(Math.PI / 4, CDbl(mark.@angle), 5)
+        Dim extent = CType(New Note(doc, mark).GetExtent, Double())
+        Assert.Equal(0.297 / 2, CDbl(mark.@x) + (extent(3) - extent(0)) / 2, 5)
+        Assert.Equal({"NONE", "NONE"}, afterDelete)
+        Assert.Empty(doc.Xml.Descendants("note").Where(Function(n) n.@name = "WM-SWXHelper"))
+        Assert.Equal("CONFIDENTIAL", ReadSingleUserSettings("frmWatermark", "txtWatermark"))
     End Sub
 
 End Class
