@@ -161,4 +161,73 @@ Public Class DrawingToolsTests
         Assert.Equal("CONFIDENTIAL", ReadSingleUserSettings("frmWatermark", "txtWatermark"))
     End Sub
 
+    Private Shared Function Views(doc As ModelDoc2) As IEnumerable(Of XElement)
+        Return doc.Xml.Descendants("view")
+    End Function
+
+    <Fact>
+    Sub ViewManagerDeletesDanglingAnnotationsAndNotesScalesThatDifferFromTheSheet()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim scaleNotes As String() = Nothing
+        RunTool(Of frmViewManager)("btnViewManager",
+            Sub(f)
+                f.btnDeleteDangling.PerformClick()
+                f.chkScaleNotesUseSheetScale.Checked = True
+                f.chkScaleNotesDeleteIfSame.Checked = True
+                f.btnSetScaleNote.PerformClick()
+                scaleNotes = doc.Xml.Descendants("note").Where(Function(n) n.@name = "SCALE-SWXHelper").Select(Function(n) n.Parent.@name & ": " & n.@text & " at " & n.@x & " " & n.@y).ToArray
+                ' The user sets the view to the sheet scale: its scale note goes.
+                Views(doc).Single(Function(v) v.@name = "Drawing View3").SetAttributeValue("scale", "1 1")
+                f.btnSetScaleNote.PerformClick()
+            End Sub)
+        Assert.Equal({"Break all edges"}, Views(doc).First.Elements("note").Select(Function(n) n.@text))
+        Assert.Equal({"Drawing View3: $PRP:""SW-ViewScale(View Scale)"" at 0.2 0.105"}, scaleNotes)
+        Assert.Empty(doc.Xml.Descendants("note").Where(Function(n) n.@name = "SCALE-SWXHelper"))
+        Assert.Equal("1", Views(doc).Single(Function(v) v.@name = "Drawing View3").@usesheetscale)
+    End Sub
+
+    <Fact>
+    Sub ViewManagerHidesViewsOutsideTheSheetAndShowsThemAgain()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim hidden, shownAgain As String()
+        RunTool(Of frmViewManager)("btnViewManager",
+            Sub(f)
+                f.btnHideOutterViews.PerformClick()
+                hidden = Views(doc).Where(Function(v) v.@suppressed = "1").Select(Function(v) v.@name).ToArray
+                f.btnShowOutterViews.PerformClick()
+                shownAgain = Views(doc).Where(Function(v) v.@suppressed = "1").Select(Function(v) v.@name).ToArray
+                Views(doc).First.SetAttributeValue("suppressed", "1")
+                f.btnShowAllViews.PerformClick()
+            End Sub)
+        Assert.Equal({"Drawing View7"}, hidden)
+        Assert.Empty(shownAgain)
+        Assert.Empty(Views(doc).Where(Function(v) v.@suppressed = "1"))
+    End Sub
+
+    <Fact>
+    Sub ViewManagerLinksTheSheetsViewsToTheBomSetsDraftQualityAndExcludesFasteners()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        RunTool(Of frmViewManager)("btnViewManager",
+            Sub(f)
+                f.btnLoadBOM.PerformClick()
+                f.btnConnectWithBOM.PerformClick()
+                f.rbViewQualityDraft.Checked = True
+                f.btnSetQuality.PerformClick()
+                f.rbExcludeFastenersSetOrUpdate.Checked = True
+                f.btnExcludeFasteners.PerformClick()
+            End Sub)
+        Dim sheet1 = doc.Xml.Root.Elements("sheet").First.Elements("view")
+        Assert.All(sheet1, Sub(v) Assert.Equal({"Bill of Materials1", "1"}, {v.@bom, v.@draft}))
+        Assert.Null(Views(doc).Last.@bom)
+        Assert.Equal({"Section View A-A"}, Views(doc).Where(Function(v) v.@excludefasteners = "1").Select(Function(v) v.@name))
+    End Sub
+
+    <Fact>
+    Sub ViewManagerRenumbersTheViewsAcrossAllSheets()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        RunTool(Of frmViewManager)("btnViewManager", Sub(f) f.btnRenumberViews.PerformClick())
+        ' The section view keeps its name but takes a number.
+        Assert.Equal({"Drawing View1", "Drawing View2", "Section View A-A", "Drawing View4", "Drawing View5"}, Views(doc).Select(Function(v) v.@name))
+    End Sub
+
 End Class
