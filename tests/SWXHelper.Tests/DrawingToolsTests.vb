@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Drawing
 Imports Microsoft.Win32
 
 ''' <summary>
@@ -29,14 +30,25 @@ Public Class DrawingToolsTests
                     ElseIf f.GetType.Name.Contains("MessageBox") Then
                         messages.Add(MessageText(f))
                         f.Close()
+                    ElseIf f.GetType.DeclaringType IsNot Nothing AndAlso GetType(CommonDialog).IsAssignableFrom(f.GetType.DeclaringType) Then
+                        ' A font or colour dialog: take what it offers.
+                        AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
                     End If
                 Catch ex As Exception
                     failure = If(failure, ex)
                 End Try
             End Sub
-        DriveModal(AddressOf OpenMenuForCurrentFileType, Sub(f) f.BeginInvoke(New MethodInvoker(Sub() handle(f))))
+        Dim seen = DriveModal(AddressOf OpenMenuForCurrentFileType, Sub(f) f.BeginInvoke(New MethodInvoker(Sub() handle(f))))
+        ' Closed dialogs stay undisposed; left to the finalizer they fail at the runner's end.
+        For Each f In seen
+            f.Dispose()
+        Next
         If failure IsNot Nothing Then Throw New Exception("The tool failed: " & failure.Message, failure)
         Return messages
+    End Function
+
+    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
     ''' <summary>The text of a message box form (Mono keeps it in a private field).</summary>
@@ -68,20 +80,18 @@ Public Class DrawingToolsTests
     End Function
 
     <Fact>
-    Sub DRWSaveAsExportsTheCheckedSheetsAndReturnsToTheActiveOne()
+    Sub DRWSaveAsExportsTheCheckedSheetsInEachFormatAndReturnsToTheActiveSheet()
         Dim doc = StartOn("Bracket.SLDDRW")
-        doc.ActivateSheet("Sheet2")
         Dim out = Path.Combine(Folder(doc), "out")
         Directory.CreateDirectory(out)
+        Dim formats = {"DXF", "DWG", "TIF", "JPG", "PNG", "PSD", "PDF"}
         Dim messages = RunTool(Of frmDRWSaveAs)("btnDRWSaveAs",
             Sub(f)
-                f.cmdCheckAll.PerformClick()
-                f.lstSheetnames.Items(1).Checked = False
-                For Each box In {f.chkDXF, f.chkDWG, f.chkTIF, f.chkJPG, f.chkPSD}
-                    box.Checked = False
+                f.cmdUncheckAll.PerformClick()
+                f.lstSheetnames.Items(1).Checked = True
+                For Each box In {f.chkDXF, f.chkDWG, f.chkTIF, f.chkJPG, f.chkPNG, f.chkPSD, f.chkPDF}
+                    box.Checked = True
                 Next
-                f.chkPDF.Checked = True
-                f.chkPNG.Checked = True
                 f.cmdAllFarb.PerformClick()
                 f.obPDFSW.Checked = True
                 f.cboPNGdpi.SelectedItem = "300"
@@ -96,15 +106,55 @@ Public Class DrawingToolsTests
                 WaitFor(Function() Not f.bgwSaveFiles.IsBusy AndAlso f.Enabled)
             End Sub)
         Assert.Empty(messages)
-        Assert.Equal({"P_Sheet1_rev_A.PNG"}, Directory.GetFiles(Path.Combine(out, "PNG")).Select(AddressOf Path.GetFileName))
-        Dim png = File.ReadAllLines(Path.Combine(out, "PNG", "P_Sheet1_rev_A.PNG"))
-        Assert.Contains("sheets: Sheet1", png)
-        Assert.Contains("color: 1", png)
-        Assert.Contains("dpi: 300", png)
-        Dim pdf = File.ReadAllLines(Path.Combine(out, "PDF", "P_Sheet1_rev_A.PDF"))
-        Assert.Contains("format: PDF", pdf)
-        Assert.Contains("color: False", pdf)
-        Assert.Equal("Sheet2", CType(doc.GetCurrentSheet, Sheet).GetName)
+        For Each ext In formats
+            Dim written = Path.Combine(out, ext, "P_Sheet2_rev_A." & ext)
+            Assert.Equal({"format: " & ext, "sheets: Sheet2"}, File.ReadLines(written).Skip(1).Take(2))
+        Next
+        Assert.Equal(formats.Length, Directory.GetFiles(out, "*", SearchOption.AllDirectories).Length)
+        Assert.Contains("version: 8", File.ReadLines(Path.Combine(out, "DXF", "P_Sheet2_rev_A.DXF")))
+        Assert.Equal({"color: 1", "dpi: 300"}, File.ReadLines(Path.Combine(out, "PNG", "P_Sheet2_rev_A.PNG")).Skip(3))
+        Assert.Contains("color: False", File.ReadLines(Path.Combine(out, "PDF", "P_Sheet2_rev_A.PDF")))
+        Assert.Equal("Sheet1", CType(doc.GetCurrentSheet, Sheet).GetName)
+    End Sub
+
+    <Fact>
+    Sub DRWSaveAsOffersSetupOnlyWhenSolidWorksShowsExportsAndWritesTheRegFile()
+        StartOn("Bracket.SLDDRW")
+        Dim key = "HKCU\Software\Solidworks\Solidworks 2024\Export Settings\View PDF After Saving"
+        Dim regFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DrawingSaveAs.reg")
+        File.Delete(regFile)
+        Dim enabled As New List(Of Boolean)
+        RunTool(Of frmDRWSaveAs)("btnDRWSaveAs", Sub(f) enabled.Add(f.cmdSetup.Enabled))
+        RegistrySchreiben(key, "1", "REG_DWORD")
+        Try
+            RunTool(Of frmDRWSaveAs)("btnDRWSaveAs",
+                Sub(f)
+                    enabled.Add(f.cmdSetup.Enabled)
+                    f.cmdSetup.PerformClick()
+                End Sub)
+        Finally
+            Registry.CurrentUser.OpenSubKey("Software\Solidworks\Solidworks 2024\Export Settings", True).DeleteValue("View PDF After Saving")
+        End Try
+        Assert.Equal({False, True}, enabled)
+        Assert.Contains("""View PDF After Saving""=dword:00000000", File.ReadAllLines(regFile))
+    End Sub
+
+    <Fact>
+    Sub DRWSaveAsNeedsAFormatAndAnExistingFolder()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim messages = RunTool(Of frmDRWSaveAs)("btnDRWSaveAs",
+            Sub(f)
+                f.chkManualPath.Checked = True
+                f.txtFolderPath.Text = Path.Combine(Folder(doc), "missing")
+                f.chkPDF.Checked = True
+                f.cmdSaveFiles.PerformClick()
+                f.txtFolderPath.Text = Folder(doc)
+                For Each box In {f.chkDXF, f.chkDWG, f.chkTIF, f.chkJPG, f.chkPNG, f.chkPSD, f.chkPDF}
+                    box.Checked = False
+                Next
+                f.cmdSaveFiles.PerformClick()
+            End Sub)
+        Assert.Equal({ReadFromLanguageFile("frmDRWSaveAs", "*1837"), ReadFromLanguageFile("frmDRWSaveAs", "*1816")}, messages)
     End Sub
 
     <Fact>
@@ -164,6 +214,25 @@ Public Class DrawingToolsTests
     Private Shared Function Views(doc As ModelDoc2) As IEnumerable(Of XElement)
         Return doc.Xml.Descendants("view")
     End Function
+
+    <Fact>
+    Sub WatermarkKeepsTheChosenFontAndColourInTheUserSettings()
+        StartOn("Bracket.SLDDRW")
+        WritePrivateProfileStringA("frmWatermark", "TypeFaceName", "none yet", UserINIPath)
+        WritePrivateProfileStringA("frmWatermark", "Color", "1", UserINIPath)
+        Dim chosen As Font = Nothing, colour As Color
+        RunTool(Of frmWatermark)("btnWatermarks",
+            Sub(f)
+                WaitFor(Function() f.Enabled)
+                f.cmdFont.PerformClick()
+                f.cmdChangeColor.PerformClick()
+                chosen = f.FontDialog.Font
+                colour = f.ColorDialog.Color
+            End Sub)
+        Assert.Equal(chosen.Name, ReadSingleUserSettings("frmWatermark", "TypeFaceName"))
+        Assert.Equal(CStr(chosen.Size), ReadSingleUserSettings("frmWatermark", "CharHeightInPts"))
+        Assert.Equal(CStr(ColorTranslator.ToWin32(colour)), ReadSingleUserSettings("frmWatermark", "Color"))
+    End Sub
 
     <Fact>
     Sub ViewManagerDeletesDanglingAnnotationsAndNotesScalesThatDifferFromTheSheet()
