@@ -75,8 +75,8 @@ Public Class DrawingToolsTests
         Return Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
     End Function
 
-    Private Shared Function Sheet(doc As ModelDoc2, name As String) As XElement
-        Return XDocument.Load(doc.GetPathName.Replace("\", "/")).Root.Elements("sheet").Single(Function(s) s.@name = name)
+    Private Shared Function Views(doc As ModelDoc2) As IEnumerable(Of XElement)
+        Return doc.Xml.Descendants("view")
     End Function
 
     <Fact>
@@ -210,10 +210,6 @@ Public Class DrawingToolsTests
         Assert.Empty(doc.Xml.Descendants("note").Where(Function(n) n.@name = "WM-SWXHelper"))
         Assert.Equal("CONFIDENTIAL", ReadSingleUserSettings("frmWatermark", "txtWatermark"))
     End Sub
-
-    Private Shared Function Views(doc As ModelDoc2) As IEnumerable(Of XElement)
-        Return doc.Xml.Descendants("view")
-    End Function
 
     <Fact>
     Sub WatermarkKeepsTheChosenFontAndColourInTheUserSettings()
