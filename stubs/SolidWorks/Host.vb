@@ -43,8 +43,9 @@
 '       <row><cell>1</cell>...<component file configuration/></row>  rows and their components
 '     </table></feature>
 '     <sheet name paper scale active>                              drawing sheets (Sheet.vb)
-'       <view name model configuration scale displaymode ...>      views (View.vb)
-'       <note name text x y balloon .../>                          notes of a sheet or view (Note.vb)
+'       <format name="A4 - Landscape">notes</format>               its sheet format (Sheet.vb)
+'       <view name type model configuration scale outline ...>     views (View.vb)
+'       <note name text x y balloon dangling .../>                 notes of a sheet, format or view (Note.vb)
 '       <sfsymbol name type x y sampling method .../>              surface finish symbols (SFSymbol.vb)
 '     </sheet>
 '     ...
@@ -128,6 +129,13 @@ Namespace SolidWorks.Interop.sldworks
                     If p Is Nothing OrElse depth > 10 Then Return ""
                     Return ResolveLinks(item, CStr(p.@value), depth + 1)
                 End Function)
+        End Function
+
+        ''' <summary>The elements that are annotations of a sheet, a sheet format or a view.</summary>
+        Friend ReadOnly AnnotationElements As String() = {"note", "dimension", "gtol", "sfsymbol"}
+
+        Friend Function IsAnnotation(el As XElement) As Boolean
+            Return AnnotationElements.Contains(el.Name.LocalName)
         End Function
 
         ''' <summary>The named property among the owner's children (name without regard to case).</summary>

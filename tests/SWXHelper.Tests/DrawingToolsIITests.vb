@@ -138,11 +138,11 @@ Public Class DrawingToolsIITests
                 form.cboBOMList.SelectedItem = "Bill of Materials1"
                 form.cmdSetPosAndQty.PerformClick()
                 WaitFor(Function() form.Enabled)
-                afterSet = doc.Xml.Root.Descendants("note").ToArray
+                afterSet = doc.Xml.Root.Elements("sheet").Elements("note").ToArray
                 onSheet1 = Sheet(doc, "Sheet1").Elements("note").ToArray
                 form.cmdSetPosAndQty.PerformClick()
                 WaitFor(Function() form.Enabled)
-                afterSecondSet = doc.Xml.Root.Descendants("note").ToArray
+                afterSecondSet = doc.Xml.Root.Elements("sheet").Elements("note").ToArray
                 form.cmdDeleteNotes.PerformClick()
                 WaitFor(Function() form.Enabled)
                 CloseQuietly(form)
@@ -156,7 +156,7 @@ Public Class DrawingToolsIITests
         Assert.Equal("4", CStr(note.Attribute("balloon")))
         Assert.Equal({"0.2", "0.09"}, {CStr(note.Attribute("x")), CStr(note.Attribute("y"))})
         Assert.Single(afterSecondSet)
-        Assert.Empty(doc.Xml.Root.Descendants("note"))
+        Assert.Empty(doc.Xml.Root.Elements("sheet").Elements("note"))
         ' The carrier properties are gone from the bracket again.
         Dim bracketPath = doc.GetPathName.Replace("Bracket.SLDDRW", "Bracket.SLDPRT")
         Dim bracket = swApp.GetDocuments.Cast(Of ModelDoc2).Single(Function(d) d.GetPathName = bracketPath)
@@ -181,7 +181,7 @@ Public Class DrawingToolsIITests
             End Sub
         DriveModal(Function() New frmPosQty().ShowDialog(), handler)
         Assert.Contains(ReadFromLanguageFile("frmPosQty", "*2506"), messages.Single)
-        Assert.Empty(doc.Xml.Root.Descendants("note"))
+        Assert.Empty(doc.Xml.Root.Elements("sheet").Elements("note"))
     End Sub
 
     ' ---- SurfaceFinish ----

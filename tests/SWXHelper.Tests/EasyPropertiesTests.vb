@@ -15,10 +15,6 @@ Public Class EasyPropertiesTests
         Return owner.Elements("property").ToDictionary(Function(p) CStr(p.Attribute("name")), Function(p) CStr(p.Attribute("type")) & ":" & CStr(p.Attribute("value")))
     End Function
 
-    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
     ''' <summary>Drives a tool form (TestHost.DriveTool): message boxes answered Yes or OK, other dialogs to dialog.</summary>
     Private Shared Function Drive(Of T As {Form, New})(steps As Action(Of T), Optional dialog As Action(Of Form) = Nothing) As List(Of String)
         Return DriveTool(Function() New T, steps, Nothing, dialog)

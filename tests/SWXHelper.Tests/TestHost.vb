@@ -127,6 +127,11 @@ Module TestHost
         Return p.Replace("\"c, "/"c)
     End Function
 
+    ''' <summary>A control and all controls inside it, at any depth.</summary>
+    Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
     ''' <summary>The folder of the document's file (the test's copy of the samples).</summary>
     Function Folder(doc As ModelDoc2) As String
         Return Path.GetDirectoryName(NativePath(doc.PathName))

@@ -2,7 +2,7 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class Annotation
         Public Function GetPosition() As Object
-            Throw New NotImplementedException("Annotation.GetPosition")
+            Return New Double() {Num(Element, "x"), Num(Element, "y"), 0}
         End Function
         ''' <summary>A note or surface finish symbol element (name, x, y in metres, font, points,
         ''' bold attributes).</summary>
@@ -30,32 +30,44 @@ Namespace SolidWorks.Interop.sldworks
             Return New TextFormat With {
                 .TypeFaceName = If(CStr(Element.Attribute("font")), "Century Gothic"),
                 .CharHeightInPts = CInt(Num(Element, "points", 10)),
-                .Bold = Flag(Element, "bold")}
+                .Bold = Flag(Element, "bold"),
+                .Italic = Flag(Element, "italic"),
+                .Escapement = Num(Element, "angle", 0)}
         End Function
-        Public Function SetLeader2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
-            Throw New NotImplementedException("Annotation.SetLeader2")
+        ''' <summary>Shows or hides the leader (the other options shape a leader the stand-in does not draw).</summary>
+        Public Function SetLeader2(Leader As Boolean, LeaderSide As Integer, SmartArrowHeadStyle As Boolean, Perpendicular As Boolean, AllAround As Boolean, Multi As Boolean) As Integer
+            SetFlag(Element, "leader", Leader)
+            Return 0
         End Function
-        Public Function SetPosition(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("Annotation.SetPosition")
+        Public Function SetPosition(X As Double, Y As Double, Z As Double) As Boolean
+            Return SetPosition2(X, Y, Z)
         End Function
-        Public Function IsDangling() As Object
-            Throw New NotImplementedException("Annotation.IsDangling")
+        ''' <summary>True when the geometry the annotation was attached to is gone.</summary>
+        Public Function IsDangling() As Boolean
+            Return Flag(Element, "dangling")
         End Function
-        Public Function Select3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("Annotation.Select3")
+        Public Function Select3(AllowMultiSelect As Boolean, Data As Object) As Boolean
+            If Not AllowMultiSelect Then Doc.Selection.Clear()
+            If Not Doc.Selection.Contains(Element) Then Doc.Selection.Add(Element)
+            Return True
         End Function
+        ''' <summary>The next annotation of the same sheet, format or view, or Nothing.</summary>
         Public Function GetNext3() As Object
-            Throw New NotImplementedException("Annotation.GetNext3")
+            Dim [next] = Element.ElementsAfterSelf.FirstOrDefault(AddressOf IsAnnotation)
+            Return If([next] Is Nothing, Nothing, New Annotation(Doc, [next]))
         End Function
         Public Function SetTextFormat(Optional index As Integer = 0, Optional useDocumentFormat As Boolean = False, Optional textFormat As TextFormat = Nothing) As Boolean
             If useDocumentFormat OrElse textFormat Is Nothing Then
                 Element.SetAttributeValue("font", Nothing)
                 Element.SetAttributeValue("points", Nothing)
                 Element.SetAttributeValue("bold", Nothing)
+                Element.SetAttributeValue("italic", Nothing)
             Else
                 Element.SetAttributeValue("font", textFormat.TypeFaceName)
                 Element.SetAttributeValue("points", textFormat.CharHeightInPts)
                 SetFlag(Element, "bold", textFormat.Bold)
+                SetFlag(Element, "italic", textFormat.Italic)
+                SetNum(Element, "angle", textFormat.Escapement)
             End If
             Return True
         End Function

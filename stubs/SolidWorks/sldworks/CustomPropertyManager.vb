@@ -140,8 +140,10 @@ Namespace SolidWorks.Interop.sldworks
         Public Function [Get](FieldName As String) As String
             Return If(CStr(FindProperty(Owner, FieldName)?.@value), "")
         End Function
-        Public Function GetAll2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("CustomPropertyManager.GetAll2")
+        ''' <summary>As GetAll3, without the link flags.</summary>
+        Public Function GetAll2(ByRef PropNames As Object, ByRef PropTypes As Object, ByRef PropValues As Object, ByRef Resolved As Object) As Integer
+            Dim links As Object = Nothing
+            Return GetAll3(PropNames, PropTypes, PropValues, Resolved, links)
         End Function
     End Class
 End Namespace

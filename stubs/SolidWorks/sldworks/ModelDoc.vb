@@ -45,8 +45,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SelectionManager() As Object
             Return New SelectionMgr(Me)
         End Function
-        Public Function EditRebuild3() As Object
-            Throw New NotImplementedException("ModelDoc.EditRebuild3")
+        ''' <summary>The stand-in keeps no geometry to regenerate: the model is always up to date.</summary>
+        Public Function EditRebuild3() As Boolean
+            Return True
         End Function
         ''' <summary>A rebuild solves the equations; False when one fails.</summary>
         Public Function ForceRebuild3(Optional topOnly As Boolean = False) As Boolean

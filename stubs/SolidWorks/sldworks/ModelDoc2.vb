@@ -110,8 +110,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function Save() As Boolean
             Return Save3(0, 0, 0)
         End Function
-        Public Function SaveAs4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc2.SaveAs4")
+        ''' <summary>Saves as ModelDocExtension.SaveAs does.</summary>
+        Public Function SaveAs4(Name As String, Version As Integer, Options As Integer, ByRef Errors As Integer, ByRef Warnings As Integer) As Boolean
+            Return CType(Extension, ModelDocExtension).SaveAs(Name, Version, Options, Nothing, Errors, Warnings)
         End Function
         ''' <summary>Drawing: marks the named sheet active="1".</summary>
         Public Function ActivateSheet(Optional name As String = "") As Boolean
@@ -120,6 +121,7 @@ Namespace SolidWorks.Interop.sldworks
             For Each s In Sheets()
                 s.SetAttributeValue("active", If(s Is target, "1", Nothing))
             Next
+            EditingFormat = False
             Return True
         End Function
         ''' <summary>The document's page setup, read by PrintOut3.</summary>
@@ -204,7 +206,12 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>Leaves any view being edited: the notes inserted next go onto the sheet.</summary>
         Public Sub EditSheet()
             Selection.RemoveAll(Function(o) TypeOf o Is XElement AndAlso CType(o, XElement).Name = "view")
+            EditingFormat = False
         End Sub
+        ''' <summary>True while the sheet format of the current sheet is edited (EditTemplate).</summary>
+        Friend EditingFormat As Boolean
+        ''' <summary>The view whose focus is locked (View.FocusLocked): new notes go into it.</summary>
+        Friend FocusView As XElement
         ''' <summary>Selects a sheet or view by name ("SHEET", "DRAWINGVIEW") at the point x, y
         ''' (metres, on the sheet), where the notes and symbols inserted next are placed.</summary>
         Public Function SelectByID(Optional selectString As String = "", Optional objectType As String = "", Optional x As Double = 0, Optional y As Double = 0, Optional z As Double = 0) As Boolean
@@ -219,18 +226,34 @@ Namespace SolidWorks.Interop.sldworks
             PickPoint = {x, y, z}
             Return True
         End Function
-        ''' <summary>Where inserted annotations go: the selected sheet or view, else the current sheet.</summary>
+        ''' <summary>Where inserted annotations go: the selected sheet or view, else the current sheet.
+        ''' While the sheet format is edited, its &lt;format&gt; (made when missing); else a focus-locked
+        ''' view of the current sheet.</summary>
         Friend Function AnnotationOwner() As XElement
-            Return If(Selection.OfType(Of XElement).FirstOrDefault(Function(el) el.Name = "sheet" OrElse el.Name = "view"), SheetElement())
+            Dim sheet = SheetElement()
+            If EditingFormat Then
+                If sheet.Element("format") Is Nothing Then sheet.AddFirst(New XElement("format", New XAttribute("name", "")))
+                Return sheet.Element("format")
+            End If
+            Dim selected = Selection.OfType(Of XElement).FirstOrDefault(Function(el) el.Name = "sheet" OrElse el.Name = "view")
+            If selected IsNot Nothing Then Return selected
+            Return If(FocusView IsNot Nothing AndAlso FocusView.Parent Is sheet, FocusView, sheet)
         End Function
         ''' <summary>Adds &lt;note text x y&gt; (metres) at the picked point of the selected sheet or
-        ''' view; also angle, balloon, fit, name, font, points, bold as they are set.</summary>
+        ''' view, named DetailItem&lt;n&gt; as SolidWorks names them; also angle, balloon, fit, name,
+        ''' font, points, bold as they are set (a leading &lt;FONT color=N&gt; sets color).</summary>
         Public Function InsertNote(Optional text As String = "") As Note
-            Dim el As New XElement("note", New XAttribute("text", text))
+            Dim number = Xml.Descendants("note").Count + 1
+            Do While Xml.Descendants("note").Any(Function(n) CStr(n.@name) = "DetailItem" & number)
+                number += 1
+            Loop
+            Dim el As New XElement("note", New XAttribute("name", "DetailItem" & number))
             SetNum(el, "x", PickPoint(0))
             SetNum(el, "y", PickPoint(1))
             AnnotationOwner.Add(el)
-            Return New Note(Me, el)
+            Dim added As New Note(Me, el)
+            added.SetText(text)
+            Return added
         End Function
         Public Function ShowConfiguration2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.ShowConfiguration2")
@@ -250,9 +273,9 @@ Namespace SolidWorks.Interop.sldworks
             AnnotationOwner.Add(el)
             Return True
         End Function
-        Public Function EditTemplate() As Object
-            Throw New NotImplementedException("ModelDoc2.EditTemplate")
-        End Function
+        Public Sub EditTemplate()
+            EditingFormat = True
+        End Sub
         Public Function SketchManager() As Object
             Throw New NotImplementedException("ModelDoc2.SketchManager")
         End Function

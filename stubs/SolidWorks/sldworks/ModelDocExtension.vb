@@ -8,20 +8,33 @@ Namespace SolidWorks.Interop.sldworks
         End Sub
 
         ''' <summary>
-        ''' Selects an entity by name: a note by "name@sheet" (Type "NOTE", on that sheet or its views,
-        ''' picked at X, Y), else the feature of that name (any type). Append keeps the earlier selection.
+        ''' Selects an entity by name: a note by "name@owner" (Type "NOTE"; the owner a sheet, or a view
+        ''' or the sheet format of the current sheet; picked at X, Y), a view of the current sheet
+        ''' (Type "DRAWINGVIEW"), else the feature of that name (any type). Append keeps the earlier
+        ''' selection.
         ''' </summary>
         Public Function SelectByID2(Name As String, Type As String, X As Double, Y As Double, Z As Double, Append As Boolean, Mark As Integer, Callout As Object, SelectOption As Integer) As Boolean
-            If String.Equals(Type, "NOTE", StringComparison.OrdinalIgnoreCase) Then
-                If Not Append Then Doc.Selection.Clear()
-                Dim at = Name.LastIndexOf("@"c)
-                Dim sheet = Doc.Sheets.Find(Function(sh) at >= 0 AndAlso String.Equals(CStr(sh.@name), Name.Substring(at + 1), StringComparison.OrdinalIgnoreCase))
-                Dim found = sheet?.Descendants("note").FirstOrDefault(Function(n) CStr(n.@name) = Name.Substring(0, at))
-                If found Is Nothing Then Return False
-                Doc.Selection.Add(found)
-                Doc.PickPoint = {X, Y, Z}
-                Return True
-            End If
+            Dim current = Doc.SheetElement()
+            Dim found As XElement = Nothing
+            Select Case Type.ToUpperInvariant
+                Case "NOTE"
+                    Dim at = Name.LastIndexOf("@"c)
+                    If at < 0 Then Return False
+                    Dim owners = Doc.Sheets.Concat(If(current Is Nothing, {}, current.Elements("view").Concat(current.Elements("format"))))
+                    Dim owner = owners.FirstOrDefault(Function(o) String.Equals(CStr(o.@name), Name.Substring(at + 1), StringComparison.OrdinalIgnoreCase))
+                    found = owner?.Descendants("note").FirstOrDefault(Function(n) CStr(n.@name) = Name.Substring(0, at))
+                Case "DRAWINGVIEW"
+                    found = current?.Elements("view").FirstOrDefault(Function(v) String.Equals(CStr(v.@name), Name, StringComparison.OrdinalIgnoreCase))
+                Case Else
+                    Dim feature = Doc.FeatureElements.FirstOrDefault(Function(e) String.Equals(CStr(e.@name), Name, StringComparison.OrdinalIgnoreCase))
+                    If feature Is Nothing Then Return False
+                    Return New Feature(Doc, feature).Select2(Append, Mark)
+            End Select
+            If found Is Nothing Then Return False
+            If Not Append Then Doc.Selection.Clear()
+            If Not Doc.Selection.Contains(found) Then Doc.Selection.Add(found)
+            Doc.PickPoint = {X, Y, Z}
+            Return True
             Dim f = Doc.FeatureElements.FirstOrDefault(Function(e) String.Equals(CStr(e.@name), Name, StringComparison.OrdinalIgnoreCase))
             If f Is Nothing Then Return False
             Return New Feature(Doc, f).Select2(Append, Mark)
@@ -109,9 +122,50 @@ Namespace SolidWorks.Interop.sldworks
                 Errors = 256
                 Return False
             End If
-            File.WriteAllText(target, "Exported by the stand-in SolidWorks" & vbLf & "Source: " & Doc.PathName & vbLf &
-                              "Configuration: " & CStr(Doc.ActiveConfigurationElement?.@name) & vbLf & "Format: " & format & vbLf)
+            Dim lines As New List(Of String) From {"Exported by the stand-in SolidWorks", "Source: " & Doc.PathName}
+            If TypeOf Doc Is DrawingDoc Then
+                ' The current sheet, or the sheets the PDF export data names (swExportDataSheetsToExport_e 1 all, 3 named).
+                Dim pdf = TryCast(ExportData, ExportPdfData)
+                Dim sheets As IEnumerable(Of String) = {CStr(Doc.SheetElement().@name)}
+                If pdf IsNot Nothing AndAlso pdf.Which = 1 Then sheets = Doc.GetSheetNames()
+                If pdf IsNot Nothing AndAlso pdf.Which = 3 Then sheets = pdf.Sheets
+                lines.Add("Sheets: " & String.Join(", ", sheets))
+            Else
+                lines.Add("Configuration: " & CStr(Doc.ActiveConfigurationElement?.@name))
+            End If
+            lines.Add("Format: " & format)
+            lines.AddRange(ExportOptions(ext))
+            File.WriteAllLines(target, lines)
             Return True
+        End Function
+
+        ''' <summary>
+        ''' The application's export options for a file extension, as the export reads them
+        ''' (swUserPreferenceIntegerValue_e / swUserPreferenceToggle_e numbers), those set only.
+        ''' </summary>
+        Private Shared Function ExportOptions(ext As String) As List(Of String)
+            Dim app = SldWorks.Running
+            Dim lines As New List(Of String)
+            Dim int = Sub(label As String, id As Integer)
+                          If app.IntegerPreferences.ContainsKey(id) Then lines.Add(label & ": " & app.IntegerPreferences(id))
+                      End Sub
+            Dim toggle = Sub(label As String, id As Integer)
+                             If app.TogglePreferences.ContainsKey(id) Then lines.Add(label & ": " & app.TogglePreferences(id))
+                         End Sub
+            Select Case ext
+                Case ".dxf", ".dwg"
+                    int("Version", 0)       ' swDxfVersion: 0 = R12 ... 8 = R2018
+                    toggle("Splines", 358)
+                Case ".tif", ".tiff", ".jpg", ".jpeg", ".png", ".psd"
+                    int("Color", 7)         ' swTiffImageType: 0 black-and-white, 1 colour
+                    int("Dpi", 9)
+                    If ext.StartsWith(".tif") Then int("Compression", 8)
+                    If ext.StartsWith(".jp") Then int("Quality", 385)
+                Case ".pdf"
+                    toggle("Color", 323)    ' swPDFExportInColor
+                    int("Dpi", 534)
+            End Select
+            Return lines
         End Function
 
         ''' <summary>The export format of a file extension, Nothing for one SolidWorks does not

@@ -2,15 +2,32 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class Note
         Implements INote
-        Public Function SetName(Optional arg1 As Object = Nothing) As Object Implements INote.SetName
-            Throw New NotImplementedException("Note.SetName")
+        Public Function SetName(NameIn As String) As Boolean Implements INote.SetName
+            Element.SetAttributeValue("name", NameIn)
+            Return True
         End Function
-        Public Function SetText(Optional arg1 As Object = Nothing) As Object Implements INote.SetText
-            Throw New NotImplementedException("Note.SetText")
+        ''' <summary>Sets the text; a leading &lt;FONT color=N&gt; tag sets the note's colour.</summary>
+        Public Function SetText(TextIn As String) As Boolean Implements INote.SetText
+            Dim tag = System.Text.RegularExpressions.Regex.Match(TextIn, "^<FONT color=(\d+)>", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            If tag.Success Then
+                Element.SetAttributeValue("color", tag.Groups(1).Value)
+                TextIn = TextIn.Substring(tag.Length)
+            End If
+            Element.SetAttributeValue("text", TextIn)
+            Return True
         End Function
+        ''' <summary>The note lies behind the sheet (attribute behindsheet="1").</summary>
         Public Property BehindSheet As Object Implements INote.BehindSheet
-        ''' <summary>A note &lt;note text x y name angle balloon fit font points bold&gt; of a sheet
-        ''' or view (see ModelDoc2.InsertNote).</summary>
+            Get
+                Return Flag(Element, "behindsheet")
+            End Get
+            Set(value As Object)
+                SetFlag(Element, "behindsheet", CBool(value))
+            End Set
+        End Property
+        ''' <summary>A note &lt;note text x y name angle balloon fit font points bold&gt; of a sheet,
+        ''' sheet format or view (see ModelDoc2.InsertNote); also color (Win32 colour number),
+        ''' italic, behindsheet, justification, leader and dangling.</summary>
         Friend Sub New(doc As ModelDoc2, el As XElement)
             Me.Doc = doc
             Element = el
@@ -24,8 +41,15 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetAnnotation() As Object Implements INote.GetAnnotation
             Return New Annotation(Doc, Element)
         End Function
+        ''' <summary>
+        ''' The box around the text, unrotated: xmin, ymin, z, xmax, ymax, z in metres, from its
+        ''' position (lower left), its character height and a character width of 0.6 heights.
+        ''' </summary>
         Public Function GetExtent() As Object Implements INote.GetExtent
-            Throw New NotImplementedException("Note.GetExtent")
+            Dim x = Num(Element, "x"), y = Num(Element, "y")
+            Dim height = Num(Element, "points", 10) * 0.0254 / 72
+            Dim width = If(CStr(Element.Attribute("text")), "").Length * height * 0.6
+            Return New Double() {x, y, 0, x + width, y + height, 0}
         End Function
         ''' <summary>The text angle in radians.</summary>
         Public Property Angle As Double
@@ -45,8 +69,10 @@ Namespace SolidWorks.Interop.sldworks
         Public Function SetTextFormat(Optional useDocumentFormat As Integer = 0, Optional textFormat As TextFormat = Nothing) As Boolean
             Return New Annotation(Doc, Element).SetTextFormat(0, useDocumentFormat <> 0, textFormat)
         End Function
-        Public Function SetTextJustification(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("Note.SetTextJustification")
+        ''' <summary>swTextJustification_e: 1 left, 2 centre, 3 right.</summary>
+        Public Function SetTextJustification(Justification As Integer) As Boolean
+            Element.SetAttributeValue("justification", Justification)
+            Return True
         End Function
         Public Function GetText() As String
             Return CStr(Element.Attribute("text"))

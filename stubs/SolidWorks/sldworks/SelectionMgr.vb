@@ -11,24 +11,40 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetSelectedObjectCount2(mark As Integer) As Integer
             Return Doc.Selection.Count
         End Function
-        ''' <summary>The swSelectType_e of the 1-based index-th selected object; 0 when there is none.</summary>
+        ''' <summary>The swSelectType_e of the 1-based index-th selected object: 14 dimension, 15
+        ''' note, 12 drawing view; 0 when there is none.</summary>
         Public Function GetSelectedObjectType3(index As Integer, mark As Integer) As Integer
             If index < 1 OrElse index > Doc.Selection.Count Then Return 0
-            If TypeOf Doc.Selection(index - 1) Is DisplayDimension Then Return swSelectType_e.swSelDIMENSIONS
-            Throw New NotImplementedException("SelectionMgr.GetSelectedObjectType3 of " & Doc.Selection(index - 1).GetType.Name)
+            Dim selected = Doc.Selection(index - 1)
+            If TypeOf selected Is DisplayDimension Then Return swSelectType_e.swSelDIMENSIONS
+            Select Case TryCast(selected, XElement)?.Name.LocalName
+                Case "note" : Return 15
+                Case "view" : Return 12
+                Case "dimension" : Return 14
+            End Select
+            Throw New NotImplementedException("SelectionMgr.GetSelectedObjectType3 of " & selected.GetType.Name)
         End Function
+        ''' <summary>The selected object; a selected element as its Note, View or Annotation.</summary>
         Public Function GetSelectedObject6(index As Integer, mark As Integer) As Object
             If index < 1 OrElse index > Doc.Selection.Count Then Return Nothing
-            Return Doc.Selection(index - 1)
+            Dim el = TryCast(Doc.Selection(index - 1), XElement)
+            If el Is Nothing Then Return Doc.Selection(index - 1)
+            Dim drawing = CType(Doc, ModelDoc2)
+            Select Case el.Name.LocalName
+                Case "note" : Return New Note(drawing, el)
+                Case "view" : Return New View(drawing, el)
+            End Select
+            If IsAnnotation(el) Then Return New Annotation(drawing, el)
+            Return el
         End Function
         Public Function CreateSelectData() As Object
-            Throw New NotImplementedException("SelectionMgr.CreateSelectData")
+            Return New SelectData
         End Function
-        Public Function GetSelectedObjectCount() As Object
-            Throw New NotImplementedException("SelectionMgr.GetSelectedObjectCount")
+        Public Function GetSelectedObjectCount() As Integer
+            Return Doc.Selection.Count
         End Function
-        Public Function GetSelectedObjectType(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SelectionMgr.GetSelectedObjectType")
+        Public Function GetSelectedObjectType(Index As Integer) As Integer
+            Return GetSelectedObjectType3(Index, -1)
         End Function
     End Class
 End Namespace

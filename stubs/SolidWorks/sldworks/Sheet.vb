@@ -32,11 +32,14 @@ Namespace SolidWorks.Interop.sldworks
             If code < 0 OrElse code > 11 Then Return {Num(el, "width", 0.297), Num(el, "height", 0.21)}
             Return {mm(code)(0) / 1000, mm(code)(1) / 1000}
         End Function
-        Public Function SetName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("Sheet.SetName")
+        ''' <summary>Renames the sheet; False when another sheet of the drawing has that name.</summary>
+        Public Function SetName(NameIn As String) As Boolean
+            If Doc.Sheets.Any(Function(s) s IsNot Element AndAlso String.Equals(CStr(s.Attribute("name")), NameIn, StringComparison.OrdinalIgnoreCase)) Then Return False
+            Element.SetAttributeValue("name", NameIn)
+            Return True
         End Function
-        Public Function GetSheetFormatName() As Object
-            Throw New NotImplementedException("Sheet.GetSheetFormatName")
+        Public Function GetSheetFormatName() As String
+            Return If(CStr(Element.Element("format")?.Attribute("name")), "")
         End Function
         Public Function GetTemplateSketch() As Object
             Throw New NotImplementedException("Sheet.GetTemplateSketch")

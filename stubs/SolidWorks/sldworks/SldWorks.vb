@@ -137,8 +137,10 @@ Namespace SolidWorks.Interop.sldworks
             Documents.Add(doc)
             Return doc
         End Function
-        Public Function GetCurrentMacroPathName() As Object
-            Throw New NotImplementedException("SldWorks.GetCurrentMacroPathName")
+        ''' <summary>The macro that runs SWXHelper: SWXHelper.swp beside the program (the program
+        ''' restarts itself through it).</summary>
+        Public Function GetCurrentMacroPathName() As String
+            Return WindowsPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SWXHelper.swp"))
         End Function
         ''' <summary>SLDWORKS_REVISION, default 32.1.0 (SolidWorks 2024 SP1).</summary>
         Public Function RevisionNumber() As String
