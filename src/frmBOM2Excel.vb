@@ -656,7 +656,7 @@ Public Class frmBOM2Excel
 
         'Clear RAM
         GC.Collect()
-        GC.WaitForFullGCComplete()
+        GC.WaitForPendingFinalizers()
 
         'return to form
         Me.Show()

@@ -671,7 +671,7 @@ ErrorHandler:
         Return temp3
     End Function
 
-    Async Sub AnalyticDataSender(Optional ByVal CurrentForm As String = "")
+    Async Sub AnalyticDataSender(ByVal CurrentForm As String)
         If URLExist("https://www.tools-vendor.example/PHP/AnalyticsDataSender.php") Then
 
             Try

@@ -7,6 +7,13 @@
 '     <configuration name="Default" active="1">                   (type: swCustomInfoType_e)
 '       <property name="Cost" type="30" value="$PRP:&quot;Material&quot;"/>
 '     </configuration>
+'     <feature name="Bill of Materials1" type="BomFeat">        a feature (type: GetTypeName)
+'       <table header="top|bottom">                            a BOM table (Feature.vb, TableAnnotation.vb)
+'         <column type="202" width="0.015" hidden="1"/>        type: BOM column type; width m
+'         <row height="0.006" hidden="1"><cell>1</cell>        cells in column order
+'           <component name="Bracket-1" file="Bracket.SLDPRT" configuration="Default"/>
+'         </row>                                               the row's components
+'     <sheet name="Sheet1"><view name="Drawing View1" model="Bracket.SLDPRT" configuration="Default"/>
 '     ...
 '   </document>
 '
@@ -26,6 +33,15 @@ Namespace SolidWorks.Interop.sldworks
 
         Friend Function NativePath(path As String) As String
             Return path.Replace("\"c, "/"c)
+        End Function
+
+        ''' <summary>
+        ''' The full Windows-style path of a file a document names (a component's or a view's
+        ''' model): a relative name is taken from the document's folder.
+        ''' </summary>
+        Friend Function ReferencedPath(owner As ModelDoc, file As String) As String
+            Dim folder = IO.Path.GetDirectoryName(NativePath(owner.PathName))
+            Return WindowsPath(IO.Path.GetFullPath(IO.Path.Combine(folder, NativePath(file))))
         End Function
 
         ''' <summary>

@@ -129,6 +129,19 @@ Namespace SolidWorks.Interop.swconst
         swSFSymbolRoughnessSpacing = 6
     End Enum
 
+    Public Enum swTableHeaderPosition_e
+        swTableHeader_None = 0
+        swTableHeader_Top = 1
+        swTableHeader_Bottom = 2
+    End Enum
+
+    Public Enum swTableItemInsertPosition_e
+        swTableItemInsertPosition_First = 1
+        swTableItemInsertPosition_Last = 2
+        swTableItemInsertPosition_Before = 3
+        swTableItemInsertPosition_After = 4
+    End Enum
+
     Public Enum swToolboxPartType_e
         swToolboxStandardPart = 1
         swNotAToolboxPart = 0

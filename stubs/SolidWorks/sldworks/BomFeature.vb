@@ -2,15 +2,30 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class BomFeature
         Implements IBomFeature
+        ''' <summary>The BomFeat feature; its &lt;table&gt; children are the tables (Host.vb).</summary>
+        Friend ReadOnly Feature As Feature
+
+        Friend Sub New(feature As Feature)
+            Me.Feature = feature
+        End Sub
+
         Public Function GetTableAnnotationCount() As Object Implements IBomFeature.GetTableAnnotationCount
-            Throw New NotImplementedException("BomFeature.GetTableAnnotationCount")
+            Return Feature.Element.Elements("table").Count
         End Function
-        Public Function IGetTableAnnotations(Optional arg1 As Object = Nothing) As Object Implements IBomFeature.IGetTableAnnotations
-            Throw New NotImplementedException("BomFeature.IGetTableAnnotations")
+        ''' <summary>As the interop gives it to .NET: the first of Count tables.</summary>
+        Public Function IGetTableAnnotations(Optional count As Object = Nothing) As Object Implements IBomFeature.IGetTableAnnotations
+            Return GetTableAnnotations().FirstOrDefault
         End Function
-        Public Function GetTableAnnotations() As Object
-            Throw New NotImplementedException("BomFeature.GetTableAnnotations")
+        Public Function GetTableAnnotations() As Object()
+            Return Feature.Element.Elements("table").Select(Function(t) New BomTableAnnotation(t, Feature.Owner)).ToArray
         End Function
-        Public Property [Name] As Object
+        Public Property [Name] As String
+            Get
+                Return Feature.Name
+            End Get
+            Set(value As String)
+                Feature.Name = value
+            End Set
+        End Property
     End Class
 End Namespace

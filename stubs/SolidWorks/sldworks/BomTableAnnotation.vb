@@ -2,8 +2,13 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class BomTableAnnotation
         Inherits TableAnnotation
-        Public Function GetComponents(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("BomTableAnnotation.GetComponents")
+        Friend Sub New(table As XElement, owner As ModelDoc2)
+            MyBase.New(table, owner)
+        End Sub
+        ''' <summary>The row's &lt;component&gt;s, or Nothing for a row without (the header).</summary>
+        Public Function GetComponents(row As Integer) As Object
+            Dim comps = Rows()(row).Elements("component").Select(Function(c) CObj(New Component2(c, Owner))).ToArray
+            Return If(comps.Length = 0, Nothing, comps)
         End Function
         Public Function GetColumnType(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("BomTableAnnotation.GetColumnType")

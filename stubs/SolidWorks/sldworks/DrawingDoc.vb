@@ -5,11 +5,16 @@ Namespace SolidWorks.Interop.sldworks
         Public Function InsertTableAnnotation2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing) As Object
             Throw New NotImplementedException("DrawingDoc.InsertTableAnnotation2")
         End Function
-        Public Function FeatureByName(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("DrawingDoc.FeatureByName")
+        ''' <summary>The feature of that name on any level, or Nothing.</summary>
+        Public Function FeatureByName(name As String) As Feature
+            Return Feature.Make(Xml.Root.Descendants("feature").FirstOrDefault(Function(f) CStr(f.Attribute("name")) = name), Me)
         End Function
-        Public Function GetViews() As Object
-            Throw New NotImplementedException("DrawingDoc.GetViews")
+        ''' <summary>
+        ''' One array per &lt;sheet&gt;: the sheet's own view first, then its &lt;view&gt;s.
+        ''' </summary>
+        Public Function GetViews() As Object()
+            Return Xml.Root.Elements("sheet").Select(
+                Function(s) CObj((New XElement() {s}).Concat(s.Elements("view")).Select(Function(v) New View(v, Me)).ToArray)).ToArray
         End Function
         Public Function SuppressView() As Object
             Throw New NotImplementedException("DrawingDoc.SuppressView")

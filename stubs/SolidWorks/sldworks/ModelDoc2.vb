@@ -8,9 +8,11 @@ Namespace SolidWorks.Interop.sldworks
             If TypeOf Me Is AssemblyDoc Then Return swDocumentTypes_e.swDocASSEMBLY
             Return swDocumentTypes_e.swDocDRAWING
         End Function
-        Public Function ActiveView() As Object
-            Throw New NotImplementedException("ModelDoc2.ActiveView")
+        ''' <summary>The document's one graphics view (the stand-in draws nothing).</summary>
+        Public Function ActiveView() As ModelView
+            Return _activeView
         End Function
+        Private ReadOnly _activeView As New ModelView
         Public Function GetCurrentSheet() As Object
             Throw New NotImplementedException("ModelDoc2.GetCurrentSheet")
         End Function
@@ -102,8 +104,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ClearSelection2(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.ClearSelection2")
         End Function
-        Public Function FirstFeature() As Object
-            Throw New NotImplementedException("ModelDoc2.FirstFeature")
+        ''' <summary>The first top-level &lt;feature&gt; of the document, or Nothing.</summary>
+        Public Function FirstFeature() As Feature
+            Return Feature.Make(Xml.Root.Element("feature"), Me)
         End Function
         Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("ModelDoc2.SetUserPreferenceToggle")

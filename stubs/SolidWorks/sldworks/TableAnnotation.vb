@@ -1,74 +1,150 @@
 ' Stand-in for the SolidWorks API type TableAnnotation: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class TableAnnotation
-        Public Function SetRowHeight(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetRowHeight")
+        ''' <summary>
+        ''' The table's element: &lt;table header="top|bottom"&gt; holding &lt;column type width
+        ''' hidden&gt; and &lt;row height hidden&gt; elements, each row one &lt;cell&gt; per column
+        ''' (cell text; font and size attributes for its text format). Row and column indexes
+        ''' count hidden ones too, except Text2 with IncludeHidden False.
+        ''' </summary>
+        Friend Table As XElement
+        Friend Owner As ModelDoc2
+
+        Friend Sub New(table As XElement, owner As ModelDoc2)
+            Me.Table = table
+            Me.Owner = owner
+        End Sub
+
+        Private Function Columns() As List(Of XElement)
+            Return Table.Elements("column").ToList
+        End Function
+        Friend Function Rows() As List(Of XElement)
+            Return Table.Elements("row").ToList
+        End Function
+        Private Shared Function Hidden(e As XElement) As Boolean
+            Return CStr(e.Attribute("hidden")) = "1"
+        End Function
+        Private Function Cell(row As Integer, column As Integer) As XElement
+            Return Rows()(row).Elements("cell").ElementAt(column)
+        End Function
+        Private Function HeaderRow() As Integer
+            Return If(GetHeaderStyle() = swTableHeaderPosition_e.swTableHeader_Bottom, Rows.Count - 1, 0)
+        End Function
+
+        Public Function SetRowHeight(row As Integer, height As Double, options As Integer) As Boolean
+            Rows()(row).SetAttributeValue("height", height)
+            Return True
         End Function
         Public Function GeneralTableFeature() As Object
             Throw New NotImplementedException("TableAnnotation.GeneralTableFeature")
         End Function
-        Public Function SetColumnWidth(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetColumnWidth")
+        ''' <summary>Width in metres.</summary>
+        Public Function SetColumnWidth(column As Integer, width As Double, options As Integer) As Boolean
+            Columns()(column).SetAttributeValue("width", width)
+            Return True
         End Function
-        Public Function TotalColumnCount() As Object
-            Throw New NotImplementedException("TableAnnotation.TotalColumnCount")
+        Public Function TotalColumnCount() As Integer
+            Return Columns.Count
         End Function
-        Public Function GetHeaderStyle() As Object
-            Throw New NotImplementedException("TableAnnotation.GetHeaderStyle")
+        ''' <summary>swTableHeaderPosition_e: 1 top (the default), 2 bottom.</summary>
+        Public Function GetHeaderStyle() As Integer
+            Return If(CStr(Table.Attribute("header")) = "bottom", swTableHeaderPosition_e.swTableHeader_Bottom, swTableHeaderPosition_e.swTableHeader_Top)
         End Function
-        Public Function TotalRowCount() As Object
-            Throw New NotImplementedException("TableAnnotation.TotalRowCount")
+        Public Function TotalRowCount() As Integer
+            Return Rows.Count
         End Function
-        Public Function GetColumnTitle2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetColumnTitle2")
+        ''' <summary>The column's text in the header row.</summary>
+        Public Function GetColumnTitle2(column As Integer, useComputedIndex As Boolean) As String
+            Return Cell(HeaderRow, column).Value
         End Function
-        Public Function RowHidden(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.RowHidden")
+        Public Function RowHidden(row As Integer) As Boolean
+            Return Hidden(Rows()(row))
         End Function
-        Public Function Text2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.Text2")
+        ''' <summary>With IncludeHidden False the indexes count only rows and columns shown.</summary>
+        Public Function Text2(row As Integer, column As Integer, includeHidden As Boolean) As String
+            If includeHidden Then Return Text(row, column)
+            Dim shownRow = Rows.Where(Function(r) Not Hidden(r)).ElementAt(row)
+            Dim shownColumn = Columns.FindAll(Function(c) Not Hidden(c))(column)
+            Return shownRow.Elements("cell").ElementAt(Columns.IndexOf(shownColumn)).Value
         End Function
-        Public Function ColumnCount() As Object
-            Throw New NotImplementedException("TableAnnotation.ColumnCount")
+        ''' <summary>The columns shown (hidden ones left out).</summary>
+        Public Function ColumnCount() As Integer
+            Return Columns.Where(Function(c) Not Hidden(c)).Count
         End Function
-        Public Function DeleteColumn2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.DeleteColumn2")
+        Public Function DeleteColumn2(column As Integer, deleteFromTable As Boolean) As Boolean
+            Columns()(column).Remove()
+            For Each r In Rows()
+                r.Elements("cell").ElementAt(column).Remove()
+            Next
+            Return True
         End Function
-        Public Function GetColumnWidth(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetColumnWidth")
+        Public Function GetColumnWidth(column As Integer) As Double
+            Return If(CType(Columns()(column).Attribute("width"), Double?), 0)
         End Function
-        Public Function GetRowHeight(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetRowHeight")
+        Public Function GetRowHeight(row As Integer) As Double
+            Return If(CType(Rows()(row).Attribute("height"), Double?), 0)
         End Function
-        Public Function GetCellTextFormat(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetCellTextFormat")
+        ''' <summary>The cell's font and size (points), Century Gothic 10 where it names none.</summary>
+        Public Function GetCellTextFormat(row As Integer, column As Integer) As TextFormat
+            Dim c = Cell(row, column)
+            Return New TextFormat With {.TypeFaceName = If(CStr(c.Attribute("font")), "Century Gothic"),
+                                        .CharHeightInPts = If(CType(c.Attribute("size"), Double?), 10)}
         End Function
-        Public Function InsertColumn2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.InsertColumn2")
+        ''' <summary>
+        ''' Where: swTableItemInsertPosition_e (1 first, 2 last, 3 before, 4 after Index). The new
+        ''' column gets the title in the header row, empty cells and its neighbour's width.
+        ''' </summary>
+        Public Function InsertColumn2(where As Integer, index As Integer, title As String, widthStyle As Object) As Boolean
+            Dim count = TotalColumnCount()
+            Dim at As Integer
+            Select Case where
+                Case swTableItemInsertPosition_e.swTableItemInsertPosition_First : at = 0
+                Case swTableItemInsertPosition_e.swTableItemInsertPosition_Last : at = count
+                Case swTableItemInsertPosition_e.swTableItemInsertPosition_Before : at = index
+                Case Else : at = index + 1
+            End Select
+            at = Math.Max(0, Math.Min(at, count))
+            Dim neighbour = Columns()(Math.Max(at - 1, 0))
+            Dim column = New XElement("column", New XAttribute("width", GetColumnWidth(Math.Max(at - 1, 0))))
+            If at = count Then neighbour.AddAfterSelf(column) Else Columns()(at).AddBeforeSelf(column)
+            Dim header = HeaderRow()
+            Dim rowList = Rows()
+            For r = 0 To rowList.Count - 1
+                Dim newCell = New XElement("cell", If(r = header, title, ""))
+                If at = count Then rowList(r).Elements("cell").Last.AddAfterSelf(newCell) Else rowList(r).Elements("cell").ElementAt(at).AddBeforeSelf(newCell)
+            Next
+            Return True
         End Function
-        Public Function SetLockColumnWidth(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetLockColumnWidth")
+        ''' <summary>A locked width does not follow the text (attribute locked="1").</summary>
+        Public Function SetLockColumnWidth(column As Integer, lock As Boolean) As Boolean
+            Columns()(column).SetAttributeValue("locked", If(lock, "1", Nothing))
+            Return True
         End Function
-        Public Function SetCellTextFormat(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetCellTextFormat")
+        ''' <summary>UseDocFormat True drops the cell's own format, else Format's font and size are kept.</summary>
+        Public Function SetCellTextFormat(row As Integer, column As Integer, useDocFormat As Boolean, format As TextFormat) As Boolean
+            Dim c = Cell(row, column)
+            c.SetAttributeValue("font", If(useDocFormat, Nothing, format.TypeFaceName))
+            c.SetAttributeValue("size", If(useDocFormat, Nothing, format.CharHeightInPts))
+            Return True
         End Function
-        Public Function RowCount() As Object
-            Throw New NotImplementedException("TableAnnotation.RowCount")
+        ''' <summary>The rows shown (hidden ones left out).</summary>
+        Public Function RowCount() As Integer
+            Return Rows.Where(Function(r) Not Hidden(r)).Count
         End Function
-        Public Default Property [Text](row As Integer, column As Integer) As Object
+        Public Default Property [Text](row As Integer, column As Integer) As String
             Get
-                Throw New NotImplementedException("TableAnnotation.[Text]")
+                Return Cell(row, column).Value
             End Get
-            Set(value As Object)
-                Throw New NotImplementedException("TableAnnotation.[Text]")
+            Set(value As String)
+                Cell(row, column).Value = If(value, "")
             End Set
         End Property
-        Public Property ColumnHidden(Optional arg1 As Object = Nothing) As Object
+        Public Property ColumnHidden(column As Integer) As Boolean
             Get
-                Throw New NotImplementedException("TableAnnotation.ColumnHidden")
+                Return Hidden(Columns()(column))
             End Get
-            Set(value As Object)
-                Throw New NotImplementedException("TableAnnotation.ColumnHidden")
+            Set(value As Boolean)
+                Columns()(column).SetAttributeValue("hidden", If(value, "1", Nothing))
             End Set
         End Property
     End Class

@@ -1,14 +1,28 @@
 ' Stand-in for the SolidWorks API type View: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class View
+        ''' <summary>A &lt;view name model configuration&gt;, or the &lt;sheet&gt; for the sheet's own view.</summary>
+        Friend Element As XElement
+        Friend Owner As ModelDoc2
+
+        Friend Sub New(element As XElement, owner As ModelDoc2)
+            Me.Element = element
+            Me.Owner = owner
+        End Sub
+
+        ''' <summary>The full path of the model shown, "" for a sheet.</summary>
+        Public Function GetReferencedModelName() As String
+            Dim model = CStr(Element.Attribute("model"))
+            Return If(model Is Nothing, "", ReferencedPath(Owner, model))
+        End Function
         Public Function GetNextView() As Object
             Throw New NotImplementedException("View.GetNextView")
         End Function
         Public Function ReferencedDocument() As Object
             Throw New NotImplementedException("View.ReferencedDocument")
         End Function
-        Public Function ReferencedConfiguration() As Object
-            Throw New NotImplementedException("View.ReferencedConfiguration")
+        Public Function ReferencedConfiguration() As String
+            Return If(CStr(Element.Attribute("configuration")), "")
         End Function
         Public Function GetFirstDisplayDimension() As Object
             Throw New NotImplementedException("View.GetFirstDisplayDimension")

@@ -1,0 +1,234 @@
+Imports System.Reflection
+Imports System.Drawing
+Imports ClosedXML.Excel
+
+' The tests share the program's globals (swApp, swModelDoc): one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Issue 10: the drawing menu's BOM tools BOM2Excel (with its profiles), BOMCrypt and IsDrawn on
+''' the sample drawing's BOM "Bill of Materials1" (stubs/SolidWorks/samples/Bracket.SLDDRW).
+''' </summary>
+Public Class DrawingBomToolsTests
+
+    Private Const Bom As String = "Bill of Materials1"
+
+    ''' <summary>The text of a message box (Mono's MessageBoxForm keeps it in a field).</summary>
+    Private Shared Function MessageText(f As Form) As String
+        Dim field = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
+    End Function
+
+    Private Shared Function IsMessageBox(f As Form) As Boolean
+        Return f.GetType.Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>Answers a message box with the button of that result.</summary>
+    Private Shared Sub Answer(f As Form, result As DialogResult)
+        f.DialogResult = result
+        f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Acts on the tool form from its message loop, then closes it quietly; what the action
+    ''' throws is kept for Rethrow, as a throw there would end the dialog by the user's close.
+    ''' </summary>
+    Private Sub Drive(frm As Form, action As Action)
+        frm.BeginInvoke(Sub()
+                            Try
+                                action()
+                            Catch ex As Exception
+                                failure = ex
+                            Finally
+                                CloseQuietly(frm)
+                            End Try
+                        End Sub)
+    End Sub
+    Private failure As Exception
+
+    Private Sub Rethrow()
+        If failure IsNot Nothing Then Throw New Exception("in the form: " & failure.Message, failure)
+    End Sub
+
+    ''' <summary>The BOM table of the sample drawing's model, as the tools change it.</summary>
+    Private Shared Function Table(doc As ModelDoc2) As XElement
+        Return doc.Xml.Root.Elements("feature").Single(Function(f) f.@name = Bom).Element("table")
+    End Function
+
+    Private Shared Function Titles(doc As ModelDoc2) As String()
+        Return Table(doc).Elements("row").First.Elements("cell").Select(Function(c) c.Value).ToArray
+    End Function
+
+    ''' <summary>The texts of one column of the table, header row first.</summary>
+    Private Shared Function ColumnTexts(doc As ModelDoc2, title As String) As String()
+        Dim i = Array.IndexOf(Titles(doc), title)
+        Return Table(doc).Elements("row").Select(Function(r) r.Elements("cell").ElementAt(i).Value).ToArray
+    End Function
+
+    ' ---------------------------------------------------------------- BOM2Excel
+
+    <Fact>
+    Sub BOM2ExcelWritesTheCheckedColumnsFromTheFirstRowIntoANewWorkbook()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim folder = Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
+        DriveModal(Sub() Call New frmBOM2Excel().ShowDialog(),
+            Sub(f)
+                Dim frm = TryCast(f, frmBOM2Excel)
+                If frm Is Nothing Then Return
+                Drive(frm, Sub()
+                                    Assert.Equal(Bom, frm.cboBOMList.Text)
+                                    frm.txtOutputPath.Text = folder & "\"
+                                    frm.txtBOMFilename.Text = "Bracket BOM"
+                                    frm.chkNewFile.Checked = True
+                                    frm.chkSkipTitle.Checked = True
+                                    frm.txtFirstRow.Value = 3
+                                    CType(frm.pnlTransfer.Controls("chkColumn2"), CheckBox).Checked = False
+                                    frm.cmdSaveBOM2Excel.PerformClick()
+                                End Sub)
+            End Sub)
+        Rethrow()
+        Using wb As New XLWorkbook(Path.Combine(folder, "Bracket BOM.xlsx"))
+            Dim ws = wb.Worksheets.First
+            ' Title row skipped, hidden row 3 left out; DESCRIPTION (column C) unchecked.
+            Assert.Equal({"", "1", "2", ""}, {2, 3, 4, 5}.Select(Function(r) ws.Cell(r, "A").GetString).ToArray)
+            Assert.Equal("BR-100", ws.Cell(3, "B").GetString)
+            Assert.Equal("", ws.Cell(3, "C").GetString)
+            Assert.Equal("AC-2002", ws.Cell(4, "E").GetString)
+            Assert.Equal("Steel", ws.Cell(3, "G").GetString)
+        End Using
+    End Sub
+
+    ''' <summary>A column's control of BOM2Excel's transfer panel.</summary>
+    Private Shared Function Transfer(Of T As Control)(frm As frmBOM2Excel, name As String, column As Integer) As T
+        Return CType(frm.pnlTransfer.Controls(name & column), T)
+    End Function
+
+    <Fact>
+    Sub BOM2ExcelProfilesAreAddedChosenSavedAndDeleted()
+        StartOn("Bracket.SLDDRW")
+        Dim profile = "Shop" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim messages As New List(Of String)
+        Dim chosen As New List(Of String)
+        DriveModal(Sub() Call New frmBOM2Excel().ShowDialog(),
+            Sub(f)
+                If IsMessageBox(f) Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.Yes)
+                ElseIf TypeOf f Is frmInputbox Then
+                    Dim box = CType(f, frmInputbox)
+                    box.BeginInvoke(Sub()
+                                        box.txtInputtext.Text = "default"   ' refused: reserved
+                                        box.btnOK.PerformClick()
+                                        box.txtInputtext.Text = profile
+                                        box.btnOK.PerformClick()
+                                    End Sub)
+                ElseIf TypeOf f Is frmBOM2Excel Then
+                    Dim frm = CType(f, frmBOM2Excel)
+                    Dim state = Function() String.Join(",", frm.txtFirstRow.Value, frm.chkSkipTitle.Checked,
+                                                       Transfer(Of CheckBox)(frm, "chkColumn", 2).Checked, Transfer(Of TextBox)(frm, "txtTargetColumn", 0).Text)
+                    Drive(frm, Sub()
+                                   frm.txtFirstRow.Value = 5
+                                   frm.chkSkipTitle.Checked = True
+                                   Transfer(Of CheckBox)(frm, "chkColumn", 2).Checked = False
+                                   Transfer(Of TextBox)(frm, "txtTargetColumn", 0).Text = "K"
+                                   frm.btnAdd.PerformClick()
+                                   chosen.Add(frm.cbProfiles.Text)
+                                   frm.cbProfiles.SelectedItem = "Default"
+                                   chosen.Add(state())
+                                   frm.cbProfiles.SelectedItem = profile
+                                   chosen.Add(state())
+                                   frm.txtFirstRow.Value = 7
+                                   frm.btnSaveProfile.PerformClick()
+                                   chosen.Add(ReadSingleUserSettings("BOM2Excel-Profiles", profile & "_FirstRow"))
+                                   frm.btnDeleteProfile.PerformClick()
+                                   chosen.Add(CStr(frm.cbProfiles.Items.Contains(profile)))
+                               End Sub)
+                End If
+            End Sub)
+        Rethrow()
+        Assert.Equal({profile, "1,False,True,A", "5,True,False,K", "7", "False"}, chosen)
+        Assert.Equal(3, messages.Count)   ' the refused name, saved, the delete question
+        Assert.Equal("", ReadSingleUserSettings("BOM2Excel-Profiles", profile & "_SkipTitle"))
+    End Sub
+
+    ' ---------------------------------------------------------------- IsDrawn
+
+    <Fact>
+    Sub IsDrawnColoursTheRowsWhoseComponentAViewShows()
+        StartOn("Bracket.SLDDRW")
+        Dim colours As Color() = Nothing
+        Dim sizing As DataGridViewAutoSizeColumnsMode
+        DriveModal(Sub() Call New frmIsDrawn().ShowDialog(),
+            Sub(f)
+                Dim frm = TryCast(f, frmIsDrawn)
+                If frm Is Nothing Then Return
+                Drive(frm, Sub()
+                               ' The views are read in the background while the form loads.
+                               While frm.bgwLoadDrawingInfos.IsBusy
+                                   Application.DoEvents()
+                               End While
+                               frm.cmbBOM.SelectedItem = Bom
+                               colours = frm.dgvBOM.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Style.BackColor).ToArray
+                               frm.rbFill.Checked = True
+                               sizing = frm.dgvBOM.AutoSizeColumnsMode
+                           End Sub)
+            End Sub)
+        Rethrow()
+        ' Header, Bracket-1 (Default: drawn on Sheet1), Bracket-2 (Long: in no view), a hidden row.
+        Assert.Equal({Color.Empty, Color.LightGreen, Color.Empty, Color.Empty}, colours)
+        Assert.Equal(DataGridViewAutoSizeColumnsMode.Fill, sizing)
+    End Sub
+
+    ' ---------------------------------------------------------------- BOMCrypt
+
+    ''' <summary>Answers VB's InputBox with the text and its OK button.</summary>
+    Private Shared Sub AnswerInputBox(f As Form, text As String)
+        Dim all = f.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control).Concat({c})).ToList
+        all.OfType(Of TextBox).Single.Text = text
+        all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+    End Sub
+
+    <Fact>
+    Sub BOMCryptWritesTheAlternativeManufacturerAndTheEncryptedOrderNumberForCheckedRows()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim key As String = Nothing
+        Dim written As String()() = Nothing
+        DriveModal(Sub() Call New frmBOMCrypt().ShowDialog(),
+            Sub(f)
+                If IsMessageBox(f) Then
+                    Answer(f, DialogResult.OK)
+                ElseIf TypeOf f Is frmBOMCrypt Then
+                    Dim frm = CType(f, frmBOMCrypt)
+                    Drive(frm, Sub()
+                                   frm.cboBOMList.SelectedItem = Bom
+                                   frm.tglLockMasterCryptCode.Checked = False   ' the InputBox: EDIT
+                                   frm.cmdGenerateCode.PerformClick()
+                                   key = frm.txtMasterCryptCode.Text
+                                   frm.cboManufacturer.Text = "MANUFACTURER"
+                                   frm.cboOrderNr.Text = "ORDER NO."
+                                   frm.txtALTManufacturer.Text = "Our Company"
+                                   frm.obEncrypt.Checked = True
+                                   frm.cmdUncheckAll.PerformClick()
+                                   frm.lstBOMSelect.Items(0).Checked = True
+                                   frm.cmdSetPartCrypt.PerformClick()
+                                   written = {ColumnTexts(doc, "MANUFACTURER'"), ColumnTexts(doc, "ORDER NO.'")}
+                                   frm.cmdDelPartCrypt.PerformClick()
+                               End Sub)
+                ElseIf f.Controls.OfType(Of TextBox).Any Then
+                    AnswerInputBox(f, "EDIT")
+                End If
+            End Sub)
+        Rethrow()
+        Assert.Matches("^[0-9A-Za-z]{36}$", key)
+        ' Row 1 checked: alternative name and encrypted number; row 2 copied; the hidden row too.
+        Assert.Equal({"MANUFACTURER'", "Our Company", "Acme", ""}, written(0))
+        Assert.Equal("ORDER NO.'", written(1)(0))
+        Assert.Equal("AC-1001", CleanEncryptSTR(written(1)(1), key, False))
+        Assert.NotEqual("AC-1001", written(1)(1))
+        Assert.Equal("AC-2002", written(1)(2))
+        ' Remove took the added columns away again; the hidden column is shown since the start.
+        Assert.Equal({"ITEM NO.", "PART NUMBER", "DESCRIPTION", "MANUFACTURER", "ORDER NO.", "QTY.", "MATERIAL"}, Titles(doc))
+        Assert.DoesNotContain(Table(doc).Elements("column"), Function(c) c.@hidden = "1")
+    End Sub
+
+End Class
