@@ -151,6 +151,98 @@ Public Class DrawingBomToolsTests
         Assert.Equal("", ReadSingleUserSettings("BOM2Excel-Profiles", profile & "_SkipTitle"))
     End Sub
 
+    <Fact>
+    Sub BOM2ExcelFillsAnOpenedTemplateAndSavesItAsAWorkbook()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim folder = Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
+        Dim template = Path.Combine(folder, "Parts list.xltx")
+        Using book As New XLWorkbook()
+            book.AddWorksheet("Parts").Cell("A1").Value = "Parts list"
+            book.SaveAs(template)
+        End Using
+        DriveModal(Sub() Call New frmBOM2Excel().ShowDialog(),
+            Sub(f)
+                Dim frm = TryCast(f, frmBOM2Excel)
+                If frm Is Nothing Then Return
+                Drive(frm, Sub()
+                               frm.txtOutputPath.Text = folder & "\"
+                               frm.txtBOMFilename.Text = "Filled"
+                               frm.chkNewFile.Checked = False
+                               frm.txtExcelFile.Text = template.Replace("/", "\")
+                               frm.txtFirstRow.Value = 2
+                               frm.btnOpenTemplate.PerformClick()
+                               frm.cmdSaveBOM2Excel.PerformClick()
+                           End Sub)
+            End Sub)
+        Rethrow()
+        Using wb As New XLWorkbook(Path.Combine(folder, "Filled.xlsx"))
+            Dim ws = wb.Worksheet("Parts")
+            Assert.Equal({"Parts list", "ITEM NO.", "1", "2"}, {1, 2, 3, 4}.Select(Function(r) ws.Cell(r, "A").GetString).ToArray)
+            Assert.Equal("QTY.", ws.Cell(2, "F").GetString)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub BOM2ExcelStopsOnATargetColumnGivenTwiceAndOnAFileNotToBeOverwritten()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim folder = Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
+        Dim existing = Path.Combine(folder, "Kept.xlsx")
+        File.WriteAllText(existing, "not a workbook")
+        Dim messages As New List(Of String)
+        DriveModal(Sub() Call New frmBOM2Excel().ShowDialog(),
+            Sub(f)
+                If IsMessageBox(f) Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.No)
+                ElseIf TypeOf f Is frmBOM2Excel Then
+                    Dim frm = CType(f, frmBOM2Excel)
+                    Drive(frm, Sub()
+                                   frm.txtOutputPath.Text = folder & "\"
+                                   frm.chkNewFile.Checked = True
+                                   frm.txtBOMFilename.Text = "Twice"
+                                   Transfer(Of TextBox)(frm, "txtTargetColumn", 3).Text = "B"
+                                   frm.cmdSaveBOM2Excel.PerformClick()
+                                   frm.txtBOMFilename.Text = "Kept"
+                                   frm.cmdSaveBOM2Excel.PerformClick()
+                               End Sub)
+                End If
+            End Sub)
+        Rethrow()
+        Assert.Equal({ReadFromLanguageFile("frmBOM2Excel", "*1411"), ReadFromLanguageFile("frmBOM2Excel", "*1436")}, messages)
+        Assert.False(File.Exists(Path.Combine(folder, "Twice.xlsx")))
+        Assert.Equal("not a workbook", File.ReadAllText(existing))
+    End Sub
+
+    <Fact>
+    Sub OnADrawingWithoutABomAllThreeToolsGiveTheMessage()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        doc.Xml.Root.Elements("feature").Remove()
+        Dim messages As New List(Of String)
+        Dim opened As New List(Of Form)
+        DriveModal(AddressOf OpenMenuForCurrentFileType,
+            Sub(f)
+                If IsMessageBox(f) Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.OK)
+                ElseIf TypeOf f Is frmDrawing Then
+                    Dim menu = CType(f, frmDrawing)
+                    Drive(menu, Sub()
+                                    menu.btnBOM2Excel.PerformClick()
+                                    menu.btnBOMCrypt.PerformClick()
+                                    menu.btnIsDrawn.PerformClick()
+                                End Sub)
+                ElseIf TypeOf f Is frmIsDrawn Then
+                    opened.Add(f)
+                    f.BeginInvoke(Sub() CloseQuietly(f))
+                Else
+                    opened.Add(f)
+                End If
+            End Sub)
+        Rethrow()
+        Assert.Equal(Enumerable.Repeat(ReadFromLanguageFile("General", "*1005"), 3), messages)
+        Assert.Empty(opened.Where(Function(f) TypeOf f Is frmBOM2Excel OrElse TypeOf f Is frmBOMCrypt))
+    End Sub
+
     ' ---------------------------------------------------------------- IsDrawn
 
     <Fact>
