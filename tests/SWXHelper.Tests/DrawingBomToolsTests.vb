@@ -323,4 +323,46 @@ Public Class DrawingBomToolsTests
         Assert.DoesNotContain(Table(doc).Elements("column"), Function(c) c.@hidden = "1")
     End Sub
 
+    <Fact>
+    Sub BOMCryptChecksItsInputsInTurnAndKeepsTheKeyLockedWithoutEdit()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim word = "EDIT"
+        Dim messages As New List(Of String)
+        Dim locked As Boolean
+        DriveModal(Sub() Call New frmBOMCrypt().ShowDialog(),
+            Sub(f)
+                If IsMessageBox(f) Then
+                    messages.Add(MessageText(f))
+                    Answer(f, DialogResult.OK)
+                ElseIf TypeOf f Is frmBOMCrypt Then
+                    Dim frm = CType(f, frmBOMCrypt)
+                    Drive(frm, Sub()
+                                   frm.cboBOMList.SelectedItem = Bom
+                                   frm.tglLockMasterCryptCode.Checked = True
+                                   word = "edit it"
+                                   frm.tglLockMasterCryptCode.Checked = False
+                                   locked = frm.tglLockMasterCryptCode.Checked AndAlso frm.txtMasterCryptCode.ReadOnly
+                                   frm.txtMasterCryptCode.Text = ""
+                                   frm.obEncrypt.Checked = True
+                                   frm.cboManufacturer.SelectedIndex = -1
+                                   frm.cboOrderNr.SelectedIndex = -1
+                                   frm.cmdUncheckAll.PerformClick()
+                                   frm.cmdSetPartCrypt.PerformClick()   ' no row checked
+                                   frm.cmdCheckAll.PerformClick()
+                                   frm.cmdSetPartCrypt.PerformClick()   ' no column chosen
+                                   frm.cboManufacturer.Text = "MANUFACTURER"
+                                   frm.cmdSetPartCrypt.PerformClick()   ' no order number column
+                                   frm.cboOrderNr.Text = "ORDER NO."
+                                   frm.cmdSetPartCrypt.PerformClick()   ' no master key
+                               End Sub)
+                ElseIf f.Controls.OfType(Of TextBox).Any Then
+                    AnswerInputBox(f, word)
+                End If
+            End Sub)
+        Rethrow()
+        Assert.True(locked)
+        Assert.Equal({"*1524", "*1509", "*1510", "*1512", "*1508"}.Select(Function(k) ReadFromLanguageFile("frmBOMCrypt", k)), messages)
+        Assert.DoesNotContain(Titles(doc), Function(t) t.EndsWith("'"))
+    End Sub
+
 End Class
