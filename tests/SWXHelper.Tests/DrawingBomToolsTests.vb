@@ -152,7 +152,7 @@ Public Class DrawingBomToolsTests
     End Sub
 
     <Fact>
-    Sub BOM2ExcelFillsAnOpenedTemplateAndSavesItAsAWorkbook()
+    Sub BOM2ExcelFillsAnOpenedTemplateWithHiddenRowsAndSavesItAsAWorkbook()
         Dim doc = StartOn("Bracket.SLDDRW")
         Dim folder = Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
         Dim template = Path.Combine(folder, "Parts list.xltx")
@@ -170,6 +170,7 @@ Public Class DrawingBomToolsTests
                                frm.chkNewFile.Checked = False
                                frm.txtExcelFile.Text = template.Replace("/", "\")
                                frm.txtFirstRow.Value = 2
+                               frm.chkExportHiddenRows.Checked = True
                                frm.btnOpenTemplate.PerformClick()
                                frm.cmdSaveBOM2Excel.PerformClick()
                            End Sub)
@@ -177,7 +178,7 @@ Public Class DrawingBomToolsTests
         Rethrow()
         Using wb As New XLWorkbook(Path.Combine(folder, "Filled.xlsx"))
             Dim ws = wb.Worksheet("Parts")
-            Assert.Equal({"Parts list", "ITEM NO.", "1", "2"}, {1, 2, 3, 4}.Select(Function(r) ws.Cell(r, "A").GetString).ToArray)
+            Assert.Equal({"Parts list", "ITEM NO.", "1", "2", "3"}, {1, 2, 3, 4, 5}.Select(Function(r) ws.Cell(r, "A").GetString).ToArray)
             Assert.Equal("QTY.", ws.Cell(2, "F").GetString)
         End Using
     End Sub

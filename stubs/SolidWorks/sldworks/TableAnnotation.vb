@@ -104,9 +104,9 @@ Namespace SolidWorks.Interop.sldworks
                 Case Else : at = index + 1
             End Select
             at = Math.Max(0, Math.Min(at, count))
-            Dim neighbour = Columns()(Math.Max(at - 1, 0))
+            Dim cols = Columns()
             Dim column = New XElement("column", New XAttribute("width", GetColumnWidth(Math.Max(at - 1, 0))))
-            If at = count Then neighbour.AddAfterSelf(column) Else Columns()(at).AddBeforeSelf(column)
+            If at = count Then cols.Last.AddAfterSelf(column) Else cols(at).AddBeforeSelf(column)
             Dim header = HeaderRow()
             Dim rowList = Rows()
             For r = 0 To rowList.Count - 1
