@@ -13,7 +13,11 @@
 '         <row height="0.006" hidden="1"><cell>1</cell>        cells in column order
 '           <component name="Bracket-1" file="Bracket.SLDPRT" configuration="Default"/>
 '         </row>                                               the row's components
-'     <sheet name="Sheet1"><view name="Drawing View1" model="Bracket.SLDPRT" configuration="Default"/>
+'       </table>
+'     </feature>
+'     <sheet name="Sheet1">                                    a drawing sheet and its views
+'       <view name="Drawing View1" model="Bracket.SLDPRT" configuration="Default"/>
+'     </sheet>
 '     ...
 '   </document>
 '
