@@ -32,10 +32,14 @@
 '                                                  file relative to the assembly's folder (or a
 '                                                  full path); the children of a sub-assembly come
 '                                                  from its file
-'     <feature name="Bill of Materials1" type="BomFeat"><table>     a drawing's BOM (Feature.vb)
-'       <row><cell type="202">ITEM NO.</cell>...</row>            header row: column types
-'       <row><cell>1</cell>...<component file configuration/></row>  rows and their components
-'     </table></feature>
+'     <feature name="Bill of Materials1" type="BomFeat">            a drawing's BOM (Feature.vb)
+'       <table header="top|bottom">                               its table (TableAnnotation.vb)
+'         <column type="202" width="0.015" hidden="1"/>           type: BOM column type; width m
+'         <row height="0.006" hidden="1"><cell>1</cell>...        cells in column order (font, points)
+'           <component name="Bracket-1" file="Bracket.SLDPRT" configuration="Default"/>
+'         </row>                                                  the row's components
+'       </table>
+'     </feature>
 '     <sheet name paper scale active>                              drawing sheets (Sheet.vb)
 '       <view name model configuration scale displaymode ...>      views (View.vb)
 '       <note name text x y balloon .../>                          notes of a sheet or view (Note.vb)

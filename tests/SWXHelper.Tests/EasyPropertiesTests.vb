@@ -21,7 +21,7 @@ Public Class EasyPropertiesTests
 
     ''' <summary>Drives a tool form (TestHost.DriveTool): message boxes answered Yes or OK, other dialogs to dialog.</summary>
     Private Shared Function Drive(Of T As {Form, New})(steps As Action(Of T), Optional dialog As Action(Of Form) = Nothing) As List(Of String)
-        Return DriveTool(Function() New T, steps, Nothing, dialog)
+        Return DriveTool(Sub() Call New T().ShowDialog(), steps, Nothing, dialog)
     End Function
 
     ''' <summary>Types a value into a grid cell as the user does: current cell, edit, leave.</summary>

@@ -6,12 +6,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class PartToolsIITests
 
-    ''' <summary>Answers a message box with the button of that result.</summary>
-    Private Shared Sub Answer(f As Form, result As DialogResult)
-        f.DialogResult = result
-        f.Close()
-    End Sub
-
     Private Shared Function NativePath(p As String) As String
         Return p.Replace("\"c, "/"c)
     End Function

@@ -2,17 +2,20 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class BomFeature
         Implements IBomFeature
-        Public Function GetTableAnnotationCount() As Object Implements IBomFeature.GetTableAnnotationCount
-            Throw New NotImplementedException("BomFeature.GetTableAnnotationCount")
-        End Function
-        Public Function IGetTableAnnotations(Optional arg1 As Object = Nothing) As Object Implements IBomFeature.IGetTableAnnotations
-            Throw New NotImplementedException("BomFeature.IGetTableAnnotations")
-        End Function
+        ''' <summary>The BomFeat feature; its &lt;table&gt; children are the tables (Host.vb).</summary>
+        Friend ReadOnly Feature As Feature
+
         Friend Sub New(feature As Feature)
             Me.Feature = feature
         End Sub
-        Friend ReadOnly Feature As Feature
 
+        Public Function GetTableAnnotationCount() As Object Implements IBomFeature.GetTableAnnotationCount
+            Return GetTableAnnotations().Length
+        End Function
+        ''' <summary>As the interop gives it to .NET: the first of Count tables.</summary>
+        Public Function IGetTableAnnotations(Optional count As Object = Nothing) As Object Implements IBomFeature.IGetTableAnnotations
+            Return GetTableAnnotations().FirstOrDefault
+        End Function
         ''' <summary>The BOM's tables: each &lt;table&gt; of the feature.</summary>
         Public Function GetTableAnnotations() As Object()
             Return Feature.Element.Elements("table").Select(Function(t) New BomTableAnnotation(Feature.Doc, t)).ToArray

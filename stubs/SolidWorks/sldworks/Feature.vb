@@ -10,6 +10,12 @@ Namespace SolidWorks.Interop.sldworks
             Me.Element = element
         End Sub
 
+        ''' <summary>The feature of the element, or Nothing for no element.</summary>
+        Friend Shared Function Make(doc As ModelDoc2, element As XElement) As Feature
+            If element Is Nothing Then Return Nothing
+            Return New Feature(doc, element)
+        End Function
+
         ''' <summary>The configurations in which the feature is suppressed (attribute suppressed).</summary>
         Friend Function SuppressedIn() As List(Of String)
             Return If(CStr(Element.@suppressed), "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries).ToList
@@ -35,14 +41,13 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>The next feature on the same level of the tree, or Nothing.</summary>
         Public Function GetNextFeature() As Feature
-            Dim nxt = Element.ElementsAfterSelf("feature").FirstOrDefault
-            Return If(nxt Is Nothing, Nothing, New Feature(Doc, nxt))
+            Return Make(Doc, Element.ElementsAfterSelf("feature").FirstOrDefault)
         End Function
         Public Function RemoveMaterialProperty2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("Feature.RemoveMaterialProperty2")
         End Function
         Public Function IGetSpecificFeature() As Object
-            Throw New NotImplementedException("Feature.IGetSpecificFeature")
+            Return GetSpecificFeature2()
         End Function
         ''' <summary>The definition data of a bounding box feature.</summary>
         Public Function GetDefinition() As Object

@@ -18,9 +18,13 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>The model the view shows, loaded unseen when it is not open.</summary>
         Public Function ReferencedDocument() As ModelDoc2
-            Dim file = CStr(Element.Attribute("model"))
-            If file Is Nothing Then Return Nothing
-            Return SldWorks.Running.Reference(ReferencedPath(Doc, file))
+            If Element.Attribute("model") Is Nothing Then Return Nothing
+            Return SldWorks.Running.Reference(GetReferencedModelName)
+        End Function
+        ''' <summary>The full path of the model shown, "" for a sheet.</summary>
+        Public Function GetReferencedModelName() As String
+            Dim model = CStr(Element.Attribute("model"))
+            Return If(model Is Nothing, "", ReferencedPath(Doc, model))
         End Function
         Public Function ReferencedConfiguration() As String
             Return If(CStr(Element.Attribute("configuration")), "")
