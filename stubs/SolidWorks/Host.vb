@@ -168,6 +168,20 @@ Namespace SolidWorks.Interop.sldworks
         End Sub
 
     End Module
+
+    ''' <summary>
+    ''' What the stand-in's objects of the model share: the element that is the object in the
+    ''' document's XML (a feature, configuration, sheet, view, note, table ...) and that document.
+    ''' </summary>
+    Public MustInherit Class DocumentElement
+        Friend ReadOnly Doc As ModelDoc2
+        Friend ReadOnly Element As XElement
+
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            Me.Doc = doc
+            Me.Element = element
+        End Sub
+    End Class
 End Namespace
 
 Namespace SWXHelper

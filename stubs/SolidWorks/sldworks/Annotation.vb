@@ -1,17 +1,15 @@
 ' Stand-in for the SolidWorks API type Annotation: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Annotation
+        Inherits DocumentElement
         Public Function GetPosition() As Object
             Throw New NotImplementedException("Annotation.GetPosition")
         End Function
         ''' <summary>A note or surface finish symbol element (name, x, y in metres, font, points,
         ''' bold attributes).</summary>
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
 
         Public Function SetName(Optional name As String = "") As Boolean
             Element.SetAttributeValue("name", name)

@@ -1,39 +1,37 @@
 ' Stand-in for the SolidWorks API type Component2: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     ''' <summary>
-    ''' A &lt;component&gt; of an assembly or of a drawing's BOM row (Element in Owner's XML), named
+    ''' A &lt;component&gt; of an assembly or of a drawing's BOM row (Element in Doc's XML), named
     ''' by its path from the top assembly (Prefix, e.g. "SubFrame-1/"); with no Element, the root
-    ''' component: Owner itself.
+    ''' component: Doc itself.
     ''' </summary>
     Public Class Component2
-        Friend ReadOnly Owner As ModelDoc2
-        Friend ReadOnly Element As XElement
+        Inherits DocumentElement
         ''' <summary>The names of the components above it, each with "/": "SubFrame-1/" in SubFrame-1.</summary>
         Friend ReadOnly Prefix As String
 
-        Friend Sub New(owner As ModelDoc2, element As XElement, prefix As String)
-            Me.Owner = owner
-            Me.Element = element
+        Friend Sub New(doc As ModelDoc2, element As XElement, prefix As String)
+            MyBase.New(doc, element)
             Me.Prefix = prefix
         End Sub
 
         ''' <summary>The referenced document, loaded when needed; Nothing when suppressed or when
         ''' the file is missing.</summary>
         Public Function GetModelDoc2() As Object
-            If Element Is Nothing Then Return Owner
+            If Element Is Nothing Then Return Doc
             If Element.@suppressed = "1" OrElse Not File.Exists(NativePath(GetPathName)) Then Return Nothing
             Return SldWorks.Running.Reference(GetPathName)
         End Function
         ''' <summary>The file the component references, as a full path with backslashes.</summary>
         Public Function GetPathName() As String
-            If Element Is Nothing Then Return Owner.PathName
-            Return ReferencedPath(Owner, Element.@file)
+            If Element Is Nothing Then Return Doc.PathName
+            Return ReferencedPath(Doc, Element.@file)
         End Function
         ''' <summary>"SubFrame-1/Bracket-1" for a component inside SubFrame-1; the root component's is the
         ''' assembly's file name without extension. Setting it renames the component.</summary>
         Public Property Name2 As String
             Get
-                If Element Is Nothing Then Return IO.Path.GetFileNameWithoutExtension(NativePath(Owner.PathName))
+                If Element Is Nothing Then Return IO.Path.GetFileNameWithoutExtension(NativePath(Doc.PathName))
                 Return Prefix & Element.@name
             End Get
             Set(value As String)
@@ -50,17 +48,17 @@ Namespace SolidWorks.Interop.sldworks
         End Property
         ''' <summary>The components of the referenced assembly; none for a part or a suppressed component.</summary>
         Public Function GetChildren() As Object
-            If Element Is Nothing Then Return Components(Owner, "")
-            Dim doc = CType(GetModelDoc2(), ModelDoc2)
-            If doc Is Nothing OrElse TypeOf doc IsNot AssemblyDoc Then Return New Object() {}
-            Return Components(doc, Name2 & "/")
+            If Element Is Nothing Then Return Components(Doc, "")
+            Dim referenced = CType(GetModelDoc2(), ModelDoc2)
+            If referenced Is Nothing OrElse TypeOf referenced IsNot AssemblyDoc Then Return New Object() {}
+            Return Components(referenced, Name2 & "/")
         End Function
         ''' <summary>The top-level components of an assembly, with names under the given path.</summary>
         Friend Shared Function Components(assembly As ModelDoc2, prefix As String) As Object()
             Return assembly.Xml.Root.Elements("component").Select(Function(c) New Component2(assembly, c, prefix)).ToArray
         End Function
         Public Function ReferencedConfiguration() As String
-            If Element Is Nothing Then Return CType(Owner.GetActiveConfiguration, Configuration).Name
+            If Element Is Nothing Then Return CType(Doc.GetActiveConfiguration, Configuration).Name
             Return If(Element.@configuration, "")
         End Function
         Public Function IGetChildrenCount() As Integer

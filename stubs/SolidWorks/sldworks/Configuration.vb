@@ -1,13 +1,10 @@
 ' Stand-in for the SolidWorks API type Configuration: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Configuration
+        Inherits DocumentElement
         ''' <summary>A &lt;configuration&gt; element of a document.</summary>
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
-
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         Public Property [Name] As String

@@ -1,14 +1,11 @@
 ' Stand-in for the SolidWorks API type CustomPropertyManager: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class CustomPropertyManager
+        Inherits DocumentElement
         ''' <summary>The element whose property children this manager edits: the document root
         ''' (file properties), a configuration or a cut-list feature; and its document.</summary>
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Owner As XElement
-
         Friend Sub New(doc As ModelDoc2, owner As XElement)
-            Me.Doc = doc
-            Me.Owner = owner
+            MyBase.New(doc, owner)
         End Sub
 
         ''' <summary>The value as written and as evaluated (see ResolveValue); False when there is none.</summary>
@@ -22,7 +19,7 @@ Namespace SolidWorks.Interop.sldworks
         ''' left out), gives the global variable or dimension Name, in document units.
         ''' </summary>
         Friend Function ResolveValue(value As String) As String
-            value = ResolveLinks(Owner, value)
+            value = ResolveLinks(Element, value)
             If value.Length < 2 OrElse Not value.StartsWith("""") OrElse Not value.EndsWith("""") Then Return value
             Dim parts = value.Trim(""""c).Split("@"c).ToList
             If parts.Count > 1 AndAlso String.Equals(parts.Last, Doc.GetTitle, StringComparison.OrdinalIgnoreCase) Then parts.RemoveAt(parts.Count - 1)
@@ -43,7 +40,7 @@ Namespace SolidWorks.Interop.sldworks
         ''' </summary>
         Public Function Add3(FieldName As String, FieldType As Integer, FieldValue As Object, OverwriteExisting As Integer) As Integer
             If String.IsNullOrEmpty(FieldName) Then Return 1
-            Dim existing = FindProperty(Owner, FieldName)
+            Dim existing = FindProperty(Element, FieldName)
             If existing IsNot Nothing Then
                 Select Case OverwriteExisting
                     Case swCustomPropertyAddOption_e.swCustomPropertyReplaceValue
@@ -60,18 +57,18 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>A new property after the others.</summary>
         Private Sub Append(name As String, type As Integer, value As String)
             Dim p = New XElement("property", New XAttribute("name", name), New XAttribute("type", type), New XAttribute("value", If(value, "")))
-            Dim last = Owner.Elements("property").LastOrDefault
-            If last Is Nothing Then Owner.AddFirst(p) Else last.AddAfterSelf(p)
+            Dim last = Element.Elements("property").LastOrDefault
+            If last Is Nothing Then Element.AddFirst(p) Else last.AddAfterSelf(p)
         End Sub
         ''' <summary>Returns swCustomInfoDeleteResult_e: OK, or NotPresent.</summary>
         Public Function Delete2(FieldName As String) As Integer
-            Dim p = FindProperty(Owner, FieldName)
+            Dim p = FindProperty(Element, FieldName)
             If p Is Nothing Then Return swCustomInfoDeleteResult_e.swCustomInfoDeleteResult_NotPresent
             p.Remove()
             Return swCustomInfoDeleteResult_e.swCustomInfoDeleteResult_OK
         End Function
         Public Function Count() As Integer
-            Return Owner.Elements("property").Count
+            Return Element.Elements("property").Count
         End Function
         ''' <summary>
         ''' Names, types (swCustomInfoType_e), values, resolved values and link flags (1 if linked
@@ -79,7 +76,7 @@ Namespace SolidWorks.Interop.sldworks
         ''' none. Returns the count.
         ''' </summary>
         Public Function GetAll3(ByRef PropNames As Object, ByRef PropTypes As Object, ByRef PropValues As Object, ByRef Resolved As Object, ByRef PropLink As Object) As Integer
-            Dim props = Owner.Elements("property").ToList
+            Dim props = Element.Elements("property").ToList
             If props.Count = 0 Then
                 PropNames = Nothing : PropTypes = Nothing : PropValues = Nothing : Resolved = Nothing : PropLink = Nothing
                 Return 0
@@ -93,19 +90,19 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>The names of all properties; Nothing when there are none.</summary>
         Public Function GetNames() As Object
-            Dim names = Owner.Elements("property").Select(Function(p) CStr(p.@name)).ToArray
+            Dim names = Element.Elements("property").Select(Function(p) CStr(p.@name)).ToArray
             Return If(names.Length = 0, Nothing, names)
         End Function
         ''' <summary>The type (swCustomInfoType_e) of the property; 0 (unknown) when there is none.</summary>
         Public Function GetType2(FieldName As String) As Integer
-            Dim p = FindProperty(Owner, FieldName)
+            Dim p = FindProperty(Element, FieldName)
             Return If(p Is Nothing, 0, CInt(p.@type))
         End Function
         ''' <summary>Adds a new property after the others: 1 when added, -1 when one of that name
         ''' exists, 0 when the name is empty.</summary>
         Public Function Add2(FieldName As String, FieldType As Integer, FieldValue As String) As Integer
             If String.IsNullOrEmpty(FieldName) Then Return 0
-            If FindProperty(Owner, FieldName) IsNot Nothing Then Return -1
+            If FindProperty(Element, FieldName) IsNot Nothing Then Return -1
             Append(FieldName, FieldType, FieldValue)
             Return 1
         End Function
@@ -118,12 +115,12 @@ Namespace SolidWorks.Interop.sldworks
         ''' feature writes (attribute source, e.g. the bounding box's) is not editable.
         ''' </summary>
         Public Function IsCustomPropertyEditable(PropertyName As String, ConfigurationName As String) As Boolean
-            Dim p = FindProperty(Owner, PropertyName)
+            Dim p = FindProperty(Element, PropertyName)
             Return p IsNot Nothing AndAlso p.Attribute("source") IsNot Nothing
         End Function
         ''' <summary>The value and resolved value (see ResolveValue); False when there is no such property.</summary>
         Public Function Get3(FieldName As String, UseCached As Boolean, ByRef ValOut As String, ByRef ResolvedValOut As String) As Boolean
-            Dim p = FindProperty(Owner, FieldName)
+            Dim p = FindProperty(Element, FieldName)
             ValOut = If(p Is Nothing, "", CStr(p.@value))
             ResolvedValOut = If(p Is Nothing, "", ResolveValue(ValOut))
             Return p IsNot Nothing
@@ -133,7 +130,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>The property's value as written ("" when there is none).</summary>
         Public Function [Get](FieldName As String) As String
-            Return If(CStr(FindProperty(Owner, FieldName)?.@value), "")
+            Return If(CStr(FindProperty(Element, FieldName)?.@value), "")
         End Function
         Public Function GetAll2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
             Throw New NotImplementedException("CustomPropertyManager.GetAll2")

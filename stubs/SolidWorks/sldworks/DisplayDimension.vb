@@ -1,14 +1,12 @@
 ' Stand-in for the SolidWorks API type DisplayDimension: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class DisplayDimension
+        Inherits DocumentElement
         ''' <summary>A &lt;dimension&gt; of Doc, and the name by which it was selected in the active document.</summary>
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
         Friend ReadOnly SelectionName As String
 
         Friend Sub New(doc As ModelDoc2, element As XElement, selectionName As String)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
             Me.SelectionName = selectionName
         End Sub
 

@@ -1,13 +1,10 @@
 ' Stand-in for the SolidWorks API type Feature: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Feature
+        Inherits DocumentElement
         ''' <summary>The feature element (Host.vb) and its document.</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
-
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         ''' <summary>The feature of the element, or Nothing for no element.</summary>

@@ -1,6 +1,7 @@
 ' Stand-in for the SolidWorks API type Note: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Note
+        Inherits DocumentElement
         Implements INote
         Public Function SetName(Optional arg1 As Object = Nothing) As Object Implements INote.SetName
             Throw New NotImplementedException("Note.SetName")
@@ -11,12 +12,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Property BehindSheet As Object Implements INote.BehindSheet
         ''' <summary>A note &lt;note text x y name angle balloon fit font points bold&gt; of a sheet
         ''' or view (see ModelDoc2.InsertNote).</summary>
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
 
         Public Function GetTextFormat() As Object Implements INote.GetTextFormat
             Return New Annotation(Doc, Element).GetTextFormat(0)

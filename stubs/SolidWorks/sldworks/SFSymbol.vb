@@ -5,12 +5,10 @@ Namespace SolidWorks.Interop.sldworks
     ''' minrough spacing font points&gt; of a view or sheet (see ModelDoc2.InsertSurfaceFinishSymbol2).
     ''' </summary>
     Public Class SFSymbol
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Inherits DocumentElement
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
 
         ''' <summary>swSFSymType_e: 0 basic, 1 machining required, 2 machining prohibited.</summary>
         Public Function GetSymbolType() As Integer

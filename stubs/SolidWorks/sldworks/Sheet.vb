@@ -1,14 +1,12 @@
 ' Stand-in for the SolidWorks API type Sheet: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Sheet
+        Inherits DocumentElement
         ''' <summary>A drawing sheet: &lt;sheet name paper scale="1 2" active&gt;; paper is the
         ''' swDwgPaperSizes_e code, a user size (12) gives width and height in metres.</summary>
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
 
         Public Function GetName() As String
             Return CStr(Element.Attribute("name"))

@@ -1,6 +1,7 @@
 ' Stand-in for the SolidWorks API type TableAnnotation: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class TableAnnotation
+        Inherits DocumentElement
         ''' <summary>
         ''' The table's element: &lt;table header="top|bottom"&gt; holding &lt;column type width
         ''' hidden&gt; and &lt;row height hidden&gt; elements, each row one &lt;cell&gt; per column
@@ -8,12 +9,8 @@ Namespace SolidWorks.Interop.sldworks
         ''' &lt;component&gt; elements. Row and column indexes count hidden ones too, except Text2
         ''' with IncludeHidden False.
         ''' </summary>
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
-
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         Friend Function Columns() As List(Of XElement)

@@ -1,15 +1,13 @@
 ' Stand-in for the SolidWorks API type View: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class View
+        Inherits DocumentElement
         ''' <summary>A drawing view &lt;view name model configuration scale&gt; of a sheet, or the
         ''' sheet itself (GetFirstView); display mode attributes: displaymode (swDisplayMode_e),
         ''' useparent, facetted (draft quality) and edges, each 0/1.</summary>
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
 
         ''' <summary>After the sheet its first view, after a view the next one of its sheet.</summary>
         Public Function GetNextView() As View
