@@ -38,10 +38,14 @@
 '                                                  file relative to the assembly's folder (or a
 '                                                  full path); the children of a sub-assembly come
 '                                                  from its file
-'     <feature name="Bill of Materials1" type="BomFeat"><table>     a drawing's BOM (Feature.vb)
-'       <row><cell type="202">ITEM NO.</cell>...</row>            header row: column types
-'       <row><cell>1</cell>...<component file configuration/></row>  rows and their components
-'     </table></feature>
+'     <feature name="Bill of Materials1" type="BomFeat">            a drawing's BOM (Feature.vb)
+'       <table header="top|bottom">                               its table (TableAnnotation.vb)
+'         <column type="202" width="0.015" hidden="1"/>           type: BOM column type; width m
+'         <row height="0.006" hidden="1"><cell>1</cell>...        cells in column order (font, points)
+'           <component name="Bracket-1" file="Bracket.SLDPRT" configuration="Default"/>
+'         </row>                                                  the row's components
+'       </table>
+'     </feature>
 '     <sheet name paper scale active>                              drawing sheets (Sheet.vb)
 '       <format name="A4 - Landscape">notes</format>               its sheet format (Sheet.vb)
 '       <view name type model configuration scale outline ...>     views (View.vb)
@@ -179,6 +183,20 @@ Namespace SolidWorks.Interop.sldworks
         End Sub
 
     End Module
+
+    ''' <summary>
+    ''' What the stand-in's objects of the model share: the element that is the object in the
+    ''' document's XML (a feature, configuration, sheet, view, note, table ...) and that document.
+    ''' </summary>
+    Public MustInherit Class DocumentElement
+        Friend ReadOnly Doc As ModelDoc2
+        Friend ReadOnly Element As XElement
+
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            Me.Doc = doc
+            Me.Element = element
+        End Sub
+    End Class
 End Namespace
 
 Namespace SWXHelper

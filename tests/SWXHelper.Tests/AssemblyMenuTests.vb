@@ -126,7 +126,7 @@ Public Class AssemblyMenuTests
 
     ''' <summary>Drives a tool form (TestHost.DriveTool); the texts of its message boxes go to messages.</summary>
     Private Shared Sub DriveForm(Of T As {Form, New})(act As Action(Of T), Optional messages As List(Of String) = Nothing)
-        Dim shown = DriveTool(Function() New T, act)
+        Dim shown = DriveTool(Sub() Call New T().ShowDialog(), act)
         messages?.AddRange(shown)
     End Sub
 

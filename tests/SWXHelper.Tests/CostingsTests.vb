@@ -14,7 +14,7 @@ Public Class CostingsTests
 
     ''' <summary>Drives the tool form (TestHost.DriveTool), its message boxes answered with Answer.</summary>
     Private Sub Drive(Of T As Form)(make As Func(Of T), script As Action(Of T))
-        Messages.AddRange(DriveTool(make, script, Function() Answer))
+        Messages.AddRange(DriveTool(Sub() make().ShowDialog(), script, Function() Answer))
     End Sub
 
     Private Shared Function Equations(doc As ModelDoc2) As String()

@@ -9,44 +9,26 @@ Imports Microsoft.Win32
 Public Class DrawingToolsTests
 
     ''' <summary>
-    ''' Opens the drawing menu, clicks its button of the given name and hands the tool form that
-    ''' opens to act, then closes it. Message boxes met on the way are closed; their texts are
-    ''' returned.
+    ''' Opens the drawing menu, clicks its button of the given name and drives the tool form that
+    ''' opens with act (TestHost.DriveTool). Message boxes are closed (Cancel); a font or colour
+    ''' dialog takes what it offers. Returns the texts of the message boxes.
     ''' </summary>
     Private Shared Function RunTool(Of T As Form)(button As String, act As Action(Of T)) As List(Of String)
-        Dim messages As New List(Of String)
-        Dim failure As Exception = Nothing
-        ' Each form is handled from the message loop, not inside DriveModal's timer tick, so
-        ' that forms the handling opens in turn (the tool, message boxes) are seen as well.
-        Dim handle =
-            Sub(f As Form)
-                Try
-                    If TypeOf f Is frmDrawing Then
-                        CType(f.Controls.Find(button, True).Single, Button).PerformClick()
-                        If Not f.IsDisposed Then CloseQuietly(f)
-                    ElseIf TypeOf f Is T Then
-                        Try
-                            act(CType(f, T))
-                        Finally
-                            If Not f.IsDisposed Then CloseQuietly(f)
-                        End Try
-                    ElseIf f.GetType.Name.Contains("MessageBox") Then
-                        messages.Add(MessageText(f))
-                        f.Close()
-                    ElseIf f.GetType.DeclaringType IsNot Nothing AndAlso GetType(CommonDialog).IsAssignableFrom(f.GetType.DeclaringType) Then
-                        ' A font or colour dialog: take what it offers.
-                        AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                    End If
-                Catch ex As Exception
-                    failure = If(failure, ex)
-                End Try
-            End Sub
-        Dim seen = DriveModal(AddressOf OpenMenuForCurrentFileType, Sub(f) f.BeginInvoke(New MethodInvoker(Sub() handle(f))))
+        Dim others As New List(Of Form)
+        Dim messages = DriveTool(Of T)(AddressOf OpenMenuForCurrentFileType, act, Function() DialogResult.Cancel,
+            Sub(f)
+                others.Add(f)
+                If TypeOf f Is frmDrawing Then
+                    CType(f.Controls.Find(button, True).Single, Button).PerformClick()
+                    If Not f.IsDisposed Then CloseQuietly(f)
+                ElseIf f.GetType.DeclaringType IsNot Nothing AndAlso GetType(CommonDialog).IsAssignableFrom(f.GetType.DeclaringType) Then
+                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                End If
+            End Sub)
         ' Closed dialogs stay undisposed; left to the finalizer they fail at the runner's end.
-        For Each f In seen
+        For Each f In others
             f.Dispose()
         Next
-        If failure IsNot Nothing Then Throw New Exception("The tool failed: " & failure.Message, failure)
         Return messages
     End Function
 

@@ -13,7 +13,7 @@ Public Class PartToolsTests
         Dim doc = StartOn("Bracket.SLDPRT")
         Props(doc, "Long").Add3("IsFastener", 30, "1", 1)
         Dim shown As Boolean()
-        DriveTool(Function() New frmPartIsFastener,
+        DriveTool(Of frmPartIsFastener)(Sub() Call New frmPartIsFastener().ShowDialog(),
             Sub(f)
                 shown = f.lstKonfigurationen.Items.Cast(Of ListViewItem).Select(Function(i) i.Checked).ToArray
                 f.btnKeine.PerformClick()
@@ -28,7 +28,7 @@ Public Class PartToolsTests
     <Fact>
     Sub DeletePartColorsRemovesTheColoursOfTheTickedKinds()
         Dim doc = StartOn("Bracket.SLDPRT")
-        DriveTool(Function() New frmDeletePartColors,
+        DriveTool(Of frmDeletePartColors)(Sub() Call New frmDeletePartColors().ShowDialog(),
             Sub(f)
                 f.chkRemoveFromFaces.Checked = True
                 f.chkRemoveFromFeatures.Checked = True
@@ -45,7 +45,7 @@ Public Class PartToolsTests
     Sub DeletePartColorsWithNothingTickedOnlySaysSo()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim before = doc.Xml.ToString
-        Dim messages = DriveTool(Function() New frmDeletePartColors,
+        Dim messages = DriveTool(Of frmDeletePartColors)(Sub() Call New frmDeletePartColors().ShowDialog(),
             Sub(f)
                 f.chkRemoveFromFaces.Checked = False
                 f.chkRemoveFromFeatures.Checked = False
@@ -60,7 +60,7 @@ Public Class PartToolsTests
     Sub PartDestroyWritesACopyOfPlainBodiesAndLeavesThePartAlone()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim before = File.ReadAllText(NativePath(doc.PathName))
-        DriveTool(Function() New frmPartDestroy,
+        DriveTool(Of frmPartDestroy)(Sub() Call New frmPartDestroy().ShowDialog(),
             Sub(f)
                 f.chkShowAfterGenerate.Checked = False
                 f.cmdDestroyFile.PerformClick()
@@ -77,7 +77,7 @@ Public Class PartToolsTests
     Sub PartDestroyOfAPartWithoutHistorySaysSoAndWritesNothing()
         Dim doc = StartOn("Bracket.SLDPRT")
         doc.Xml.Root.Elements("feature").Skip(1).Remove()
-        Dim messages = DriveTool(Function() New frmPartDestroy, Sub(f) f.cmdDestroyFile.PerformClick())
+        Dim messages = DriveTool(Of frmPartDestroy)(Sub() Call New frmPartDestroy().ShowDialog(), Sub(f) f.cmdDestroyFile.PerformClick())
         Assert.Equal({ReadFromLanguageFile("frmPartDestroy", "*2707")}, messages)
         Assert.False(File.Exists(Path.Combine(Folder(doc), "Bracket_destroyed.sldprt")))
     End Sub
@@ -85,7 +85,7 @@ Public Class PartToolsTests
     <Fact>
     Sub CAMPartIsANewPartHoldingTheOriginalAsDerivedPart()
         Dim doc = StartOn("Bracket.SLDPRT")
-        DriveTool(Function() New frmCAMPart,
+        DriveTool(Of frmCAMPart)(Sub() Call New frmCAMPart().ShowDialog(),
             Sub(f)
                 f.chkSubFolder.Checked = True
                 DropClosingHandlers(f)
@@ -106,7 +106,7 @@ Public Class PartToolsTests
         Dim camPath = NativePath(doc.PathName).Replace("Bracket.", "Bracket_CAM.")
         File.Copy(NativePath(doc.PathName), camPath)
         swApp.Open(camPath)
-        Dim messages = DriveTool(Function() New frmCAMPart, Sub(f) f.btnGenerateCAMPart.PerformClick())
+        Dim messages = DriveTool(Of frmCAMPart)(Sub() Call New frmCAMPart().ShowDialog(), Sub(f) f.btnGenerateCAMPart.PerformClick())
         Assert.Equal({ReadFromLanguageFile("frmCAMPart", "*4005")}, messages)
         Assert.Equal(0, Directory.GetFiles(Path.GetDirectoryName(camPath), "*_CAM_CAM*", SearchOption.AllDirectories).Length)
     End Sub
@@ -126,7 +126,7 @@ Public Class PartToolsTests
     Sub PartSaveAsExportsEachTickedConfigurationInEachTickedFormat()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim folder = TestHost.Folder(doc)
-        DriveTool(Function() New frmPartSaveAs,
+        DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
             Sub(f)
                 SetFormats(f, True, f.StepCheck214, f.SldprtCheck, f.DDPdfCheck)
                 f.cmdCheckAll.PerformClick()
@@ -145,7 +145,7 @@ Public Class PartToolsTests
     Sub PartSaveAsOfTheCurrentConfigurationAloneUsesTheFileNameOnly()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim folder = TestHost.Folder(doc)
-        DriveTool(Function() New frmPartSaveAs,
+        DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
             Sub(f)
                 SetFormats(f, False, f.X_TCheck)
                 f.btnCurrentConf.PerformClick()
@@ -159,7 +159,7 @@ Public Class PartToolsTests
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim folder = TestHost.Folder(doc)
         Dim count = Directory.GetFiles(folder).Length
-        Dim messages = DriveTool(Function() New frmPartSaveAs,
+        Dim messages = DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
             Sub(f)
                 SetFormats(f, False)
                 f.cmdSaveFiles.PerformClick()
@@ -186,7 +186,7 @@ Public Class PartToolsTests
     ''' <summary>Runs PartSaveAs in property mode with the pattern and IGES ticked, on both
     ''' configurations or the current one; PropList, when it shows, goes to the handler.</summary>
     Private Shared Function DrivePropList(pattern As String, handler As Action(Of frmPartSaveAs_PropList), Optional allConfigurations As Boolean = True) As List(Of String)
-        Return DriveTool(Function() New frmPartSaveAs,
+        Return DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
             Sub(f)
                 SetFormats(f, False, f.IgesCheck)
                 f.chkFilenameFromProps.Checked = True
@@ -254,7 +254,7 @@ Public Class PartToolsTests
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim folder = TestHost.Folder(doc)
         Dim count = Directory.GetFiles(folder).Length
-        Dim messages = DriveTool(Function() New frmPartSaveAs,
+        Dim messages = DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
             Sub(f)
                 SetFormats(f, False, f.IgesCheck)
                 f.chkManualPath.Checked = True
@@ -292,11 +292,11 @@ Public Class PartToolsTests
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim camFile = Path.Combine(Folder(doc), "Bracket_CAM.sldprt")
         File.WriteAllText(camFile, "older")
-        Dim messages = DriveTool(Function() New frmCAMPart,
+        Dim messages = DriveTool(Of frmCAMPart)(Sub() Call New frmCAMPart().ShowDialog(),
             Sub(f)
                 f.chkSubFolder.Checked = False
                 f.btnGenerateCAMPart.PerformClick()
-            End Sub, answer:=Function() DialogResult.No)
+            End Sub, reply:=Function() DialogResult.No)
         Assert.Equal({ReadFromLanguageFile("frmCAMPart", "*4006")}, messages)
         Assert.Equal("older", File.ReadAllText(camFile))
         Assert.Same(doc, swApp.ActiveDoc)

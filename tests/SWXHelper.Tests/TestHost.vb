@@ -55,21 +55,22 @@ Module TestHost
     End Function
 
     ''' <summary>
-    ''' Drives a tool form: shows the form that make gives modally and runs the steps on it from
-    ''' its own message loop, so that the message boxes they raise are answered; then closes it
-    ''' quietly. Each message box is recorded and answered with answer(), or without one with its
-    ''' Yes or else OK button; other forms go to dialog. A failure in the steps fails the call.
-    ''' Returns the texts of the message boxes, in order.
+    ''' Drives a tool form: runs show, which shows it modally (e.g. Sub() Call New frmX().ShowDialog(),
+    ''' or a menu's own opening), and runs the steps on the form of type T from its own message
+    ''' loop, so that the message boxes they raise are answered; then closes it quietly. Each
+    ''' message box is recorded and answered with reply(), or without one with its Yes or else OK
+    ''' button; other forms go to dialog. A failure in the steps fails the call. Returns the texts
+    ''' of the message boxes, in order.
     ''' </summary>
-    Function DriveTool(Of T As Form)(make As Func(Of T), steps As Action(Of T), Optional answer As Func(Of DialogResult) = Nothing, Optional dialog As Action(Of Form) = Nothing) As List(Of String)
+    Function DriveTool(Of T As Form)(show As Action, steps As Action(Of T), Optional reply As Func(Of DialogResult) = Nothing, Optional dialog As Action(Of Form) = Nothing) As List(Of String)
         Dim messages As New List(Of String)
         Dim failure As Exception = Nothing
-        DriveModal(Sub() make().ShowDialog(),
+        DriveModal(show,
             Sub(f)
                 If f.GetType.Name = "MessageBoxForm" Then
                     messages.Add(MessageText(f))
-                    If answer IsNot Nothing Then
-                        f.DialogResult = answer()
+                    If reply IsNot Nothing Then
+                        Answer(f, reply())
                     Else
                         Dim buttons = f.Controls.OfType(Of Button).ToList
                         Dim choice = If(buttons.Find(Function(b) b.Text.Replace("&", "") = "Yes"), buttons.Find(Function(b) b.Text.Replace("&", "") = "OK"))
@@ -93,6 +94,12 @@ Module TestHost
         If failure IsNot Nothing Then Throw New Exception("the steps failed", failure)
         Return messages
     End Function
+
+    ''' <summary>Answers a message box with the button of that result.</summary>
+    Sub Answer(box As Form, result As DialogResult)
+        box.DialogResult = result
+        box.Close()
+    End Sub
 
     ''' <summary>Pumps the UI until the condition holds (tools work in background workers and timers); fails after the seconds given.</summary>
     Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 30)

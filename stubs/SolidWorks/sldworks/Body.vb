@@ -1,14 +1,11 @@
 ' Stand-in for the SolidWorks API type Body: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Body
+        Inherits DocumentElement
         ''' <summary>The &lt;body name min max color&gt; element (with its &lt;face name color&gt;
         ''' children) and the document holding it; a copy not yet in a document has no parent.</summary>
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
-
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         ''' <summary>Removes the body's own colour (color="r g b"); the stand-in keeps one colour

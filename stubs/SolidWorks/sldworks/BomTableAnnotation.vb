@@ -12,9 +12,9 @@ Namespace SolidWorks.Interop.sldworks
             Return If(components.Length = 0, Nothing, components)
         End Function
         ''' <summary>The column's swTableColumnTypes_e (201 part number, 202 item number, 203
-        ''' quantity) from its header cell's type attribute; 0 when it has none.</summary>
-        Public Function GetColumnType(Optional column As Integer = 0) As Integer
-            Return CInt(Num(Cell(0, column), "type", 0))
+        ''' quantity) from its &lt;column type&gt;; 0 when it has none.</summary>
+        Public Function GetColumnType(column As Integer) As Integer
+            Return CInt(Num(Columns()(column), "type", 0))
         End Function
     End Class
 End Namespace

@@ -2,10 +2,9 @@
 Namespace SolidWorks.Interop.sldworks
     ''' <summary>A section view's settings, kept on its &lt;view type="2"&gt; element.</summary>
     Public Class DrSection
-        Friend ReadOnly Element As XElement
-
-        Friend Sub New(xml As XElement)
-            Me.Element = xml
+        Inherits DocumentElement
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
 
         ''' <summary>Fasteners are left uncut in the section (attribute excludefasteners="1").</summary>

@@ -1,13 +1,10 @@
 ' Stand-in for the SolidWorks API type Face: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Face
+        Inherits DocumentElement
         ''' <summary>The &lt;face name color&gt; element below a &lt;body&gt;, and its document.</summary>
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
-
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         ''' <summary>Selects the face, added to the selection when Append, else alone.</summary>

@@ -1,14 +1,17 @@
 ' Stand-in for the SolidWorks API type Feature: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Feature
+        Inherits DocumentElement
         ''' <summary>The feature element (Host.vb) and its document.</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
-
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
+
+        ''' <summary>The feature of the element, or Nothing for no element.</summary>
+        Friend Shared Function Make(doc As ModelDoc2, element As XElement) As Feature
+            If element Is Nothing Then Return Nothing
+            Return New Feature(doc, element)
+        End Function
 
         ''' <summary>The configurations in which the feature is suppressed (attribute suppressed).</summary>
         Friend Function SuppressedIn() As List(Of String)
@@ -35,8 +38,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>The next feature on the same level of the tree, or Nothing.</summary>
         Public Function GetNextFeature() As Feature
-            Dim nxt = Element.ElementsAfterSelf("feature").FirstOrDefault
-            Return If(nxt Is Nothing, Nothing, New Feature(Doc, nxt))
+            Return Make(Doc, Element.ElementsAfterSelf("feature").FirstOrDefault)
         End Function
         ''' <summary>Removes the feature's own colour (color="r g b"), kept for all configurations.</summary>
         Public Function RemoveMaterialProperty2(Config_opt As Integer, Config_names As Object) As Boolean
@@ -44,7 +46,7 @@ Namespace SolidWorks.Interop.sldworks
             Return True
         End Function
         Public Function IGetSpecificFeature() As Object
-            Throw New NotImplementedException("Feature.IGetSpecificFeature")
+            Return GetSpecificFeature2()
         End Function
         ''' <summary>The definition data of a bounding box feature.</summary>
         Public Function GetDefinition() As Object

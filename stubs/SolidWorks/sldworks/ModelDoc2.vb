@@ -177,9 +177,9 @@ Namespace SolidWorks.Interop.sldworks
             Selection.Clear()
             Return True
         End Function
+        ''' <summary>The first top-level &lt;feature&gt; of the document, or Nothing.</summary>
         Public Function FirstFeature() As Object
-            Dim first = Xml.Root.Elements("feature").FirstOrDefault
-            Return If(first Is Nothing, Nothing, New Feature(Me, first))
+            Return Feature.Make(Me, Xml.Root.Element("feature"))
         End Function
         Public Function SetUserPreferenceToggle(UserPreferenceValue As Integer, OnFlag As Boolean) As Boolean
             SetPreference(GetType(swUserPreferenceToggle_e), UserPreferenceValue, If(OnFlag, "1", "0"))

@@ -1,6 +1,7 @@
 ' Stand-in for the SolidWorks API type Note: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Note
+        Inherits DocumentElement
         Implements INote
         Public Function SetName(NameIn As String) As Boolean Implements INote.SetName
             Element.SetAttributeValue("name", NameIn)
@@ -28,12 +29,9 @@ Namespace SolidWorks.Interop.sldworks
         ''' <summary>A note &lt;note text x y name angle balloon fit font points bold&gt; of a sheet,
         ''' sheet format or view (see ModelDoc2.InsertNote); also color (Win32 colour number),
         ''' italic, behindsheet, justification, leader and dangling.</summary>
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
 
         Public Function GetTextFormat() As Object Implements INote.GetTextFormat
             Return New Annotation(Doc, Element).GetTextFormat(0)

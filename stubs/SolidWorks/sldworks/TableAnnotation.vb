@@ -1,90 +1,145 @@
 ' Stand-in for the SolidWorks API type TableAnnotation: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class TableAnnotation
-        ''' <summary>A table &lt;table&gt;: &lt;row&gt; elements (the first is the header) of
-        ''' &lt;cell&gt; texts; a header cell's type attribute is its swTableColumnTypes_e; a BOM
-        ''' row lists its &lt;component name file configuration&gt; elements.</summary>
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Inherits DocumentElement
+        ''' <summary>
+        ''' The table's element: &lt;table header="top|bottom"&gt; holding &lt;column type width
+        ''' hidden&gt; and &lt;row height hidden&gt; elements, each row one &lt;cell&gt; per column
+        ''' (cell text; font and points attributes for its text format); a BOM row lists its
+        ''' &lt;component&gt; elements. Row and column indexes count hidden ones too, except Text2
+        ''' with IncludeHidden False.
+        ''' </summary>
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
+
+        Friend Function Columns() As List(Of XElement)
+            Return Element.Elements("column").ToList
+        End Function
         Friend Function Rows() As List(Of XElement)
             Return Element.Elements("row").ToList
         End Function
         Friend Function Cell(row As Integer, column As Integer) As XElement
             Return Rows()(row).Elements("cell").ElementAt(column)
         End Function
+        Private Function HeaderRow() As Integer
+            Return If(GetHeaderStyle() = swTableHeaderPosition_e.swTableHeader_Bottom, Rows.Count - 1, 0)
+        End Function
 
-        Public Function SetRowHeight(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetRowHeight")
+        Public Function SetRowHeight(row As Integer, height As Double, options As Integer) As Boolean
+            Rows()(row).SetAttributeValue("height", height)
+            Return True
         End Function
         Public Function GeneralTableFeature() As Object
             Throw New NotImplementedException("TableAnnotation.GeneralTableFeature")
         End Function
-        Public Function SetColumnWidth(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetColumnWidth")
+        ''' <summary>Width in metres.</summary>
+        Public Function SetColumnWidth(column As Integer, width As Double, options As Integer) As Boolean
+            Columns()(column).SetAttributeValue("width", width)
+            Return True
         End Function
-        Public Function TotalColumnCount() As Object
-            Throw New NotImplementedException("TableAnnotation.TotalColumnCount")
+        Public Function TotalColumnCount() As Integer
+            Return Columns.Count
         End Function
-        Public Function GetHeaderStyle() As Object
-            Throw New NotImplementedException("TableAnnotation.GetHeaderStyle")
+        ''' <summary>swTableHeaderPosition_e: 1 top (the default), 2 bottom.</summary>
+        Public Function GetHeaderStyle() As Integer
+            Return If(CStr(Element.Attribute("header")) = "bottom", swTableHeaderPosition_e.swTableHeader_Bottom, swTableHeaderPosition_e.swTableHeader_Top)
         End Function
-        Public Function TotalRowCount() As Object
-            Throw New NotImplementedException("TableAnnotation.TotalRowCount")
-        End Function
-        Public Function GetColumnTitle2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetColumnTitle2")
-        End Function
-        Public Function RowHidden(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.RowHidden")
-        End Function
-        Public Function Text2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.Text2")
-        End Function
-        Public Function ColumnCount() As Integer
-            Return Element.Elements("row").Select(Function(r) r.Elements("cell").Count).DefaultIfEmpty(0).Max
-        End Function
-        Public Function DeleteColumn2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.DeleteColumn2")
-        End Function
-        Public Function GetColumnWidth(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetColumnWidth")
-        End Function
-        Public Function GetRowHeight(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetRowHeight")
-        End Function
-        Public Function GetCellTextFormat(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.GetCellTextFormat")
-        End Function
-        Public Function InsertColumn2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.InsertColumn2")
-        End Function
-        Public Function SetLockColumnWidth(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetLockColumnWidth")
-        End Function
-        Public Function SetCellTextFormat(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("TableAnnotation.SetCellTextFormat")
-        End Function
-        Public Function RowCount() As Integer
+        Public Function TotalRowCount() As Integer
             Return Rows.Count
+        End Function
+        ''' <summary>The column's text in the header row.</summary>
+        Public Function GetColumnTitle2(column As Integer, useComputedIndex As Boolean) As String
+            Return Cell(HeaderRow, column).Value
+        End Function
+        Public Function RowHidden(row As Integer) As Boolean
+            Return Flag(Rows()(row), "hidden")
+        End Function
+        ''' <summary>With IncludeHidden False the indexes count only rows and columns shown.</summary>
+        Public Function Text2(row As Integer, column As Integer, includeHidden As Boolean) As String
+            If includeHidden Then Return Text(row, column)
+            Dim shownRow = Rows.Where(Function(r) Not Flag(r, "hidden")).ElementAt(row)
+            Dim shownColumn = Columns.FindAll(Function(c) Not Flag(c, "hidden"))(column)
+            Return shownRow.Elements("cell").ElementAt(Columns.IndexOf(shownColumn)).Value
+        End Function
+        ''' <summary>The columns shown (hidden ones left out).</summary>
+        Public Function ColumnCount() As Integer
+            Return Columns.Where(Function(c) Not Flag(c, "hidden")).Count
+        End Function
+        Public Function DeleteColumn2(column As Integer, deleteFromTable As Boolean) As Boolean
+            Columns()(column).Remove()
+            For Each r In Rows()
+                r.Elements("cell").ElementAt(column).Remove()
+            Next
+            Return True
+        End Function
+        Public Function GetColumnWidth(column As Integer) As Double
+            Return If(CType(Columns()(column).Attribute("width"), Double?), 0)
+        End Function
+        Public Function GetRowHeight(row As Integer) As Double
+            Return If(CType(Rows()(row).Attribute("height"), Double?), 0)
+        End Function
+        ''' <summary>The cell's font and points, Century Gothic 10 where it names none.</summary>
+        Public Function GetCellTextFormat(row As Integer, column As Integer) As TextFormat
+            Dim c = Cell(row, column)
+            Return New TextFormat With {.TypeFaceName = If(CStr(c.Attribute("font")), "Century Gothic"),
+                                        .CharHeightInPts = CInt(Num(c, "points", 10))}
+        End Function
+        ''' <summary>
+        ''' Where: swTableItemInsertPosition_e (1 first, 2 last, 3 before, 4 after Index). The new
+        ''' column gets the title in the header row, empty cells and its neighbour's width.
+        ''' </summary>
+        Public Function InsertColumn2(where As Integer, index As Integer, title As String, widthStyle As Object) As Boolean
+            Dim count = TotalColumnCount()
+            Dim at As Integer
+            Select Case where
+                Case swTableItemInsertPosition_e.swTableItemInsertPosition_First : at = 0
+                Case swTableItemInsertPosition_e.swTableItemInsertPosition_Last : at = count
+                Case swTableItemInsertPosition_e.swTableItemInsertPosition_Before : at = index
+                Case Else : at = index + 1
+            End Select
+            at = Math.Max(0, Math.Min(at, count))
+            Dim cols = Columns()
+            Dim column = New XElement("column", New XAttribute("width", GetColumnWidth(Math.Max(at - 1, 0))))
+            If at = count Then cols.Last.AddAfterSelf(column) Else cols(at).AddBeforeSelf(column)
+            Dim header = HeaderRow()
+            Dim rowList = Rows()
+            For r = 0 To rowList.Count - 1
+                Dim newCell = New XElement("cell", If(r = header, title, ""))
+                If at = count Then rowList(r).Elements("cell").Last.AddAfterSelf(newCell) Else rowList(r).Elements("cell").ElementAt(at).AddBeforeSelf(newCell)
+            Next
+            Return True
+        End Function
+        ''' <summary>A locked width does not follow the text (attribute locked="1").</summary>
+        Public Function SetLockColumnWidth(column As Integer, lock As Boolean) As Boolean
+            Columns()(column).SetAttributeValue("locked", If(lock, "1", Nothing))
+            Return True
+        End Function
+        ''' <summary>UseDocFormat True drops the cell's own format, else Format's font and points are kept.</summary>
+        Public Function SetCellTextFormat(row As Integer, column As Integer, useDocFormat As Boolean, format As TextFormat) As Boolean
+            Dim c = Cell(row, column)
+            c.SetAttributeValue("font", If(useDocFormat, Nothing, format.TypeFaceName))
+            c.SetAttributeValue("points", If(useDocFormat, Nothing, format.CharHeightInPts))
+            Return True
+        End Function
+        ''' <summary>The rows shown (hidden ones left out).</summary>
+        Public Function RowCount() As Integer
+            Return Rows.Where(Function(r) Not Flag(r, "hidden")).Count
         End Function
         Public Default Property [Text](row As Integer, column As Integer) As String
             Get
                 Return Cell(row, column).Value
             End Get
             Set(value As String)
-                Cell(row, column).Value = value
+                Cell(row, column).Value = If(value, "")
             End Set
         End Property
-        Public Property ColumnHidden(Optional arg1 As Object = Nothing) As Object
+        Public Property ColumnHidden(column As Integer) As Boolean
             Get
-                Throw New NotImplementedException("TableAnnotation.ColumnHidden")
+                Return Flag(Columns()(column), "hidden")
             End Get
-            Set(value As Object)
-                Throw New NotImplementedException("TableAnnotation.ColumnHidden")
+            Set(value As Boolean)
+                Columns()(column).SetAttributeValue("hidden", If(value, "1", Nothing))
             End Set
         End Property
     End Class

@@ -1,17 +1,15 @@
 ' Stand-in for the SolidWorks API type View: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class View
+        Inherits DocumentElement
         ''' <summary>A drawing view &lt;view name model configuration scale&gt; of a sheet, or the
         ''' sheet itself (GetFirstView); display mode attributes: displaymode (swDisplayMode_e),
         ''' useparent, facetted (draft quality) and edges, each 0/1; also type (swDrawingViewTypes_e,
         ''' default 7), outline "x1 y1 x2 y2" (metres), usesheetscale, useparentscale, suppressed,
         ''' bom (the BOM it is linked to) and excludefasteners (section views).</summary>
-        Friend Sub New(doc As ModelDoc2, el As XElement)
-            Me.Doc = doc
-            Element = el
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
-        Friend ReadOnly Doc As ModelDoc2
-        Friend ReadOnly Element As XElement
 
         ''' <summary>The sheet itself, as the first view of a sheet is.</summary>
         Private ReadOnly Property IsSheet As Boolean
@@ -26,14 +24,18 @@ Namespace SolidWorks.Interop.sldworks
 
         ''' <summary>After the sheet its first view, after a view the next one of its sheet.</summary>
         Public Function GetNextView() As View
-            Dim el = If(Element.Name = "sheet", Element.Element("view"), Element.ElementsAfterSelf("view").FirstOrDefault)
+            Dim el = If(IsSheet, Element.Element("view"), Element.ElementsAfterSelf("view").FirstOrDefault)
             Return If(el Is Nothing, Nothing, New View(Doc, el))
         End Function
         ''' <summary>The model the view shows, loaded unseen when it is not open.</summary>
         Public Function ReferencedDocument() As ModelDoc2
-            Dim file = CStr(Element.Attribute("model"))
-            If file Is Nothing Then Return Nothing
-            Return SldWorks.Running.Reference(ReferencedPath(Doc, file))
+            If Element.Attribute("model") Is Nothing Then Return Nothing
+            Return SldWorks.Running.Reference(GetReferencedModelName)
+        End Function
+        ''' <summary>The full path of the model shown, "" for a sheet.</summary>
+        Public Function GetReferencedModelName() As String
+            Dim model = CStr(Element.Attribute("model"))
+            Return If(model Is Nothing, "", ReferencedPath(Doc, model))
         End Function
         Public Function ReferencedConfiguration() As String
             Return If(CStr(Element.Attribute("configuration")), "")
@@ -84,7 +86,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         Public Function GetSection() As Object
             If [Type]() <> 2 Then Return Nothing
-            Return New DrSection(Element)
+            Return New DrSection(Doc, Element)
         End Function
         ''' <summary>Keeps the view linked to the named BOM (or unlinks it); the sheet has no link.</summary>
         Public Function SetKeepLinkedToBOM(KeepLinked As Boolean, BomName As String) As Boolean
