@@ -157,9 +157,7 @@ Public Class PartToolsTests
     <Fact>
     Sub PartSaveAsWithoutAFormatOrConfigurationSaysSoAndWritesNothing()
         Dim doc = StartOn("Bracket.SLDPRT")
-        Dim folder = TestHost.Folder(doc)
-        Dim count = Directory.GetFiles(folder).Length
-        Dim messages = DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
+        Dim messages = PartSaveAsWritingNothing(doc,
             Sub(f)
                 SetFormats(f, False)
                 f.cmdSaveFiles.PerformClick()
@@ -168,8 +166,16 @@ Public Class PartToolsTests
                 f.cmdSaveFiles.PerformClick()
             End Sub)
         Assert.Equal({ReadFromLanguageFile("frmPartSaveAs", "*2906"), ReadFromLanguageFile("frmPartSaveAs", "*2909")}, messages)
-        Assert.Equal(count, Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Length)
     End Sub
+
+    ''' <summary>Drives PartSaveAs with the steps and checks that it wrote no file; returns its messages.</summary>
+    Private Shared Function PartSaveAsWritingNothing(doc As ModelDoc2, steps As Action(Of frmPartSaveAs)) As List(Of String)
+        Dim folder = TestHost.Folder(doc)
+        Dim count = Directory.GetFiles(folder).Length
+        Dim messages = DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(), steps)
+        Assert.Equal(count, Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Length)
+        Return messages
+    End Function
 
     ''' <summary>Runs an action once the current timer tick is over, so that PropList has
     ''' finished loading when the action closes it.</summary>
@@ -253,8 +259,7 @@ Public Class PartToolsTests
     Sub PartSaveAsRefusesAMissingFolderOrAFileAsFolder()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim folder = TestHost.Folder(doc)
-        Dim count = Directory.GetFiles(folder).Length
-        Dim messages = DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
+        Dim messages = PartSaveAsWritingNothing(doc,
             Sub(f)
                 SetFormats(f, False, f.IgesCheck)
                 f.chkManualPath.Checked = True
@@ -264,7 +269,6 @@ Public Class PartToolsTests
                 Next
             End Sub)
         Assert.Equal({ReadFromLanguageFile("frmPartSaveAs", "*2925"), ReadFromLanguageFile("frmPartSaveAs", "*2924")}, messages)
-        Assert.Equal(count, Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Length)
     End Sub
 
     <Fact>
