@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.Reflection
 
 ''' <summary>
@@ -72,5 +73,44 @@ Module TestHost
     Function MessageText(box As Form) As String
         Return box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
     End Function
+
+    ''' <summary>
+    ''' True in the child test process that RunToTheEnd starts.
+    ''' </summary>
+    ReadOnly Property InChild As Boolean
+        Get
+            Return Environment.GetEnvironmentVariable("SWXHELPER_TEST_CHILD") = "1"
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' For a job that ends the program (End, which would end the test run): runs the given test
+    ''' again in a child test process, where InChild is True, and checks that it ended there
+    ''' without finishing the test. Returns the child's output.
+    ''' </summary>
+    Function RunToTheEnd(test As MethodBase) As String
+        Dim child As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -noshadow -method ""{2}.{3}""",
+            Environment.GetCommandLineArgs()(0), test.DeclaringType.Assembly.Location, test.DeclaringType.FullName, test.Name)) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        child.EnvironmentVariables("SWXHELPER_TEST_CHILD") = "1"
+        Using p = Process.Start(child)
+            Dim output = p.StandardOutput.ReadToEnd
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0 AndAlso Not output.Contains("Total:"), output)
+            Return output
+        End Using
+    End Function
+
+    Private errorHandlerJoined As Boolean
+
+    ''' <summary>
+    ''' Joins the program's handler of errors on the UI thread, as Sub main does.
+    ''' </summary>
+    Sub JoinTheErrorHandler()
+        If errorHandlerJoined Then Return
+        errorHandlerJoined = True
+        Dim handler = GetType(mMainModule).GetMethod("MYThreadHandler", BindingFlags.NonPublic Or BindingFlags.Static)
+        AddHandler Application.ThreadException, CType([Delegate].CreateDelegate(GetType(Threading.ThreadExceptionEventHandler), handler), Threading.ThreadExceptionEventHandler)
+    End Sub
 
 End Module
