@@ -73,7 +73,8 @@ Public Class SharedDialogsTests
                         labelShown = menu.lblUpdateVerfuegbar.Visible
                         menu.btnCheckForUpdate.PerformClick()
                         ' The check runs on; the menu is closed from its own loop once it is done.
-                        Do While texts.Count < messages
+                        Dim deadline = Now.AddSeconds(30)
+                        Do While texts.Count < messages AndAlso Now < deadline
                             Application.DoEvents()
                         Loop
                         CloseQuietly(menu)
