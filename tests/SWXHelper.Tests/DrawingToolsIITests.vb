@@ -38,23 +38,13 @@ Public Class DrawingToolsIITests
     ''' </summary>
     <Fact>
     Sub OneClickPrintingPrintsEachPaperGroupAsAJobToThePdfPrinter()
-        If Environment.GetEnvironmentVariable("SWXHELPER_PRINT_CHILD") = "1" Then
+        If InChild Then
             PrintTheA4AndTheLetterSheet()
             Return
         End If
         Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim before = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf"), {})
-        Dim test = MethodBase.GetCurrentMethod
-        Dim child As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -noshadow -method ""{2}.{3}""",
-            Environment.GetCommandLineArgs()(0), test.DeclaringType.Assembly.Location, test.DeclaringType.FullName, test.Name)) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True}
-        child.EnvironmentVariables("SWXHELPER_PRINT_CHILD") = "1"
-        Using p = Process.Start(child)
-            Dim output = p.StandardOutput.ReadToEnd
-            p.WaitForExit()
-            ' The child reaches the program's End after sending the jobs: no xunit summary.
-            Assert.True(p.ExitCode = 0 AndAlso Not output.Contains("Total:"), output)
-        End Using
+        RunToTheEnd(MethodBase.GetCurrentMethod)
         ' One job per paper group, each a page in its own paper: A4 and US Letter, landscape.
         Dim pages As String() = Nothing
         WaitFor(Function()
