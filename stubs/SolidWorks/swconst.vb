@@ -129,6 +129,19 @@ Namespace SolidWorks.Interop.swconst
         swSFSymbolRoughnessSpacing = 6
     End Enum
 
+    Public Enum swTableHeaderPosition_e
+        swTableHeader_None = 0
+        swTableHeader_Top = 1
+        swTableHeader_Bottom = 2
+    End Enum
+
+    Public Enum swTableItemInsertPosition_e
+        swTableItemInsertPosition_First = 1
+        swTableItemInsertPosition_Last = 2
+        swTableItemInsertPosition_Before = 3
+        swTableItemInsertPosition_After = 4
+    End Enum
+
     Public Enum swToolboxPartType_e
         swToolboxStandardPart = 1
         swNotAToolboxPart = 0
@@ -138,7 +151,7 @@ Namespace SolidWorks.Interop.swconst
     Public Enum swUserPreferenceIntegerValue_e
         swUnitsLinear = 0
         swUnitSystem = 1
-        swStepAP = 2
+        swStepAP = 75
         swUnitsMassPropMass = 3
     End Enum
 
@@ -152,5 +165,6 @@ Namespace SolidWorks.Interop.swconst
 
     Public Enum swUserPreferenceToggle_e
         swDisplayFeatureDimensions = 0
+        swDisplayAnnotations = 1
     End Enum
 End Namespace

@@ -5,23 +5,19 @@
 Public Class DrawingToolsIVTests
 
     ''' <summary>
-    ''' Opens the drawing menu, clicks the given menu button and hands the tool form and every
-    ''' form it opens (message boxes, waits) to the handler; the tool form is closed after it.
+    ''' Opens the drawing menu, clicks the given menu button and drives the tool form it opens
+    ''' through TestHost.DriveTool (message boxes answered with reply, else Yes or OK); returns
+    ''' the texts of the message boxes.
     ''' </summary>
-    Private Shared Sub FromDrawingMenu(Of T As Form)(button As String, handler As Action(Of T), Optional other As Action(Of Form) = Nothing)
-        DriveModal(AddressOf OpenMenuForCurrentFileType,
+    Private Shared Function FromDrawingMenu(Of T As Form)(button As String, steps As Action(Of T), Optional reply As Func(Of DialogResult) = Nothing) As List(Of String)
+        Return DriveTool(Of T)(AddressOf OpenMenuForCurrentFileType, steps, reply,
             Sub(f)
                 If TypeOf f Is frmDrawing Then
                     Click(f, button)
                     CloseQuietly(f)
-                ElseIf TypeOf f Is T Then
-                    handler(CType(f, T))
-                    CloseQuietly(f)
-                ElseIf other IsNot Nothing Then
-                    other(f)
                 End If
             End Sub)
-    End Sub
+    End Function
 
     Private Shared Sub Click(f As Form, button As String)
         CType(f.Controls.Find(button, True).Single, Button).PerformClick()
@@ -36,10 +32,9 @@ Public Class DrawingToolsIVTests
         Dim doc = StartOn("Bracket.SLDDRW")
         WriteSingleUserSettings("frmWorkpieceEdges", "txtXPos6", "150")
         WriteSingleUserSettings("frmWorkpieceEdges", "txtYPos6", "30")
-        Dim messages As New List(Of String)
         Dim burr As XElement = Nothing
         Dim blocksBefore = 0
-        FromDrawingMenu(Of frmWorkpieceEdges)("btnWorkpieceEdges",
+        Dim messages = FromDrawingMenu(Of frmWorkpieceEdges)("btnWorkpieceEdges",
             Sub(w)
                 ' Sheet1 is A4 landscape (paper 6): its position comes from the user settings.
                 Assert.Equal(150D, w.txtXPos6.Value)
@@ -59,12 +54,6 @@ Public Class DrawingToolsIVTests
                 blocksBefore = doc.Xml.Root.Elements("feature").Count(Function(e) CStr(e.@type) = "SketchBlockDef")
                 Sheet1(doc).Elements("blockinstance").Last.Remove()
                 w.btnDeleteUnusedBlocks.PerformClick()
-            End Sub,
-            Sub(f)
-                If f.GetType.Name = "MessageBoxForm" Then
-                    messages.Add(MessageText(f))
-                    f.DialogResult = DialogResult.OK
-                End If
             End Sub)
         Assert.Equal({ReadFromLanguageFile("frmWorkpieceEdges", "*3713")}, messages)
         Dim blocks = doc.Xml.Root.Elements("feature").Where(Function(e) CStr(e.@type) = "SketchBlockDef").ToList
@@ -130,12 +119,11 @@ Public Class DrawingToolsIVTests
     <Fact>
     Sub InspectionDimensionsAsksBeforeLeavingAndMakesTheTablesOnTheSheetAndInExcel()
         Dim doc = StartOn("Bracket.SLDDRW")
-        Dim folder = Path.GetDirectoryName(NativePath(doc.GetPathName))
-        Dim messages As New List(Of String)
+        Dim folder = TestHost.Folder(doc)
         Dim answers As New Queue(Of DialogResult)({DialogResult.No, DialogResult.OK, DialogResult.Cancel, DialogResult.OK})
         Dim pages As New List(Of Integer)
         Dim shownAfterCancel As Boolean
-        FromDrawingMenu(Of frmInspectionDimensions)("btnInspectionDimensions",
+        Dim messages = FromDrawingMenu(Of frmInspectionDimensions)("btnInspectionDimensions",
             Sub(f)
                 Dim tabs = CType(f.Controls.Find("tabSection", True).Single, TabControl)
                 CType(f.Controls.Find("btnCheckAll", True).Single, Button).PerformClick()
@@ -157,20 +145,15 @@ Public Class DrawingToolsIVTests
                 CType(f.Controls.Find("txtFileName", True).Single, TextBox).Text = "Inspection"
                 CType(f.Controls.Find("btnCreateTableInExcel", True).Single, Button).PerformClick()
             End Sub,
-            Sub(box)
-                If box.GetType.Name = "MessageBoxForm" Then
-                    messages.Add(MessageText(box))
-                    box.DialogResult = If(answers.Count > 0, answers.Dequeue, DialogResult.OK)
-                End If
-            End Sub)
+            Function() If(answers.Count > 0, answers.Dequeue, DialogResult.OK))
         Assert.Equal({0, 1}, pages)
         Assert.Equal(4, messages.Count)
         Assert.True(shownAfterCancel)
-        Dim table = doc.Xml.Root.Descendants("table").Single
+        Dim table = doc.Xml.Root.Descendants("table").Single(Function(t) CStr(t.@type) = "general")
         Assert.Equal("SWXHelper-InspectionTable", CStr(table.@name))
         ' Header and four rows, the four base columns and the optional ones checked by default.
-        Assert.Equal(5, CInt(table.@rows))
-        Dim cell = Function(r As Integer, c As Integer) CStr(table.Elements("cell").Single(Function(e) CInt(e.@row) = r AndAlso CInt(e.@column) = c).@text)
+        Assert.Equal(5, table.Elements("row").Count)
+        Dim cell = Function(r As Integer, c As Integer) table.Elements("row")(r).Elements("cell")(c).Value
         Assert.Equal("Length", cell(1, 2))
         Assert.Equal("Ø20 +0.1 / -0.2", cell(2, 3))
         Assert.True(File.Exists(Path.Combine(folder, "Inspection.xlsx")))
@@ -194,10 +177,6 @@ Public Class DrawingToolsIVTests
         Assert.Equal({0.0, -0.04, 0.01, -0.04}, {CDbl(first.@x1), CDbl(first.@y1), CDbl(first.@x2), CDbl(first.@y2)})
         Assert.Equal(-0.05, CDbl(block.@y))
     End Sub
-
-    Private Shared Function NativePath(p As String) As String
-        Return p.Replace("\"c, "/"c)
-    End Function
 
     Private Shared Function WindowsPath(p As String) As String
         Return p.Replace("/"c, "\"c)

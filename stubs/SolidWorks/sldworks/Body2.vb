@@ -1,16 +1,16 @@
 ' Stand-in for the SolidWorks API type Body2: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Body2
+        Inherits Body
         Implements IBody2
-        ''' <summary>The body element of the document (Host.vb).</summary>
-        Friend ReadOnly Element As XElement
 
-        Friend Sub New(element As XElement)
-            Me.Element = element
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
 
-        Public Function Copy() As Object
-            Throw New NotImplementedException("Body2.Copy")
+        ''' <summary>A temporary body: a copy of the element that belongs to no document yet.</summary>
+        Public Function Copy() As Body2
+            Return New Body2(Doc, New XElement(Element))
         End Function
         Public Function IsSheetMetal() As Boolean
             Return Flag(Element, "sheetmetal")

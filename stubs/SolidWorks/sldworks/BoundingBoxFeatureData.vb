@@ -93,7 +93,7 @@ Namespace SolidWorks.Interop.sldworks
                     p.Remove()
                 Next
                 If suppressed.Contains(CStr(conf.@name)) Then Continue For
-                Dim manager = New CustomPropertyManager(conf)
+                Dim manager = New CustomPropertyManager(doc, conf)
                 For i = 0 To 3
                     manager.Add3(names(i), swCustomInfoType_e.swCustomInfoText, Math.Round(values(i), 2).ToString(CultureInfo.InvariantCulture), 1)
                     FindProperty(conf, names(i)).SetAttributeValue("source", CStr(box.@name))

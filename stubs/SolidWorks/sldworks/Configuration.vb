@@ -1,23 +1,27 @@
 ' Stand-in for the SolidWorks API type Configuration: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Configuration
-        ''' <summary>The configuration element of the document (Host.vb).</summary>
-        Friend ReadOnly Element As XElement
-
-        Friend Sub New(element As XElement)
-            Me.Element = element
+        Inherits DocumentElement
+        ''' <summary>A &lt;configuration&gt; element of a document.</summary>
+        Friend Sub New(doc As ModelDoc2, element As XElement)
+            MyBase.New(doc, element)
         End Sub
 
         Public Property [Name] As String
             Get
-                Return CStr(Element.@name)
+                Return Element.@name
             End Get
             Set(value As String)
-                Element.SetAttributeValue("name", value)
+                Element.@name = value
             End Set
         End Property
         Public Function CustomPropertyManager() As CustomPropertyManager
-            Return New CustomPropertyManager(Element)
+            Return New CustomPropertyManager(Doc, Element)
+        End Function
+        ''' <summary>The assembly itself as the root of its component tree; Nothing for a part or drawing.</summary>
+        Public Function GetRootComponent() As Component2
+            If TypeOf Doc IsNot AssemblyDoc Then Return Nothing
+            Return New Component2(Doc, Nothing, "")
         End Function
         ''' <summary>A derived configuration names its parent (attribute parent).</summary>
         Public Function IsDerived() As Boolean

@@ -1,13 +1,13 @@
 ' Stand-in for the SolidWorks API type DisplayDimension: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class DisplayDimension
-        ''' <summary>The &lt;dimension&gt; element (View.vb) and its document.</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
+        Inherits DocumentElement
+        ''' <summary>A &lt;dimension&gt; of Doc, and the name by which it was selected in the active document.</summary>
+        Friend ReadOnly SelectionName As String
 
-        Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+        Friend Sub New(doc As ModelDoc2, element As XElement, selectionName As String)
+            MyBase.New(doc, element)
+            Me.SelectionName = selectionName
         End Sub
 
         Public Function GetDimension() As Object
@@ -26,7 +26,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         Public Function GetNext() As Object
             Dim nxt = Element.ElementsAfterSelf("dimension").FirstOrDefault
-            Return If(nxt Is Nothing, Nothing, New DisplayDimension(Doc, nxt))
+            Return If(nxt Is Nothing, Nothing, New DisplayDimension(Doc, nxt, CStr(nxt.@name)))
         End Function
         ''' <summary>An overriding value, attribute override.</summary>
         Public Function GetOverride() As Boolean
@@ -48,8 +48,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetPrimaryTolPrecision2() As Integer
             Return CInt(If(CStr(Element.@tolprecision), "2"))
         End Function
-        Public Function GetNameForSelection() As Object
-            Throw New NotImplementedException("DisplayDimension.GetNameForSelection")
+        ''' <summary>As SelectByID2 names it: D1@Sketch1@Bracket.SLDPRT in a part, D1@Sketch1@Bracket-1@Frame in an assembly.</summary>
+        Public Function GetNameForSelection() As String
+            Return SelectionName
         End Function
     End Class
 End Namespace

@@ -1,14 +1,17 @@
 ' Stand-in for the SolidWorks API type Feature: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class Feature
+        Inherits DocumentElement
         ''' <summary>The feature element (Host.vb) and its document.</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
-
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
+
+        ''' <summary>The feature of the element, or Nothing for no element.</summary>
+        Friend Shared Function Make(doc As ModelDoc2, element As XElement) As Feature
+            If element Is Nothing Then Return Nothing
+            Return New Feature(doc, element)
+        End Function
 
         ''' <summary>The configurations in which the feature is suppressed (attribute suppressed).</summary>
         Friend Function SuppressedIn() As List(Of String)
@@ -26,21 +29,24 @@ Namespace SolidWorks.Interop.sldworks
                 Element.SetAttributeValue("name", value)
             End Set
         End Property
-        ''' <summary>The reference plane of a RefPlane feature.</summary>
+        ''' <summary>The feature's own data object: the reference plane of a RefPlane, the BomFeature of a
+        ''' BomFeat (its &lt;table&gt;).</summary>
         Public Function GetSpecificFeature2() As Object
             If GetTypeName() = "RefPlane" Then Return New RefPlane(Element)
+            If GetTypeName() = "BomFeat" Then Return New BomFeature(Me)
             Throw New NotImplementedException("Feature.GetSpecificFeature2 of " & GetTypeName())
         End Function
         ''' <summary>The next feature on the same level of the tree, or Nothing.</summary>
         Public Function GetNextFeature() As Feature
-            Dim nxt = Element.ElementsAfterSelf("feature").FirstOrDefault
-            Return If(nxt Is Nothing, Nothing, New Feature(Doc, nxt))
+            Return Make(Doc, Element.ElementsAfterSelf("feature").FirstOrDefault)
         End Function
-        Public Function RemoveMaterialProperty2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("Feature.RemoveMaterialProperty2")
+        ''' <summary>Removes the feature's own colour (color="r g b"), kept for all configurations.</summary>
+        Public Function RemoveMaterialProperty2(Config_opt As Integer, Config_names As Object) As Boolean
+            Element.SetAttributeValue("color", Nothing)
+            Return True
         End Function
         Public Function IGetSpecificFeature() As Object
-            Throw New NotImplementedException("Feature.IGetSpecificFeature")
+            Return GetSpecificFeature2()
         End Function
         ''' <summary>The definition data of a bounding box feature.</summary>
         Public Function GetDefinition() As Object
@@ -81,7 +87,7 @@ Namespace SolidWorks.Interop.sldworks
         End Function
         ''' <summary>The properties of a cut-list item.</summary>
         Public Function CustomPropertyManager() As CustomPropertyManager
-            Return New CustomPropertyManager(Element)
+            Return New CustomPropertyManager(Doc, Element)
         End Function
     End Class
 End Namespace

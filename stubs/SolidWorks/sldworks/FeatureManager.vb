@@ -7,6 +7,13 @@ Namespace SolidWorks.Interop.sldworks
             Me.Doc = doc
         End Sub
 
+        ''' <summary>The features in tree order, with their sub-features unless TopLevelOnly;
+        ''' Nothing when there is none.</summary>
+        Public Function GetFeatures(TopLevelOnly As Boolean) As Object
+            Dim elements = If(TopLevelOnly, Doc.Xml.Root.Elements("feature"), Doc.Xml.Root.Descendants("feature"))
+            Dim features = elements.Select(Function(f) New Feature(Doc, f)).ToArray
+            Return If(features.Length = 0, Nothing, features)
+        End Function
         ''' <summary>Whether the FeatureManager tree updates: the stand-in has no tree to draw.</summary>
         Public Property EnableFeatureTree As Boolean = True
         ''' <summary>The data for a new feature: 114 (swFmBoundingBox) a bounding box.</summary>

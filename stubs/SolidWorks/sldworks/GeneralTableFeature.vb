@@ -2,12 +2,9 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class GeneralTableFeature
         ''' <summary>The &lt;table&gt; element (TableAnnotation.vb) and its document.</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
-
+        Inherits DocumentElement
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         ''' <summary>The table's feature: its name is the table's name attribute.</summary>

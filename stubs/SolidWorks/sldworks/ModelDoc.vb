@@ -5,7 +5,7 @@ Namespace SolidWorks.Interop.sldworks
         Friend Xml As XDocument
         ''' <summary>The full path, with backslashes; empty for a document never saved.</summary>
         Friend PathName As String = ""
-        ''' <summary>The selected objects, in the order selected.</summary>
+        ''' <summary>The selected objects, in the order selected (see also Pick.vb).</summary>
         Friend ReadOnly Selection As New List(Of Object)
 
         ''' <summary>All features in tree order, sub-features after their parent.</summary>
@@ -27,29 +27,47 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetPathName() As String
             Return PathName
         End Function
+        ''' <summary>The configuration marked active="1" (the first one when none is).</summary>
         Public Function GetActiveConfiguration() As Object
-            Throw New NotImplementedException("ModelDoc.GetActiveConfiguration")
+            Dim active = ActiveConfigurationElement()
+            Return If(active Is Nothing, Nothing, New Configuration(CType(Me, ModelDoc2), active))
         End Function
-        Public Function ShowConfiguration(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.ShowConfiguration")
+        ''' <summary>Makes the named configuration the active one; False when the document has none
+        ''' of that name.</summary>
+        Public Function ShowConfiguration(Name As String) As Boolean
+            Dim target = ConfigurationElement(Name)
+            If target Is Nothing Then Return False
+            For Each c In Xml.Root.Elements("configuration")
+                c.SetAttributeValue("active", If(c Is target, "1", Nothing))
+            Next
+            Return True
         End Function
         Public Function SelectionManager() As Object
             Return New SelectionMgr(Me)
         End Function
-        Public Function EditRebuild3() As Object
-            Throw New NotImplementedException("ModelDoc.EditRebuild3")
+        ''' <summary>The stand-in keeps no geometry to regenerate: the model is always up to date.</summary>
+        Public Function EditRebuild3() As Boolean
+            Return True
         End Function
-        Public Function ForceRebuild3(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.ForceRebuild3")
+        ''' <summary>A rebuild solves the equations; False when one fails.</summary>
+        Public Function ForceRebuild3(Optional topOnly As Boolean = False) As Boolean
+            Return New EquationMgr(CType(Me, ModelDoc2)).EvaluateAll() = 1
         End Function
         Public Function GetConfigurationCount() As Integer
             Return Xml.Root.Elements("configuration").Count
         End Function
+        ''' <summary>The names of the configurations in document order.</summary>
         Public Function GetConfigurationNames() As Object
             Return Xml.Root.Elements("configuration").Select(Function(c) CStr(c.@name)).ToArray
         End Function
-        Public Function SelectedFaceProperties(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing, Optional arg7 As Object = Nothing, Optional arg8 As Object = Nothing, Optional arg9 As Object = Nothing) As Object
-            Throw New NotImplementedException("ModelDoc.SelectedFaceProperties")
+        ''' <summary>Colours the selected faces (color="r g b" on &lt;face&gt;), or with UsePartProps
+        ''' removes their own colour so that they show the part's.</summary>
+        Public Function SelectedFaceProperties(RgbColor As Integer, Ambient As Double, Diffuse As Double, Specular As Double, Shininess As Double, Transparency As Double, Emission As Double, UsePartProps As Boolean, Name As String) As Boolean
+            Dim faces = Selection.OfType(Of Face).ToList
+            For Each f In faces
+                f.Element.SetAttributeValue("color", If(UsePartProps, Nothing, $"{RgbColor And 255} {(RgbColor >> 8) And 255} {(RgbColor >> 16) And 255}"))
+            Next
+            Return faces.Count > 0
         End Function
         Public Sub ClearSelection()
             Selection.Clear()
@@ -60,14 +78,16 @@ Namespace SolidWorks.Interop.sldworks
         ''' </summary>
         Public Function GetBodies2(BodyType As Integer, BVisibleOnly As Boolean) As Object
             Dim bodies = Xml.Root.Elements("body").Where(Function(b) (BodyType = -1 OrElse Flag(b, "surface") = (BodyType = 1)) AndAlso
-                                                             Not (BVisibleOnly AndAlso Flag(b, "hidden"))).Select(Function(b) CObj(New Body2(b))).ToArray
+                                                             Not (BVisibleOnly AndAlso Flag(b, "hidden"))).Select(Function(b) CObj(New Body2(CType(Me, ModelDoc2), b))).ToArray
             Return If(bodies.Length = 0, Nothing, bodies)
         End Function
         Public Function FeatureManager() As Object
             Return New FeatureManager(CType(Me, ModelDoc2))
         End Function
-        Public Function Body() As Object
-            Throw New NotImplementedException("ModelDoc.Body")
+        ''' <summary>The first body (the API of old, single-body parts).</summary>
+        Public Function Body() As Body
+            Dim first = Xml.Root.Element("body")
+            Return If(first Is Nothing, Nothing, New Body2(CType(Me, ModelDoc2), first))
         End Function
     End Class
 End Namespace

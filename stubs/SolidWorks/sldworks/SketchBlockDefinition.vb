@@ -2,12 +2,9 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class SketchBlockDefinition
         ''' <summary>The block's &lt;feature type="SketchBlockDef"&gt; element (SketchManager.vb).</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
-
+        Inherits DocumentElement
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         Private Function InstanceElements() As List(Of XElement)

@@ -1,13 +1,13 @@
 ' Stand-in for the SolidWorks API type SketchBlockInstance: only the members SWXHelper calls (see README.md).
 Namespace SolidWorks.Interop.sldworks
     Public Class SketchBlockInstance
+        Inherits DocumentElement
         ''' <summary>The &lt;blockinstance&gt; element (SketchManager.vb) and its definition.</summary>
-        Friend ReadOnly Element As XElement
         Private ReadOnly Def As SketchBlockDefinition
 
         Friend Sub New(definition As SketchBlockDefinition, element As XElement)
+            MyBase.New(definition.Doc, element)
             Def = definition
-            Me.Element = element
         End Sub
 
         ''' <summary>Where the block's insertion point sits on the sheet (attributes x, y).</summary>

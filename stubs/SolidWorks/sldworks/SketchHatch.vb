@@ -2,12 +2,9 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class SketchHatch
         ''' <summary>The &lt;hatch&gt; element (SketchManager.vb) and its document.</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
-
+        Inherits DocumentElement
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         Public Function Select4(Append As Boolean, Data As Object) As Boolean

@@ -17,7 +17,7 @@ Namespace SolidWorks.Interop.sldworks
         ''' </summary>
         Public Function CreateLine(X1 As Double, Y1 As Double, Z1 As Double, X2 As Double, Y2 As Double, Z2 As Double) As SketchSegment
             Dim line = New XElement("sketchline", New XAttribute("x1", X1), New XAttribute("y1", Y1), New XAttribute("x2", X2), New XAttribute("y2", Y2))
-            Doc.CurrentSheetElement.Add(line)
+            Doc.SheetElement.Add(line)
             Return New SketchSegment(Doc, line)
         End Function
 
@@ -27,7 +27,7 @@ Namespace SolidWorks.Interop.sldworks
         ''' when fewer than three lines are selected (no closed area).
         ''' </summary>
         Public Function CreateBoundaryHatch(Angle As Double, Scale As Double, Solid As Integer, Pattern As String, Layer As String) As Object
-            Dim sheet = Doc.CurrentSheetElement
+            Dim sheet = Doc.SheetElement
             Dim lines = Doc.Selection.OfType(Of SketchSegment).ToList
             If lines.Count < 3 Then Return Nothing
             Dim allLines = sheet.Elements("sketchline").ToList
@@ -55,16 +55,16 @@ Namespace SolidWorks.Interop.sldworks
                 def.Add(p)
             Next
             Doc.Xml.Root.Add(def)
-            Doc.CurrentSheetElement.Add(New XElement("blockinstance", New XAttribute("definition", def.@name), New XAttribute("name", def.@name & "-1"), New XAttribute("x", point(0)), New XAttribute("y", point(1))))
+            Doc.SheetElement.Add(New XElement("blockinstance", New XAttribute("definition", def.@name), New XAttribute("name", def.@name & "-1"), New XAttribute("x", point(0)), New XAttribute("y", point(1))))
             Doc.Selection.Clear()
             Return New SketchBlockDefinition(Doc, def)
         End Function
 
+        ''' <summary>A selected line or hatch, or a selected note (selected as its element).</summary>
         Private Shared Function SketchElement(selected As Object) As XElement
-            If TypeOf selected Is SketchSegment Then Return CType(selected, SketchSegment).Element
-            If TypeOf selected Is SketchHatch Then Return CType(selected, SketchHatch).Element
-            If TypeOf selected Is Annotation Then Return CType(selected, Annotation).Element
-            Return Nothing
+            If TypeOf selected Is SketchSegment OrElse TypeOf selected Is SketchHatch Then Return CType(selected, DocumentElement).Element
+            Dim note = TryCast(selected, XElement)
+            Return If(note IsNot Nothing AndAlso note.Name = "note", note, Nothing)
         End Function
 
         Public Function GetSketchBlockDefinitions() As Object

@@ -2,12 +2,9 @@
 Namespace SolidWorks.Interop.sldworks
     Public Class SketchSegment
         ''' <summary>The &lt;sketchline&gt; element (SketchManager.vb) and its document.</summary>
-        Friend ReadOnly Element As XElement
-        Friend ReadOnly Doc As ModelDoc2
-
+        Inherits DocumentElement
         Friend Sub New(doc As ModelDoc2, element As XElement)
-            Me.Doc = doc
-            Me.Element = element
+            MyBase.New(doc, element)
         End Sub
 
         Public Function [Select](Append As Boolean) As Boolean

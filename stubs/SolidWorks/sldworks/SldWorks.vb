@@ -16,6 +16,7 @@ Namespace SolidWorks.Interop.sldworks
                             _running.Open(path.Trim)
                         End If
                     Next
+                    StartWatch()
                 End If
                 Return _running
             End Get
@@ -23,12 +24,35 @@ Namespace SolidWorks.Interop.sldworks
         Private Shared _running As SldWorks
         ''' <summary>The open documents, the active one last.</summary>
         Friend ReadOnly Documents As New List(Of ModelDoc2)
+        ''' <summary>Documents loaded only as references of open assemblies (or closed since).</summary>
+        Friend ReadOnly References As New List(Of ModelDoc2)
+
+        ''' <summary>The document in memory with that path or title (with or without its extension), the most recently active first.</summary>
+        Private Function Loaded(name As String) As ModelDoc2
+            Return Named(Enumerable.Reverse(Documents).Concat(Enumerable.Reverse(References)), name)
+        End Function
+
+        Private Shared Function Named(docs As IEnumerable(Of ModelDoc2), name As String) As ModelDoc2
+            Return docs.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase) OrElse
+                                           String.Equals(IO.Path.GetFileNameWithoutExtension(d.GetTitle), name, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        ''' <summary>The document in memory for the path, loaded as a reference when it is not yet.</summary>
+        Friend Function Reference(path As String) As ModelDoc2
+            Dim full = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
+            Dim doc = Loaded(full)
+            If doc Is Nothing Then
+                doc = LoadDocument(full)
+                References.Add(doc)
+            End If
+            Return doc
+        End Function
 
         ''' <summary>Opens a document, or returns it when it is open already, and makes it active.</summary>
         Friend Function Open(path As String) As ModelDoc2
-            Dim full = WindowsPath(IO.Path.GetFullPath(NativePath(path)))
-            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, full, StringComparison.OrdinalIgnoreCase))
-            If doc Is Nothing Then doc = LoadDocument(full) Else Documents.Remove(doc)
+            Dim doc = Reference(path)
+            References.Remove(doc)
+            Documents.Remove(doc)
             Documents.Add(doc)
             Return doc
         End Function
@@ -36,32 +60,62 @@ Namespace SolidWorks.Interop.sldworks
         Public Function ActiveDoc() As ModelDoc2
             Return Documents.LastOrDefault
         End Function
-        ''' <summary>The active configuration of the open document with that path or title; "" if none.</summary>
-        Public Function GetActiveConfigurationName(FilePathName As String) As String
-            Dim doc = Documents.Find(Function(d) String.Equals(d.PathName, FilePathName, StringComparison.OrdinalIgnoreCase) OrElse
-                                                 String.Equals(d.GetTitle, FilePathName, StringComparison.OrdinalIgnoreCase))
-            Return If(CStr(doc?.ActiveConfigurationElement?.@name), "")
+        ''' <summary>The active configuration of the document in memory with that path or title; "" when there is none.</summary>
+        Public Function GetActiveConfigurationName(filePathName As String) As String
+            Return If(CStr(Loaded(filePathName)?.ActiveConfigurationElement?.@name), "")
         End Function
-        Public Function OpenDoc6(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing, Optional arg6 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.OpenDoc6")
+        ''' <summary>Returns the document in memory that FileName names (full path, or title with or
+        ''' without extension) or loads the file, and makes it the active document. A name that is
+        ''' neither open nor a file gives Nothing and Errors = 2 (swFileNotFoundError). A Configuration
+        ''' other than "" is shown.</summary>
+        Public Function OpenDoc6(FileName As String, Type As Integer, Options As Integer, Configuration As String, ByRef Errors As Integer, ByRef Warnings As Integer) As ModelDoc2
+            Errors = 0 : Warnings = 0
+            Dim doc = Loaded(FileName)
+            If doc IsNot Nothing Then
+                doc = Open(doc.PathName)
+            ElseIf IO.File.Exists(NativePath(FileName)) Then
+                doc = Open(FileName)
+            Else
+                Errors = 2
+                Return Nothing
+            End If
+            If Not String.IsNullOrEmpty(Configuration) Then doc.ShowConfiguration(Configuration)
+            Return doc
         End Function
-        Public Function ActivateDoc3(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.ActivateDoc3")
+        ''' <summary>Makes the open document with that path or title the active one.</summary>
+        Public Function ActivateDoc3(name As String, useUserPreferences As Boolean, options As Integer, ByRef errors As Integer) As Object
+            Dim doc = Named(Enumerable.Reverse(Documents), name)
+            errors = If(doc Is Nothing, 1, 0)
+            If doc IsNot Nothing Then Open(doc.PathName)
+            Return doc
         End Function
-        Public Function CloseDoc(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.CloseDoc")
+        ''' <summary>Closes the window of the document with that path or title; it stays in memory as a reference.</summary>
+        Public Sub CloseDoc(name As String)
+            Dim doc = Named(Enumerable.Reverse(Documents), name)
+            If doc Is Nothing Then Return
+            Documents.Remove(doc)
+            References.Add(doc)
+        End Sub
+        ''' <summary>The application's integer options by swUserPreferenceIntegerValue_e number;
+        ''' 75 (swStepAP) starts at SolidWorks' default, AP214, and the STEP export reads it.</summary>
+        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Integer) From {{swUserPreferenceIntegerValue_e.swStepAP, swStepAP_e.swStepAP214_CD}}
+        ''' <summary>The application's on/off options by swUserPreferenceToggle_e number.</summary>
+        Friend ReadOnly TogglePreferences As New Dictionary(Of Integer, Boolean)
+
+        Public Function GetUserPreferenceIntegerValue(UserPreferenceValue As Integer) As Integer
+            Dim value As Integer
+            IntegerPreferences.TryGetValue(UserPreferenceValue, value)
+            Return value
         End Function
-        Public Function GetUserPreferenceIntegerValue(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetUserPreferenceIntegerValue")
+        ''' <summary>The export options of a file type: 1 (swExportPdfData) gives the PDF options;
+        ''' no other type has any here.</summary>
+        Public Function GetExportFileData(FileType As Integer) As Object
+            If FileType = swExportDataFileType_e.swExportPdfData Then Return New ExportPdfData
+            Return Nothing
         End Function
-        Public Function GetExportFileData(Optional arg1 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetExportFileData")
-        End Function
-        Public Function SetUserPreferenceToggle(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.SetUserPreferenceToggle")
-        End Function
-        ''' <summary>The program's integer preferences (swUserPreferenceIntegerValue_e), e.g. 75 the STEP AP.</summary>
-        Friend ReadOnly IntegerPreferences As New Dictionary(Of Integer, Integer)
+        Public Sub SetUserPreferenceToggle(UserPreferenceValue As Integer, OnFlag As Boolean)
+            TogglePreferences(UserPreferenceValue) = OnFlag
+        End Sub
         Public Function SetUserPreferenceIntegerValue(UserPreferenceValue As Integer, Value As Integer) As Boolean
             IntegerPreferences(UserPreferenceValue) = Value
             Return True
@@ -69,34 +123,45 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetUserPreferenceToggle(Optional arg1 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.GetUserPreferenceToggle")
         End Function
-        Public Function GetDocumentTemplate(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.GetDocumentTemplate")
+        ''' <summary>The default template for a swDocumentTypes_e: Part.PRTDOT, Assembly.ASMDOT or
+        ''' Drawing.DRWDOT in the folder templates beside this library (the stand-in's own XML).</summary>
+        Public Function GetDocumentTemplate(Mode As Integer, TemplateName As String, PaperSize As Integer, Width As Double, Height As Double) As String
+            If TemplateName <> "" Then Return TemplateName
+            Dim file = {"", "Part.PRTDOT", "Assembly.ASMDOT", "Drawing.DRWDOT"}(Mode)
+            Return WindowsPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SldWorks).Assembly.Location), "templates", file))
         End Function
-        Public Function NewDocument(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.NewDocument")
+        ''' <summary>A new, unsaved document made from a template file, made active.</summary>
+        Public Function NewDocument(TemplateName As String, PaperSize As Integer, Width As Double, Height As Double) As ModelDoc2
+            Dim doc = LoadDocument(TemplateName)
+            doc.PathName = ""
+            Documents.Add(doc)
+            Return doc
         End Function
-        Public Function GetCurrentMacroPathName() As Object
-            Throw New NotImplementedException("SldWorks.GetCurrentMacroPathName")
+        ''' <summary>The macro that runs SWXHelper: SWXHelper.swp beside the program (the program
+        ''' restarts itself through it).</summary>
+        Public Function GetCurrentMacroPathName() As String
+            Return WindowsPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SWXHelper.swp"))
         End Function
         ''' <summary>SLDWORKS_REVISION, default 32.1.0 (SolidWorks 2024 SP1).</summary>
         Public Function RevisionNumber() As String
             Return If(Environment.GetEnvironmentVariable("SLDWORKS_REVISION"), "32.1.0")
         End Function
-        Public Function IActiveDoc() As Object
-            Throw New NotImplementedException("SldWorks.IActiveDoc")
+        Public Function IActiveDoc() As ModelDoc2
+            Return ActiveDoc()
         End Function
-        Public Function ActivateDoc2(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.ActivateDoc2")
+        ''' <summary>As ActivateDoc3.</summary>
+        Public Function ActivateDoc2(Name As String, Silent As Boolean, ByRef Errors As Integer) As ModelDoc2
+            Return CType(ActivateDoc3(Name, False, 0, Errors), ModelDoc2)
         End Function
         ''' <summary>SLDWORKS_LANGUAGE, default english.</summary>
         Public Function GetCurrentLanguage() As String
             Return If(Environment.GetEnvironmentVariable("SLDWORKS_LANGUAGE"), "english")
         End Function
-        Public Function OpenDoc4(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing, Optional arg3 As Object = Nothing, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As Object
-            Throw New NotImplementedException("SldWorks.OpenDoc4")
+        Public Function OpenDoc4(FileName As String, Type As Integer, Options As Integer, Configuration As String, ByRef Errors As Integer) As ModelDoc2
+            Return OpenDoc6(FileName, Type, Options, Configuration, Errors, 0)
         End Function
-        Public Function IActiveDoc2() As Object
-            Throw New NotImplementedException("SldWorks.IActiveDoc2")
+        Public Function IActiveDoc2() As ModelDoc2
+            Return ActiveDoc()
         End Function
         Public Function OpenDoc(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.OpenDoc")
@@ -104,8 +169,9 @@ Namespace SolidWorks.Interop.sldworks
         Public Function GetMathUtility() As Object
             Return New MathUtility
         End Function
+        ''' <summary>Every document in memory: the open ones and those loaded as references.</summary>
         Public Function GetDocuments() As Object()
-            Return Documents.ToArray
+            Return Documents.Concat(References).ToArray
         End Function
         Public Function DocumentVisible(Optional arg1 As Object = Nothing, Optional arg2 As Object = Nothing) As Object
             Throw New NotImplementedException("SldWorks.DocumentVisible")
