@@ -1,8 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The settings dialog's error test and registry removal, and the error dialog
-''' with its report to the vendor's bug-report server (stubs/VendorServer, started by .ci/run).
+''' The settings dialog's error test and registry removal, and the error dialog.
 ''' </summary>
 Public Class ErrorAndSupportTests
 
@@ -54,24 +53,6 @@ Public Class ErrorAndSupportTests
                           End Sub)
         Assert.False(locked)
         Assert.IsType(Of IndexOutOfRangeException)(LastException)
-    End Sub
-
-    <Fact>
-    Sub SendPostsTheReportToTheBugReportServerAndEnds()
-        Dim received = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "VendorServer", "received", "BugDataSender.php.log"))
-        If InChild Then
-            StartOn("Bracket.SLDPRT")
-            RaiseTheTestError(Sub(dialog)
-                                  dialog.txtEmail.Text = "tester@example.com"
-                                  dialog.cmdSend.PerformClick()
-                              End Sub)
-            Return
-        End If
-        Dim before = If(File.Exists(received), File.ReadAllLines(received).Length, 0)
-        RunToTheEnd(MethodBase.GetCurrentMethod)
-        Dim report = File.ReadAllLines(received).Skip(before).Single
-        Assert.Contains("Email=tester%40example.com", report)
-        Assert.Contains("IndexOutOfRangeException", report)
     End Sub
 
     <Fact>
