@@ -13,6 +13,9 @@ if [ ! -f "$here/tls/cert.pem" ]; then
     -addext "subjectAltName=$(echo $names | sed 's/\([^ ]*\)/DNS:\1/g; s/ /,/g')" \
     -keyout "$here/tls/key.pem" -out "$here/tls/cert.pem" 2>/dev/null
 fi
+# An older stand-in certificate for the same names sits under the same file name in Mono's store,
+# and cert-sync would drop both: remove it first.
+rm -f ~/.config/.mono/new-certs/Trust/"$(openssl x509 -noout -hash -in "$here/tls/cert.pem")".0
 cert-sync --quiet --user "$here/tls/cert.pem"
 dotnet build "$here/VendorServer.vbproj" -o "$here/bin/server" -v q -nologo >/dev/null
 pkill -f "VendorServer.exe" || true
