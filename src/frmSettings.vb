@@ -409,6 +409,11 @@ Public Class frmSettings
 
     Private Sub btnSupportRequest_Click(sender As Object, e As EventArgs) Handles btnSupportRequest.Click
         ' Öffne die Homepage mit Standard-Browser.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            ' Mono's shell execute finds xdg-open for a URL but never starts it, so it is started here.
+            Process.Start("xdg-open", "https://support.example/contact/")
+            Return
+        End If
         Process.Start(New ProcessStartInfo() With {.FileName = "https://support.example/contact/", .UseShellExecute = True})
 
     End Sub

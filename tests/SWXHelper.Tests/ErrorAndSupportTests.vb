@@ -1,7 +1,8 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The settings dialog's error test and registry removal, and the error dialog.
+''' The settings dialog's error test, support request and registry removal, and the error dialog
+''' with its report to the vendor's bug-report server (stubs/VendorServer, started by .ci/run).
 ''' </summary>
 Public Class ErrorAndSupportTests
 
@@ -53,6 +54,56 @@ Public Class ErrorAndSupportTests
                           End Sub)
         Assert.False(locked)
         Assert.IsType(Of IndexOutOfRangeException)(LastException)
+    End Sub
+
+    <Fact>
+    Sub SendPostsTheReportToTheBugReportServerAndEnds()
+        Dim received = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "VendorServer", "received", "BugDataSender.php.log"))
+        If InChild Then
+            StartOn("Bracket.SLDPRT")
+            RaiseTheTestError(Sub(dialog)
+                                  dialog.txtEmail.Text = "tester@example.com"
+                                  dialog.cmdSend.PerformClick()
+                              End Sub)
+            Return
+        End If
+        Dim before = If(File.Exists(received), File.ReadAllLines(received).Length, 0)
+        RunToTheEnd(MethodBase.GetCurrentMethod)
+        Dim report = File.ReadAllLines(received).Skip(before).Single
+        Assert.Contains("Email=tester%40example.com", report)
+        Assert.Contains("IndexOutOfRangeException", report)
+    End Sub
+
+    <Fact>
+    Sub NotSendingTheReportEndsTheProgram()
+        If InChild Then
+            StartOn("Bracket.SLDPRT")
+            RaiseTheTestError(Sub(dialog) dialog.btnDontSend.PerformClick())
+            Return
+        End If
+        RunToTheEnd(MethodBase.GetCurrentMethod)
+    End Sub
+
+    <Fact>
+    Sub TheSupportRequestOpensTheSupportPageInTheBrowser()
+        StartOn("Bracket.SLDPRT")
+        ' The user's browser: a script that notes the page it was given.
+        Dim opened = Path.Combine(Path.GetTempPath, "SWXHelper-browser.txt")
+        Dim browser = Path.Combine(Path.GetTempPath, "SWXHelper-browser.sh")
+        File.Delete(opened)
+        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & opened & """" & vbLf)
+        Process.Start("chmod", "+x """ & browser & """").WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", browser)
+        DriveModal(Sub() Call New frmSettings().ShowDialog(),
+            Sub(f)
+                Try
+                    CType(f, frmSettings).btnSupportRequest.PerformClick()
+                Finally
+                    CloseQuietly(f)
+                End Try
+            End Sub)
+        WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).EndsWith(vbLf))
+        Assert.Equal("https://support.example/contact/", File.ReadAllText(opened).Trim)
     End Sub
 
     <Fact>

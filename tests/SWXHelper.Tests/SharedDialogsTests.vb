@@ -3,35 +3,36 @@
 ''' </summary>
 Public Class SharedDialogsTests
 
-    <Fact>
-    Sub SettingsHideAMenuButtonInTheReopenedMenu()
-        StartOn("Bracket.SLDPRT")
-        Dim menus As New List(Of frmPart)
-        Dim destroyShown, camShown As Boolean
+    ''' <summary>
+    ''' From the sample's menu: the settings hide a button (Apply) and the reopened menu lacks it;
+    ''' there the settings show it again, but Cancel reopens the menu with it still hidden.
+    ''' </summary>
+    <Theory>
+    <InlineData("Bracket.SLDPRT", "DestroyPart", "CAMPart")>
+    <InlineData("Frame.SLDASM", "ASMCostings", "ASMSaveAs")>
+    <InlineData("Bracket.SLDDRW", "BOM2Excel", "PosQty")>
+    Sub SettingsHideAMenuButtonInTheReopenedMenuAndCancelKeepsIt(sample As String, hidden As String, kept As String)
+        StartOn(sample)
+        Dim menus As New List(Of Form)
+        Dim shown As New List(Of (Hidden As Boolean, Kept As Boolean))
         DriveModal(AddressOf OpenMenuForCurrentFileType,
             Sub(f)
-                If TypeOf f Is frmPart Then
+                Dim find = Function(name As String) AllControls(f).First(Function(c) c.Name = name)
+                If TypeOf f Is frmSettings Then
+                    Dim box = CType(find("chk" & hidden), CheckBox)
+                    box.Checked = Not box.Checked
+                    CType(find(If(box.Checked, "btnEnd", "btnApply")), Button).PerformClick()
+                Else
                     menus.Add(f)
-                    If menus.Count = 1 Then
-                        CType(f, frmPart).btnSettings.PerformClick()
-                        CloseQuietly(f)
-                    Else
-                        destroyShown = menus(1).btnDestroyPart.Visible
-                        camShown = menus(1).btnCAMPart.Visible
-                        CloseQuietly(f)
-                    End If
-                ElseIf TypeOf f Is frmSettings Then
-                    Dim settings = CType(f, frmSettings)
-                    CType(settings.TabPagePart.Controls("chkDestroyPart"), CheckBox).Checked = False
-                    settings.btnApply.PerformClick()
-                    CloseQuietly(f)
+                    If menus.Count > 1 Then shown.Add((find("btn" & hidden).Visible, find("btn" & kept).Visible))
+                    If menus.Count < 3 Then CType(find("btnSettings"), Button).PerformClick()
                 End If
+                CloseQuietly(f)
             End Sub)
-        Assert.Equal("0", ReadSingleUserSettings("frmSettings", "chkDestroyPart"))
-        Assert.Equal("1", ReadSingleUserSettings("frmSettings", "chkCAMPart"))
-        Assert.False(destroyShown)
-        Assert.True(camShown)
-        WriteSingleUserSettings("frmSettings", "chkDestroyPart", "1")
+        Dim stored = ReadSingleUserSettings("frmSettings", "chk" & hidden)
+        WriteSingleUserSettings("frmSettings", "chk" & hidden, "1")
+        Assert.Equal("0", stored)
+        Assert.Equal({(False, True), (False, True)}, shown)
     End Sub
 
     <Fact>

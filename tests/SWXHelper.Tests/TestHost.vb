@@ -164,7 +164,7 @@ Module TestHost
     ''' <summary>
     ''' For a job that ends the program (End, which would end the test run): runs the given test
     ''' again in a child test process, where InChild is True, and checks that it ended there
-    ''' without finishing the test. Returns the child's output.
+    ''' without finishing the test within two minutes. Returns the child's output.
     ''' </summary>
     Function RunToTheEnd(test As MethodBase) As String
         Dim child As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -noshadow -method ""{2}.{3}""",
@@ -172,10 +172,11 @@ Module TestHost
             .UseShellExecute = False, .RedirectStandardOutput = True}
         child.EnvironmentVariables("SWXHELPER_TEST_CHILD") = "1"
         Using p = Process.Start(child)
-            Dim output = p.StandardOutput.ReadToEnd
-            p.WaitForExit()
-            Assert.True(p.ExitCode = 0 AndAlso Not output.Contains("Total:"), output)
-            Return output
+            Dim output = p.StandardOutput.ReadToEndAsync
+            Dim ended = p.WaitForExit(120000)
+            If Not ended Then p.Kill()
+            Assert.True(ended AndAlso p.ExitCode = 0 AndAlso Not output.Result.Contains("Total:"), output.Result)
+            Return output.Result
         End Using
     End Function
 
