@@ -36,17 +36,20 @@ Public Class SharedDialogsTests
     End Sub
 
     <Fact>
-    Sub TheLanguageBoxListsTheLanguageFilesAndStoresTheChoice()
+    Sub TheLanguageBoxListsTheLanguageFilesStoresTheChoiceAndTextsTheMenu()
         StartOn("Frame.SLDASM")
         Dim languages As New List(Of String)
+        Dim headline As String = Nothing
         DriveModal(AddressOf OpenMenuForCurrentFileType,
             Sub(f)
                 Dim box = CType(f.Controls.Find("cmbLanguage", True).Single, ComboBox)
                 languages.AddRange(box.Items.Cast(Of String))
                 box.SelectedIndex = 0
+                headline = f.Controls.Find("lblHeadline", True).Single.Text
                 CloseQuietly(f)
             End Sub)
         Assert.Equal({"EN"}, languages)
+        Assert.Equal(ReadFromLanguageFile("frmAssembly", "*1300"), headline)
         Assert.Equal("EN", RegistryLesen("HKCU\Software\SWXHelper\General\strLanguage"))
     End Sub
 
@@ -97,6 +100,23 @@ Public Class SharedDialogsTests
         Assert.True(result.LabelShown)
         Assert.Equal({ReadFromLanguageFile("General", "*1002"), ReadFromLanguageFile("General", "*1010")}, result.Texts)
         Assert.False(doc.Locked)
+    End Sub
+
+    <Fact>
+    Sub YesStartsTheUpdaterBesideTheProgram()
+        StartOn("Bracket.SLDPRT")
+        ' The vendor's updater: a script that notes that it was started.
+        Dim updater = Path.Combine(Path.GetDirectoryName(GetType(mMainModule).Assembly.Location), "Updater.exe")
+        Dim started = Path.Combine(Path.GetTempPath, "SWXHelper-updater-started")
+        File.Delete(started)
+        File.WriteAllText(updater, "#!/bin/sh" & vbLf & "touch """ & started & """" & vbLf)
+        Process.Start("chmod", "+x """ & updater & """").WaitForExit()
+        Try
+            Assert.Equal({ReadFromLanguageFile("General", "*1002")}, CheckForUpdate("9.0.0.0", 1).Texts)
+            WaitFor(Function() File.Exists(started))
+        Finally
+            File.Delete(updater)
+        End Try
     End Sub
 
     <Fact>
