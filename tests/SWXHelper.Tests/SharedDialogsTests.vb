@@ -1,5 +1,5 @@
 ''' <summary>
-''' The settings dialog, the language choice and the update check, from the menus.
+''' The settings dialog, the language choice, the update check and the analytics, from the menus.
 ''' </summary>
 Public Class SharedDialogsTests
 
@@ -117,6 +117,15 @@ Public Class SharedDialogsTests
         Finally
             File.Delete(updater)
         End Try
+    End Sub
+
+    <Fact>
+    Sub AToolReportsItsUseToTheAnalyticsServer()
+        StartOn("Bracket.SLDPRT")
+        Dim log = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(VersionFile), "..", "..", "received", "AnalyticsDataSender.php.log"))
+        Dim before = If(File.Exists(log), File.ReadAllLines(log).Length, 0)
+        DriveModal(Sub() Call New frmDeletePartColors().ShowDialog(), AddressOf CloseQuietly)
+        WaitFor(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Skip(before).Any(Function(l) l.EndsWith("&CurrentForm=frmDeletePartColors")))
     End Sub
 
     <Fact>
