@@ -91,17 +91,9 @@ Public Class ErrorAndSupportTests
         Dim opened = Path.Combine(Path.GetTempPath, "SWXHelper-browser.txt")
         Dim browser = Path.Combine(Path.GetTempPath, "SWXHelper-browser.sh")
         File.Delete(opened)
-        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & browser & """").WaitForExit()
+        WriteScript(browser, "echo ""$1"" > """ & opened & """")
         Environment.SetEnvironmentVariable("BROWSER", browser)
-        DriveModal(Sub() Call New frmSettings().ShowDialog(),
-            Sub(f)
-                Try
-                    CType(f, frmSettings).btnSupportRequest.PerformClick()
-                Finally
-                    CloseQuietly(f)
-                End Try
-            End Sub)
+        DriveTool(Of frmSettings)(Sub() Call New frmSettings().ShowDialog(), Sub(settings) settings.btnSupportRequest.PerformClick())
         WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).EndsWith(vbLf))
         Assert.Equal("https://support.example/contact/", File.ReadAllText(opened).Trim)
     End Sub

@@ -81,18 +81,9 @@ Public Class PartToolsIITests
     <Fact>
     Sub PartConfigurationManagerSetsBomNamesAddsAndDeletesPropertiesAndConfigurations()
         Dim doc = StartOn("Bracket.SLDPRT")
-        Dim messages As New List(Of String), offered As List(Of String) = Nothing, longName As String = Nothing
-        DriveModal(Sub() Call New frmPartConfigurationManager().ShowDialog(),
-            Sub(f)
-                Dim pcm = TryCast(f, frmPartConfigurationManager)
-                If pcm Is Nothing Then
-                    messages.Add(MessageText(f))
-                    Answer(f, DialogResult.OK)
-                    Exit Sub
-                End If
-                ' Posted, so that the driver's timer sees the message boxes the clicks show.
-                pcm.BeginInvoke(New Action(
-                Sub()
+        Dim offered As List(Of String) = Nothing, longName As String = Nothing
+        Dim messages = DriveTool(Of frmPartConfigurationManager)(Sub() Call New frmPartConfigurationManager().ShowDialog(),
+            Sub(pcm)
                 ' BOM part number: user-specified, the grid's name for Long, the configuration name else.
                 pcm.rbUserSpecificName.Checked = True
                 pcm.rbRepConfigurationName.Checked = True
@@ -119,9 +110,7 @@ Public Class PartToolsIITests
                 offered = pcm.lstConfigNames.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToList
                 pcm.cmdCheckAll.PerformClick()
                 pcm.btnDeleteSelectedConfigurations.PerformClick()
-                CloseQuietly(pcm)
-                End Sub))
-            End Sub)
+            End Sub, Function() DialogResult.OK)
         Assert.Equal({"Long"}, offered)
         Assert.Equal("BR-LONG", longName)
         Dim def = doc.Xml.Root.Elements("configuration").Single
@@ -143,31 +132,19 @@ Public Class PartToolsIITests
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim folder = Path.GetDirectoryName(NativePath(doc.GetPathName))
         Dim slicer = Path.Combine(folder, "bambu-studio.exe")
-        File.WriteAllText(slicer, "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" >> """ & folder & "/slicer-args.txt""" & vbLf)
-        Process.Start("chmod", "+x " & slicer).WaitForExit()
-        Dim messages As New List(Of String)
-        DriveModal(Sub() Call New frmPart3DPrint().ShowDialog(),
-            Sub(f)
-                Dim print = TryCast(f, frmPart3DPrint)
-                If print Is Nothing Then
-                    messages.Add(MessageText(f))
-                    Answer(f, DialogResult.No)
-                    Exit Sub
-                End If
-                print.BeginInvoke(New Action(
-                    Sub()
-                        print.btnUseModelPath.PerformClick()
-                        print.chkUsePart3DPrintFolder.Checked = True
-                        print.chkSaveSettings.Checked = True
-                        print.txtPathToBambu.Text = slicer
-                        Dim export = GetType(frmPart3DPrint).GetMethod("ExportFileAndOpenSlicer", BindingFlags.NonPublic Or BindingFlags.Instance)
-                        Dim savingPath = print.txtFolderPath.Text & "3DPrintModels\"
-                        GetType(frmPart3DPrint).GetField("sSavingPath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(print, savingPath)
-                        export.Invoke(print, {"step", savingPath, slicer})
-                        export.Invoke(print, {"step", savingPath, slicer})
-                        CloseQuietly(print)
-                    End Sub))
-            End Sub)
+        WriteScript(slicer, "printf '%s\n' ""$@"" >> """ & folder & "/slicer-args.txt""")
+        Dim messages = DriveTool(Of frmPart3DPrint)(Sub() Call New frmPart3DPrint().ShowDialog(),
+            Sub(print)
+                print.btnUseModelPath.PerformClick()
+                print.chkUsePart3DPrintFolder.Checked = True
+                print.chkSaveSettings.Checked = True
+                print.txtPathToBambu.Text = slicer
+                Dim export = GetType(frmPart3DPrint).GetMethod("ExportFileAndOpenSlicer", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dim savingPath = print.txtFolderPath.Text & "3DPrintModels\"
+                GetType(frmPart3DPrint).GetField("sSavingPath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(print, savingPath)
+                export.Invoke(print, {"step", savingPath, slicer})
+                export.Invoke(print, {"step", savingPath, slicer})
+            End Sub, Function() DialogResult.No)
         Dim models = Path.Combine(folder, "3DPrintModels")
         Assert.Contains("Format: STEP", File.ReadAllText(Path.Combine(models, "Bracket.step")))
         Assert.True(File.Exists(Path.Combine(models, "Bracket(1).step")))
@@ -199,25 +176,14 @@ Public Class PartToolsIITests
     <Fact>
     Sub PartBoundingBoxWithAnEmptyNewNameWritesNothing()
         Dim doc = StartOn("Bracket.SLDPRT")
-        Dim messages As New List(Of String)
-        DriveModal(AddressOf OpenPartBoundingBox,
-            Sub(f)
-                Dim box = TryCast(f, frmPartBoundingBox)
-                If box Is Nothing Then
-                    messages.Add(MessageText(f))
-                    Answer(f, DialogResult.OK)
-                    Exit Sub
-                End If
-                box.BeginInvoke(New Action(
-                    Sub()
-                        box.rbOptimal.Checked = True
-                        box.btnCreateBoundingBox.PerformClick()
-                        box.rbNewProperty.Checked = True
-                        box.txtNewProperty.Text = "  "
-                        box.btnCreateProperty.PerformClick()
-                        CloseQuietly(box)
-                    End Sub))
-            End Sub)
+        Dim messages = DriveTool(Of frmPartBoundingBox)(AddressOf OpenPartBoundingBox,
+            Sub(box)
+                box.rbOptimal.Checked = True
+                box.btnCreateBoundingBox.PerformClick()
+                box.rbNewProperty.Checked = True
+                box.txtNewProperty.Text = "  "
+                box.btnCreateProperty.PerformClick()
+            End Sub, Function() DialogResult.OK)
         Assert.Equal({"Please enter a property name."}, messages)
         ' The optimal box sorts the extents: 100 x 50 x 10 mm.
         Assert.Equal({"100", "50", "10", "50000"}, {"Length", "Width", "Thickness", "Volume"}.Select(Function(n) ConfigProperty(doc, "Default", "Total Bounding Box " & n)))
@@ -227,31 +193,21 @@ Public Class PartToolsIITests
     <Fact>
     Sub PartConfigurationManagerChecksNumbersDatesAndTheChoiceOfConfigurations()
         StartOn("Bracket.SLDPRT")
-        Dim messages As New List(Of String), dateText As String = Nothing
-        DriveModal(Sub() Call New frmPartConfigurationManager().ShowDialog(),
-            Sub(f)
-                Dim pcm = TryCast(f, frmPartConfigurationManager)
-                If pcm Is Nothing Then
-                    messages.Add(MessageText(f))
-                    Answer(f, DialogResult.OK)
-                    Exit Sub
-                End If
-                pcm.BeginInvoke(New Action(
-                    Sub()
-                        pcm.tbConfigOptions.SelectedTab = pcm.tcpProperties
-                        Dim leave = GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance)
-                        pcm.cbType.SelectedIndex = 2
-                        pcm.gbValue.Controls("undefValue").Text = "1.5"
-                        leave.Invoke(pcm.gbValue.Controls("undefValue"), {EventArgs.Empty})
-                        pcm.cbType.SelectedIndex = 1
-                        pcm.gbValue.Controls("undefValue").Text = "3/2/2026"
-                        leave.Invoke(pcm.gbValue.Controls("undefValue"), {EventArgs.Empty})
-                        dateText = pcm.gbValue.Controls("undefValue").Text
-                        pcm.txtNewProperty.Text = "Checked"
-                        pcm.btnGenerateOrUpdateProperties.PerformClick()
-                        CloseQuietly(pcm)
-                    End Sub))
-            End Sub)
+        Dim dateText As String = Nothing
+        Dim messages = DriveTool(Of frmPartConfigurationManager)(Sub() Call New frmPartConfigurationManager().ShowDialog(),
+            Sub(pcm)
+                pcm.tbConfigOptions.SelectedTab = pcm.tcpProperties
+                Dim leave = GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance)
+                pcm.cbType.SelectedIndex = 2
+                pcm.gbValue.Controls("undefValue").Text = "1.5"
+                leave.Invoke(pcm.gbValue.Controls("undefValue"), {EventArgs.Empty})
+                pcm.cbType.SelectedIndex = 1
+                pcm.gbValue.Controls("undefValue").Text = "3/2/2026"
+                leave.Invoke(pcm.gbValue.Controls("undefValue"), {EventArgs.Empty})
+                dateText = pcm.gbValue.Controls("undefValue").Text
+                pcm.txtNewProperty.Text = "Checked"
+                pcm.btnGenerateOrUpdateProperties.PerformClick()
+            End Sub, Function() DialogResult.OK)
         Assert.Equal("03.02.2026", dateText)
         Assert.Equal({"Only whole numbers are allowed for a value of type Number!", "Please select at least one configuration."}, messages)
     End Sub
@@ -259,24 +215,13 @@ Public Class PartToolsIITests
     <Fact>
     Sub Part3DPrintAsksForTheSlicerPathThenForAnExistingSlicer()
         StartOn("Bracket.SLDPRT")
-        Dim messages As New List(Of String)
-        DriveModal(Sub() Call New frmPart3DPrint().ShowDialog(),
-            Sub(f)
-                Dim print = TryCast(f, frmPart3DPrint)
-                If print Is Nothing Then
-                    messages.Add(MessageText(f))
-                    Answer(f, DialogResult.OK)
-                    Exit Sub
-                End If
-                print.BeginInvoke(New Action(
-                    Sub()
-                        print.txtPathToCura.Text = ""
-                        print.btnUseCura.PerformClick()
-                        print.txtPathToCura.Text = "C:\Program Files\Cura\Ultimaker-Cura.exe"
-                        print.btnUseCura.PerformClick()
-                        CloseQuietly(print)
-                    End Sub))
-            End Sub)
+        Dim messages = DriveTool(Of frmPart3DPrint)(Sub() Call New frmPart3DPrint().ShowDialog(),
+            Sub(print)
+                print.txtPathToCura.Text = ""
+                print.btnUseCura.PerformClick()
+                print.txtPathToCura.Text = "C:\Program Files\Cura\Ultimaker-Cura.exe"
+                print.btnUseCura.PerformClick()
+            End Sub, Function() DialogResult.OK)
         Assert.Equal({"Please enter the path to the slicer application.", "The slicer application was not found at the given path."}, messages)
     End Sub
 

@@ -109,8 +109,7 @@ Public Class SharedDialogsTests
         Dim updater = Path.Combine(Path.GetDirectoryName(GetType(mMainModule).Assembly.Location), "Updater.exe")
         Dim started = Path.Combine(Path.GetTempPath, "SWXHelper-updater-started")
         File.Delete(started)
-        File.WriteAllText(updater, "#!/bin/sh" & vbLf & "touch """ & started & """" & vbLf)
-        Process.Start("chmod", "+x """ & updater & """").WaitForExit()
+        WriteScript(updater, "touch """ & started & """")
         Try
             Assert.Equal({ReadFromLanguageFile("General", "*1002")}, CheckForUpdate("9.0.0.0", 1).Texts)
             WaitFor(Function() File.Exists(started))

@@ -112,6 +112,12 @@ Module TestHost
         Loop
     End Sub
 
+    ''' <summary>Writes an executable shell script with the given lines (a stand-in for a program the job starts).</summary>
+    Sub WriteScript(file As String, ParamArray lines As String())
+        IO.File.WriteAllText(file, "#!/bin/sh" & vbLf & String.Join(vbLf, lines) & vbLf)
+        Process.Start("chmod", "+x """ & file & """").WaitForExit()
+    End Sub
+
     ''' <summary>
     ''' Closes and disposes a form without its FormClosing handlers: the menus' handlers end the
     ''' process.
