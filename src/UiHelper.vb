@@ -35,4 +35,18 @@ Public Module UiHelper
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Deletes the grid's current row in its bound table (Mono's grid drops only its own row on
+    ''' RemoveAt), and makes the row now at its place, or else the last one, current. The current
+    ''' cell is cleared first: Mono's grid keeps a current cell without a column when the last row
+    ''' is deleted, and the next DataSource then fails on it.
+    ''' </summary>
+    Public Sub DeleteCurrentRow(grid As DataGridView)
+        Dim rowIndex = grid.CurrentRow.Index
+        Dim rowToDelete = CType(grid.CurrentRow.DataBoundItem, DataRowView)
+        grid.CurrentCell = Nothing
+        rowToDelete.Delete()
+        If grid.Rows.Count > 1 Then grid.CurrentCell = grid.Rows(Math.Min(rowIndex, grid.Rows.Count - 2)).Cells(0)
+    End Sub
+
 End Module

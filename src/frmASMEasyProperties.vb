@@ -445,10 +445,12 @@ weiter:
                 Dim myComboBoxCellJN As New DataGridViewComboBoxCell
                 myComboBoxCellJN.Items.Add(OptionText(4))
                 myComboBoxCellJN.Items.Add(OptionText(5))
+                dgvMainProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvMainProp.Rows(rowcount).Cells(2) = myComboBoxCellJN
                 dgvMainProp.Rows(rowcount).Cells(2).Value = OldTextofValue
             Else
                 Dim myTextBoxCell As New DataGridViewTextBoxCell
+                dgvMainProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvMainProp.Rows(rowcount).Cells(2) = myTextBoxCell
             End If
         Next rowcount
@@ -504,10 +506,12 @@ weiter:
                 Dim myComboBoxCellJN As New DataGridViewComboBoxCell
                 myComboBoxCellJN.Items.Add(OptionText(4))
                 myComboBoxCellJN.Items.Add(OptionText(5))
+                dgvCustomProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvCustomProp.Rows(rowcount).Cells(2) = myComboBoxCellJN
                 dgvCustomProp.Rows(rowcount).Cells(2).Value = OldTextofValue
             Else
                 Dim myTextBoxCell As New DataGridViewTextBoxCell
+                dgvCustomProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvCustomProp.Rows(rowcount).Cells(2) = myTextBoxCell
             End If
         Next rowcount
@@ -800,8 +804,8 @@ weiter:
             ' Rows.Count includes the empty new-row line the grid shows by default, so a count of
             ' 1 means no property row is left to remove.
             If dgvMainProp.Rows.Count > 1 Then
-                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
-                CType(dgvMainProp.CurrentRow.DataBoundItem, DataRowView).Delete()
+                ' Deleted in the bound table, as Mono's grid needs (UiHelper).
+                DeleteCurrentRow(dgvMainProp)
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -810,8 +814,8 @@ weiter:
         End If
         If tcProperties.SelectedIndex = 1 Then
             If dgvCustomProp.Rows.Count > 1 Then
-                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
-                CType(dgvCustomProp.CurrentRow.DataBoundItem, DataRowView).Delete()
+                ' Deleted in the bound table, as Mono's grid needs (UiHelper).
+                DeleteCurrentRow(dgvCustomProp)
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -839,12 +843,14 @@ weiter:
                     ' combo cell, that is, from the Type column.
                     If TypeOf MyDGV(e.ColumnIndex, e.RowIndex) Is DataGridViewComboBoxCell Then
                         Dim myTextBoxCell As New DataGridViewTextBoxCell
+                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                         MyDGV.Rows(e.RowIndex).Cells(2) = myTextBoxCell
                     End If
                 End If
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(1) Then
                     If TypeOf MyDGV(e.ColumnIndex, e.RowIndex) Is DataGridViewComboBoxCell Then
                         Dim myTextBoxCell As New DataGridViewTextBoxCell
+                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                         MyDGV.Rows(e.RowIndex).Cells(2) = myTextBoxCell
                     End If
                 End If
@@ -853,6 +859,7 @@ weiter:
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(2) Then
                     If TypeOf MyDGV(e.ColumnIndex, e.RowIndex) Is DataGridViewComboBoxCell Then
                         Dim myTextBoxCell As New DataGridViewTextBoxCell
+                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                         MyDGV.Rows(e.RowIndex).Cells(2) = myTextBoxCell
                     End If
                 End If
@@ -862,6 +869,7 @@ weiter:
                     Dim myComboBoxCellJN As New DataGridViewComboBoxCell
                     myComboBoxCellJN.Items.Add(OptionText(4))
                     myComboBoxCellJN.Items.Add(OptionText(5))
+                    MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                     MyDGV.Rows(e.RowIndex).Cells(2) = myComboBoxCellJN
                     ' Prüfen, ob Wert in Value-Spalte nach Umwandlung in Combobox "passt"
                     With MyDGV.Rows(e.RowIndex)

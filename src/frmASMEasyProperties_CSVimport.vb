@@ -436,6 +436,9 @@ Public Class frmASMEasyProperties_CSVimport
 
         If propNameColIndex = -1 OrElse propValueColIndex = -1 Then Exit Sub
 
+        ' Mono's grid, bound to an empty table, moves into its new-row line when the first row is
+        ' added and starts a blank row there: the line is off while the rows are added.
+        destDGV.AllowUserToAddRows = False
         For Each row As DataGridViewRow In sourceDGV.Rows
 
             If row.IsNewRow Then
@@ -473,6 +476,7 @@ Public Class frmASMEasyProperties_CSVimport
             End If
 
         Next
+        destDGV.AllowUserToAddRows = True
 
     End Sub
 

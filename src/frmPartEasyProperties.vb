@@ -414,11 +414,13 @@ Public Class frmPartEasyProperties
                 Dim myCBX As New DataGridViewComboBoxCell
                 myCBX.Items.Add(OptionText(4))
                 myCBX.Items.Add(OptionText(5))
+                dgvMainProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvMainProp.Rows(idxRow).Cells(2) = myCBX
                 dgvMainProp.Rows(idxRow).Cells(2).Value = MyValue
 
             Else
                 Dim MyNewTextCell As New DataGridViewTextBoxCell
+                dgvMainProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvMainProp.Rows(idxRow).Cells(2) = MyNewTextCell
             End If
         Next
@@ -573,10 +575,12 @@ Public Class frmPartEasyProperties
                 Dim myCBX As New DataGridViewComboBoxCell
                 myCBX.Items.Add(OptionText(4))
                 myCBX.Items.Add(OptionText(5))
+                dgvCustomProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvCustomProp.Rows(idxRow).Cells(2) = myCBX
                 dgvCustomProp.Rows(idxRow).Cells(2).Value = MyValue
             Else
                 Dim MyNewTextCell As New DataGridViewTextBoxCell
+                dgvCustomProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                 dgvCustomProp.Rows(idxRow).Cells(2) = MyNewTextCell
             End If
         Next
@@ -604,8 +608,8 @@ Public Class frmPartEasyProperties
             ' Rows.Count includes the empty row for new entries, so more than 1 means at least one
             ' real property row.
             If dgvMainProp.Rows.Count > 1 Then
-                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
-                CType(dgvMainProp.CurrentRow.DataBoundItem, DataRowView).Delete()
+                ' Deleted in the bound table, as Mono's grid needs (UiHelper).
+                DeleteCurrentRow(dgvMainProp)
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -615,8 +619,8 @@ Public Class frmPartEasyProperties
 
         If tcProperties.SelectedIndex = 1 Then
             If dgvCustomProp.Rows.Count > 1 Then
-                ' The row is deleted in the bound table: Mono's grid drops only its own row on RemoveAt.
-                CType(dgvCustomProp.CurrentRow.DataBoundItem, DataRowView).Delete()
+                ' Deleted in the bound table, as Mono's grid needs (UiHelper).
+                DeleteCurrentRow(dgvCustomProp)
                 lblChangesSaved.Visible = True
             Else
                 MessageBox.Show(msgtext(3), "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -819,6 +823,7 @@ Public Class frmPartEasyProperties
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(0) Then         'Text
                     If TypeOf (MyDGV(e.ColumnIndex, e.RowIndex)) Is DataGridViewComboBoxCell Then
                         Dim myNewTextCell As New DataGridViewTextBoxCell
+                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                         MyDGV.Rows(e.RowIndex).Cells(2) = myNewTextCell
                     End If
                 End If
@@ -826,6 +831,7 @@ Public Class frmPartEasyProperties
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(1) Then         'Datum
                     If TypeOf (MyDGV(e.ColumnIndex, e.RowIndex)) Is DataGridViewComboBoxCell Then
                         Dim myNewTextCell As New DataGridViewTextBoxCell
+                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                         MyDGV.Rows(e.RowIndex).Cells(2) = myNewTextCell
                     End If
                 End If
@@ -833,6 +839,7 @@ Public Class frmPartEasyProperties
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(2) Then         'Zahlendefinition
                     If TypeOf (MyDGV(e.ColumnIndex, e.RowIndex)) Is DataGridViewComboBoxCell Then
                         Dim myNewTextCell As New DataGridViewTextBoxCell
+                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                         MyDGV.Rows(e.RowIndex).Cells(2) = myNewTextCell
                     End If
                 End If
@@ -842,6 +849,7 @@ Public Class frmPartEasyProperties
                     Dim myCBX As New DataGridViewComboBoxCell
                     myCBX.Items.Add(OptionText(4))
                     myCBX.Items.Add(OptionText(5))
+                    MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
                     MyDGV.Rows(e.RowIndex).Cells(2) = myCBX
 
                     With MyDGV.Rows(e.RowIndex)

@@ -70,6 +70,39 @@ Public Class EasyPropertiesTests
     End Sub
 
     <Fact>
+    Sub PartEasyPropertiesRemovesTheLastEntryAndThenTheOneBeforeItAndApplyWritesThePart()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim messages = Drive(Of frmPartEasyProperties)(
+            Sub(form)
+                Dim grid = form.dgvMainProp
+                grid.CurrentCell = grid.Rows(1).Cells(0)
+                form.btnDeleteSelectedRow.PerformClick()
+                form.btnDeleteSelectedRow.PerformClick()
+                form.btnApply.PerformClick()
+            End Sub)
+        Assert.Empty(messages)
+        Assert.Empty(Saved(doc))
+        Assert.Equal("30:BR-100", Saved(doc, "Default")("PartNo"))
+    End Sub
+
+    <Fact>
+    Sub ASMEasyPropertiesOffersYesAndNoForAYesNoValueAndApplyWritesTheChoice()
+        Dim asm = StartOn("Frame.SLDASM")
+        asm.Xml.Root.Add(New XElement("property", New XAttribute("name", "Checked"), New XAttribute("type", 11), New XAttribute("value", "No")))
+        Dim items As String() = Nothing
+        Dim messages = Drive(Of frmASMEasyProperties)(
+            Sub(form)
+                Tab(form).SelectedIndex = 0
+                TypeIn(form.dgvMainProp, 1, 2, "Yes")
+                items = CType(form.dgvMainProp.Rows(1).Cells(2), DataGridViewComboBoxCell).Items.Cast(Of String).ToArray
+                form.btnApply.PerformClick()
+            End Sub)
+        Assert.Empty(messages)
+        Assert.Equal({"Yes", "No"}, items)
+        Assert.Equal("11:Yes", Saved(asm)("Checked"))
+    End Sub
+
+    <Fact>
     Sub PartEasyPropertiesNormalisesDatesAndWarnsOfNumbersThatAreNoWholeNumbers()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim cells As New List(Of Object)
@@ -173,9 +206,12 @@ Public Class EasyPropertiesTests
         Dim asm = StartOn("Frame.SLDASM")
         Dim csv = Path.Combine(Path.GetDirectoryName(asm.GetPathName.Replace("\"c, "/"c)), "props.txt")
         File.WriteAllLines(csv, {"Note;Name;Value", "a;Finish;Painted", "b;Mass;""12;5""", "c;Finish;Galvanised"})
+        Dim shown As String() = Nothing
         Dim messages = Drive(Of frmASMEasyProperties)(
             Sub(form)
                 form.btnCSVimport.PerformClick()
+                shown = form.dgvCustomProp.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray
+                TypeIn(form.dgvCustomProp, 1, 2, "13")
                 form.btnApply.PerformClick()
             End Sub,
             Sub(d)
@@ -189,10 +225,11 @@ Public Class EasyPropertiesTests
                 import.btnApplyValues.PerformClick()
             End Sub)
         Assert.Contains("Finish", Assert.Single(messages))
+        Assert.Equal({"Finish", "Mass", Nothing}, shown)
         Dim props = Saved(asm, "Default")
         Assert.Equal({"Finish", "Mass"}, props.Keys.ToArray)
         Assert.Equal("30:Painted", props("Finish"))
-        Assert.Equal("30:12;5", props("Mass"))
+        Assert.Equal("30:13", props("Mass"))
     End Sub
 
     <Fact>
