@@ -1121,7 +1121,7 @@ Public Class frmBOM2Excel
         frmInputbox.msgtext.Add(msgtext(20))
         Dim ProfileName As String
 
-        If frmInputbox.ShowDialog() = DialogResult.OK Then
+        If frmInputbox.ShowDialog(Me) = DialogResult.OK Then
             ProfileName = frmInputbox.Input
 
             'Save settings

@@ -25,7 +25,8 @@ Public Class frmInputbox
                 Or txtInputtext.Text.Contains("_NewEmptyFile") Then
                 MessageBox.Show(msgtext(3), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
-            ElseIf frmBOM2Excel.cbProfiles.Items.Contains(Trim(txtInputtext.Text)) Then
+            ' The profiles of the BOM2Excel form that shows this box (its owner).
+            ElseIf CType(Owner, frmBOM2Excel).cbProfiles.Items.Contains(Trim(txtInputtext.Text)) Then
                 Select Case MessageBox.Show(msgtext(0), Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     Case DialogResult.Yes
                     Case DialogResult.No

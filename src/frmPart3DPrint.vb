@@ -300,13 +300,13 @@ Public Class frmPart3DPrint
                 ' stays as it is.
                 Select Case result
                     Case DialogResult.Yes
-                        ' Benutzer will MultiInstance nutzen
+                        ' Benutzer will SingleInstance nutzen
                         If Not singleInstanceAktiv Then
                             WriteBambuSingleInstance(configPath, True)
                         End If
 
                     Case DialogResult.No
-                        ' Benutzer will SingleInstance nutzen
+                        ' Benutzer will MultiInstance nutzen
                         If singleInstanceAktiv Then
                             WriteBambuSingleInstance(configPath, False)
                         End If
@@ -421,13 +421,13 @@ Public Class frmPart3DPrint
                 ' false, so the config file is left untouched whatever the user answers.
                 Select Case result
                     Case DialogResult.Yes
-                        ' Benutzer will MultiInstance nutzen
+                        ' Benutzer will SingleInstance nutzen
                         If Not singleInstanceAktiv Then
                             WriteOrcaSingleInstance(configPath, True)
                         End If
 
                     Case DialogResult.No
-                        ' Benutzer will SingleInstance nutzen
+                        ' Benutzer will MultiInstance nutzen
                         If singleInstanceAktiv Then
                             WriteOrcaSingleInstance(configPath, False)
                         End If
@@ -556,6 +556,7 @@ Public Class frmPart3DPrint
             sSavingPath = Trim(txtFolderPath.Text)
         End If
 
+        CheckIdeaMakerMultiInstance()
         ExportFileAndOpenSlicer("step", sSavingPath, myExportSlicerPath)
         GlobalCloseRoutine()
 
@@ -612,13 +613,13 @@ Public Class frmPart3DPrint
                 ' tests false, so no write happens.
                 Select Case result
                     Case DialogResult.Yes
-                        ' Benutzer will MultiInstance nutzen
+                        ' Benutzer will SingleInstance nutzen
                         If Not singleInstanceAktiv Then
                             WriteIdeaMakerSingleInstance(configPath, True)
                         End If
 
                     Case DialogResult.No
-                        ' Benutzer will SingleInstance nutzen
+                        ' Benutzer will MultiInstance nutzen
                         If singleInstanceAktiv Then
                             WriteIdeaMakerSingleInstance(configPath, False)
                         End If

@@ -417,9 +417,9 @@ Public Class frmPartBoundingBox
         Dim sResolvedValOut As String
         For nn = 0 To (iLen - 1)
 
-            ' Only properties editable in the active configuration are offered as targets. Linked
-            ' or evaluated ones are left out.
-            If swCustPropMgr.IsCustomPropertyEditable(vNames(nn), swApp.GetActiveConfigurationName(swModel.GetTitle)) = True Then
+            ' Only properties editable in the active configuration are offered as targets (the API
+            ' answers 0 for them, 1 if not). Linked or evaluated ones are left out.
+            If swCustPropMgr.IsCustomPropertyEditable(vNames(nn), swApp.GetActiveConfigurationName(swModel.GetTitle)) = False Then
                 cbExistingProperty.Items.Add(vNames(nn))
             End If
 

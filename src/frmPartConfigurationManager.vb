@@ -306,6 +306,8 @@ Public Class frmPartConfigurationManager
     End Sub
     Private Sub dgvConfigurationNames_Initialisieren()
         dgvConfigurationNames.DataSource = Nothing
+        ' Each refresh builds the two columns anew; the old ones go first.
+        dgvConfigurationNames.Columns.Clear()
 
         ' DataPropertyName must match the "Name" and "Value" columns created in
         ' CreateConfigDataTable. The name column is read-only, so only alternate names can be

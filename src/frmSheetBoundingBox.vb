@@ -265,9 +265,9 @@ Public Class frmSheetBoundingBox
 
         cbExistingProperty.Items.Clear()
         For i = 0 To numProps - 1
-            ' Only properties that can be edited in the active configuration are offered, so Add3
-            ' is not aimed at one it cannot change.
-            If swCustPropMgr.IsCustomPropertyEditable(Names(i), swApp.GetActiveConfigurationName(swModel.gettitle)) Then
+            ' Only properties that can be edited in the active configuration are offered (the API
+            ' answers 0 for them, 1 if not), so Add3 is not aimed at one it cannot change.
+            If Not swCustPropMgr.IsCustomPropertyEditable(Names(i), swApp.GetActiveConfigurationName(swModel.gettitle)) Then
                 cbExistingProperty.Items.Add(Names(i))
             End If
         Next

@@ -97,6 +97,32 @@ Public Class DrawingBomToolsTests
     End Sub
 
     <Fact>
+    Sub BOM2ExcelAsksBeforeAProfileIsSavedUnderANameItHasAndNoKeepsTheOldOne()
+        StartOn("Bracket.SLDDRW")
+        Dim profile = "Shop" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim boxes = 0
+        Dim messages = DriveTool(Of frmBOM2Excel)(Sub() Call New frmBOM2Excel().ShowDialog(),
+            Sub(frm)
+                frm.txtFirstRow.Value = 5
+                frm.btnAdd.PerformClick()
+                frm.txtFirstRow.Value = 9
+                frm.btnAdd.PerformClick()
+            End Sub,
+            Function() DialogResult.No,
+            Sub(f)
+                Dim box = TryCast(f, frmInputbox)
+                If box Is Nothing Then Return
+                boxes += 1
+                box.txtInputtext.Text = profile
+                box.btnOK.PerformClick()
+                If boxes = 2 Then box.btnCancel.PerformClick()
+            End Sub)
+        Assert.Equal(2, boxes)
+        Assert.Contains("already exists", Assert.Single(messages))
+        Assert.Equal("5", ReadSingleUserSettings("BOM2Excel-Profiles", profile & "_FirstRow"))
+    End Sub
+
+    <Fact>
     Sub BOM2ExcelFillsAnOpenedTemplateWithHiddenRowsAndSavesItAsAWorkbook()
         Dim doc = StartOn("Bracket.SLDDRW")
         Dim folder = Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))

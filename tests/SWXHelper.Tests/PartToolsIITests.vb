@@ -55,11 +55,12 @@ Public Class PartToolsIITests
     <Fact>
     Sub SheetBoundingBoxWritesTheCutListSizeToTheActiveConfiguration()
         Dim doc = StartOn("Sheet.SLDPRT")
-        Dim preview As String = Nothing
+        Dim preview As String = Nothing, offered As String() = Nothing
         DriveModal(Sub() Call New frmSheetBoundingBox().ShowDialog(),
             Sub(f)
                 Dim sheet = TryCast(f, frmSheetBoundingBox)
                 If sheet Is Nothing Then Exit Sub
+                If sheet.rbExistingProperty.Enabled Then offered = sheet.cbExistingProperty.Items.Cast(Of String).ToArray
                 Assert.Equal("Cut-List-Item1", sheet.cbCutListNames.Text)
                 sheet.cbFirstValueFlat.SelectedIndex = 2
                 sheet.cbThirdValueFlat.SelectedIndex = 0
@@ -69,6 +70,7 @@ Public Class PartToolsIITests
                 preview = sheet.lblPreview.Text
                 CloseQuietly(sheet)
             End Sub)
+        Assert.Equal({"PartNo"}, offered)
         Assert.Equal("2 x 80 x 120", preview)
         Assert.Equal("""SW-Sheet Metal Thickness@@@Cut-List-Item1@Sheet.SLDPRT"" x ""SW-Bounding Box Width@@@Cut-List-Item1@Sheet.SLDPRT"" x ""SW-Bounding Box Length@@@Cut-List-Item1@Sheet.SLDPRT""",
                      ConfigProperty(doc, "Default", "Blank"))
@@ -81,7 +83,7 @@ Public Class PartToolsIITests
     <Fact>
     Sub PartConfigurationManagerSetsBomNamesAddsAndDeletesPropertiesAndConfigurations()
         Dim doc = StartOn("Bracket.SLDPRT")
-        Dim offered As List(Of String) = Nothing, longName As String = Nothing
+        Dim offered As List(Of String) = Nothing, longName As String = Nothing, columns As Integer
         Dim messages = DriveTool(Of frmPartConfigurationManager)(Sub() Call New frmPartConfigurationManager().ShowDialog(),
             Sub(pcm)
                 ' BOM part number: user-specified, the grid's name for Long, the configuration name else.
@@ -110,7 +112,10 @@ Public Class PartToolsIITests
                 offered = pcm.lstConfigNames.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToList
                 pcm.cmdCheckAll.PerformClick()
                 pcm.btnDeleteSelectedConfigurations.PerformClick()
+                columns = pcm.dgvConfigurationNames.Columns.Count
             End Sub, Function() DialogResult.OK)
+        ' The three refreshes rebuild the names grid with its two columns.
+        Assert.Equal(2, columns)
         Assert.Equal({"Long"}, offered)
         Assert.Equal("BR-LONG", longName)
         Dim def = doc.Xml.Root.Elements("configuration").Single
@@ -158,6 +163,66 @@ Public Class PartToolsIITests
         Assert.Equal(WindowsPath(folder) & "\", ReadSingleUserSettings("frmPart3DPrint", "txtFolderPath"))
     End Sub
 
+    ''' <summary>
+    ''' Runs code while a program of the given name runs (a copy of sleep under that name), with
+    ''' the user's config folder (Mono's ApplicationData) in a new test folder, which it is given.
+    ''' </summary>
+    Private Shared Sub WhileRunning(program As String, code As Action(Of String))
+        Dim config = Path.Combine(Path.GetTempPath(), "SWXHelperTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(config)
+        File.Copy("/bin/sleep", Path.Combine(config, program))
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+        Using running = Process.Start(Path.Combine(config, program), "120")
+            Try
+                code(config)
+            Finally
+                running.Kill()
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>The ideaMaker button ends the program, so it is clicked in a child test process.</summary>
+    <Fact>
+    Sub Part3DPrintWithIdeaMakerRunningAsksAndYesOpensTheModelInIt()
+        If InChild Then
+            Dim doc = StartOn("Bracket.SLDPRT")
+            Dim slicer = Path.Combine(Folder(doc), "ideaMaker.exe")
+            WriteScript(slicer, "true")
+            DriveTool(Of frmPart3DPrint)(Sub() Call New frmPart3DPrint().ShowDialog(),
+                Sub(print)
+                    print.btnUseModelPath.PerformClick()
+                    print.txtPathToIdeaMaker.Text = slicer
+                    print.btnUseIdeaMaker.PerformClick()
+                End Sub)
+            Return
+        End If
+        Dim test = MethodBase.GetCurrentMethod
+        WhileRunning("ideaMaker",
+            Sub(config)
+                Dim preferences = Path.Combine(config, "Raise3D", "ideaMaker-App", "config", "preferences.xml")
+                Directory.CreateDirectory(Path.GetDirectoryName(preferences))
+                File.WriteAllText(preferences, "<config><misc><enable_single_instance>0</enable_single_instance></misc></config>")
+                RunToTheEnd(test)
+                Assert.Equal("1", XDocument.Load(preferences).Root.<misc>.<enable_single_instance>.Value)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub Part3DPrintQuestionForARunningBambuStudioSaysThatYesOpensTheModelInIt()
+        StartOn("Bracket.SLDPRT")
+        WhileRunning("bambu-studio",
+            Sub(config)
+                Dim conf = Path.Combine(config, "BambuStudio", "BambuStudio.conf")
+                Directory.CreateDirectory(Path.GetDirectoryName(conf))
+                File.WriteAllLines(conf, {"{", "    ""single_instance"": false,", "    ""language"": ""en""", "}"})
+                Dim check = GetType(frmPart3DPrint).GetMethod("CheckBambuSlicerMultiInstance", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dim messages = DriveTool(Of frmPart3DPrint)(Sub() Call New frmPart3DPrint().ShowDialog(), Sub(print) check.Invoke(print, Nothing))
+                Assert.Contains("open the model in the running slicer (Yes)", Assert.Single(messages))
+                Assert.Contains("""single_instance"": true", File.ReadAllText(conf))
+            End Sub)
+    End Sub
+
     ' Rules the jobs rest on.
 
     <Fact>
@@ -188,6 +253,27 @@ Public Class PartToolsIITests
         ' The optimal box sorts the extents: 100 x 50 x 10 mm.
         Assert.Equal({"100", "50", "10", "50000"}, {"Length", "Width", "Thickness", "Volume"}.Select(Function(n) ConfigProperty(doc, "Default", "Total Bounding Box " & n)))
         Assert.Equal(4, doc.Xml.Root.Elements("configuration").First.Elements("property").Count(Function(p) p.@source IsNot Nothing))
+    End Sub
+
+    <Fact>
+    Sub PartBoundingBoxOffersTheEditablePropertiesAndWritesIntoTheChosenOne()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim offered As String() = Nothing
+        DriveTool(Of frmPartBoundingBox)(AddressOf OpenPartBoundingBox,
+            Sub(box)
+                box.rbOptimal.Checked = True
+                box.btnCreateBoundingBox.PerformClick()
+                offered = box.cbExistingProperty.Items.Cast(Of String).ToArray
+                box.rbExistingProperty.Checked = True
+                box.cbExistingProperty.SelectedItem = "PartNo"
+                box.chkAllConfigurationsProp.Checked = False
+                box.chkCloseAfterApply.Checked = False
+                box.btnCreateProperty.PerformClick()
+            End Sub)
+        Assert.Equal({"PartNo"}, offered)
+        Assert.Equal("$PRP:""Total Bounding Box Length"" x $PRP:""Total Bounding Box Width"" x $PRP:""Total Bounding Box Thickness""",
+                     ConfigProperty(doc, "Default", "PartNo"))
+        Assert.Equal("100", ConfigProperty(doc, "Default", "Total Bounding Box Length"))
     End Sub
 
     <Fact>
