@@ -15,7 +15,8 @@ if [ -x /usr/sbin/cupsd ] && ! lpstat -p PDF >/dev/null 2>&1; then
   lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null || true
 fi
 [ -f "$doc" ] || doc="$work/$doc"
-export SLDWORKS_OPEN=${SLDWORKS_OPEN:-$doc} MONO_IOMAP=all USERNAME=${USERNAME:-$(id -un)}
+# The program names the user settings and its log after Environ("Username"): case counts here.
+export SLDWORKS_OPEN=${SLDWORKS_OPEN:-$doc} MONO_IOMAP=all Username=${Username:-$(id -un)}
 cd src/bin/Debug/net48
 if [ -n "${DISPLAY:-}" ]; then exec mono SWXHelper.exe "$@"; fi
 exec xvfb-run -a -s "-screen 0 1280x1024x24" mono SWXHelper.exe "$@"

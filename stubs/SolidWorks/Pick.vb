@@ -3,7 +3,8 @@
 ' (D1@Sketch1), in an assembly a dimension of a component (D1@Sketch1@Bracket-1, the component
 ' by its path from the top assembly, e.g. SubFrame-1/Bracket-1). The pick replaces the selection
 ' on the UI thread (through an open form) and raises the document's NewSelectionNotify. Lines
-' already in the file when the watch first sees it are not picks.
+' already in the file when the watch first sees it are not picks; a file that does not exist then
+' starts empty.
 Imports System.Windows.Forms
 
 Namespace SolidWorks.Interop.sldworks
@@ -27,8 +28,12 @@ Namespace SolidWorks.Interop.sldworks
 
         Private Sub LookOnce()
             Dim path = Environment.GetEnvironmentVariable("SLDWORKS_PICK")
-            If String.IsNullOrEmpty(path) OrElse Not File.Exists(path) Then Return
+            If String.IsNullOrEmpty(path) Then Return
             SyncLock Seen
+                If Not File.Exists(path) Then
+                    Seen(path) = 0
+                    Return
+                End If
                 Dim length = New FileInfo(path).Length
                 If Not Seen.ContainsKey(path) OrElse length < Seen(path) Then Seen(path) = length
                 If length = Seen(path) Then Return

@@ -29,7 +29,8 @@ Public Class CostingsTests
 
     <Fact>
     Sub PricePerLengthTakesThePickedDimensionAndSetsThePrice()
-        Dim pick = Path.GetTempFileName()
+        ' A pick file that does not exist yet: the pick creates it.
+        Dim pick = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
         Environment.SetEnvironmentVariable("SLDWORKS_PICK", pick)
         Dim doc = StartOn("Bracket.SLDPRT")
         Try

@@ -56,16 +56,31 @@ Public Class PartToolsTests
         Assert.Equal(before, doc.Xml.ToString)
     End Sub
 
+    ''' <summary>Picks a folder in Mono's folder dialog: its tree opened down to it, then OK.</summary>
+    Private Shared Sub PickFolder(dialog As Form, folder As String)
+        Dim tree = AllControls(dialog).OfType(Of TreeView).Single
+        Dim node = tree.Nodes(0)
+        Do Until CStr(node.Tag) = folder
+            node.Expand()
+            node = node.Nodes.Cast(Of TreeNode).First(Function(n) CStr(n.Tag) = "MyComputer://" OrElse (folder & "/").StartsWith(CStr(n.Tag).TrimEnd("/"c) & "/"))
+        Loop
+        tree.SelectedNode = node
+        AllControls(dialog).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+    End Sub
+
+    ''' <summary>The folder is chosen in the folder dialog, which gives it with "/".</summary>
     <Fact>
-    Sub PartDestroyWritesACopyOfPlainBodiesAndLeavesThePartAlone()
+    Sub PartDestroyWritesACopyOfPlainBodiesIntoTheChosenFolderAndLeavesThePartAlone()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim before = File.ReadAllText(NativePath(doc.PathName))
+        Dim chosen = Directory.CreateDirectory(Path.Combine(Folder(doc), "Out")).FullName
         DriveTool(Of frmPartDestroy)(Sub() Call New frmPartDestroy().ShowDialog(),
             Sub(f)
                 f.chkShowAfterGenerate.Checked = False
+                f.cmdGetPath.PerformClick()
                 f.cmdDestroyFile.PerformClick()
-            End Sub)
-        Dim copy = XDocument.Load(Path.Combine(Folder(doc), "Bracket_destroyed.sldprt"))
+            End Sub, Nothing, Sub(d) PickFolder(d, chosen))
+        Dim copy = XDocument.Load(Path.Combine(chosen, "Bracket_destroyed.sldprt"))
         Assert.Equal({"Front Plane", "Top Plane", "Right Plane", "Origin", "Imported1"}, copy.Root.Elements("feature").Select(Function(e) CStr(e.Attribute("name"))))
         Assert.Equal({"Imported1"}, copy.Root.Elements("body").Select(Function(e) CStr(e.Attribute("name"))))
         Assert.Empty(copy.Root.Elements("dimension").Concat(copy.Root.Elements("equation")))

@@ -32,8 +32,9 @@ Namespace SolidWorks.Interop.sldworks
             Return Named(Enumerable.Reverse(Documents).Concat(Enumerable.Reverse(References)), name)
         End Function
 
+        ''' <summary>The first of docs with that path or title; as on Windows, "/" and "\" in a path are the same and case does not count.</summary>
         Private Shared Function Named(docs As IEnumerable(Of ModelDoc2), name As String) As ModelDoc2
-            Return docs.FirstOrDefault(Function(d) String.Equals(d.PathName, name, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase) OrElse
+            Return docs.FirstOrDefault(Function(d) String.Equals(d.PathName, WindowsPath(name), StringComparison.OrdinalIgnoreCase) OrElse String.Equals(d.GetTitle, name, StringComparison.OrdinalIgnoreCase) OrElse
                                            String.Equals(IO.Path.GetFileNameWithoutExtension(d.GetTitle), name, StringComparison.OrdinalIgnoreCase))
         End Function
 
