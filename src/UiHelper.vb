@@ -49,4 +49,12 @@ Public Module UiHelper
         If grid.Rows.Count > 1 Then grid.CurrentCell = grid.Rows(Math.Min(rowIndex, grid.Rows.Count - 2)).Cells(0)
     End Sub
 
+    ''' <summary>
+    ''' Mono's Cells(i) = cell inserts the cell instead of replacing the one there, so on Mono that
+    ''' one is taken out first. .NET replaces it, and refuses to remove a cell of a grid's row.
+    ''' </summary>
+    Public Sub MakeRoomForCell(row As DataGridViewRow, index As Integer)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then row.Cells.RemoveAt(index)
+    End Sub
+
 End Module

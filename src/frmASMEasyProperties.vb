@@ -445,12 +445,12 @@ weiter:
                 Dim myComboBoxCellJN As New DataGridViewComboBoxCell
                 myComboBoxCellJN.Items.Add(OptionText(4))
                 myComboBoxCellJN.Items.Add(OptionText(5))
-                dgvMainProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvMainProp.Rows(rowcount), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvMainProp.Rows(rowcount).Cells(2) = myComboBoxCellJN
                 dgvMainProp.Rows(rowcount).Cells(2).Value = OldTextofValue
             Else
                 Dim myTextBoxCell As New DataGridViewTextBoxCell
-                dgvMainProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvMainProp.Rows(rowcount), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvMainProp.Rows(rowcount).Cells(2) = myTextBoxCell
             End If
         Next rowcount
@@ -506,12 +506,12 @@ weiter:
                 Dim myComboBoxCellJN As New DataGridViewComboBoxCell
                 myComboBoxCellJN.Items.Add(OptionText(4))
                 myComboBoxCellJN.Items.Add(OptionText(5))
-                dgvCustomProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvCustomProp.Rows(rowcount), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvCustomProp.Rows(rowcount).Cells(2) = myComboBoxCellJN
                 dgvCustomProp.Rows(rowcount).Cells(2).Value = OldTextofValue
             Else
                 Dim myTextBoxCell As New DataGridViewTextBoxCell
-                dgvCustomProp.Rows(rowcount).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvCustomProp.Rows(rowcount), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvCustomProp.Rows(rowcount).Cells(2) = myTextBoxCell
             End If
         Next rowcount
@@ -843,14 +843,14 @@ weiter:
                     ' combo cell, that is, from the Type column.
                     If TypeOf MyDGV(e.ColumnIndex, e.RowIndex) Is DataGridViewComboBoxCell Then
                         Dim myTextBoxCell As New DataGridViewTextBoxCell
-                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                        MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                         MyDGV.Rows(e.RowIndex).Cells(2) = myTextBoxCell
                     End If
                 End If
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(1) Then
                     If TypeOf MyDGV(e.ColumnIndex, e.RowIndex) Is DataGridViewComboBoxCell Then
                         Dim myTextBoxCell As New DataGridViewTextBoxCell
-                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                        MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                         MyDGV.Rows(e.RowIndex).Cells(2) = myTextBoxCell
                     End If
                 End If
@@ -859,7 +859,7 @@ weiter:
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(2) Then
                     If TypeOf MyDGV(e.ColumnIndex, e.RowIndex) Is DataGridViewComboBoxCell Then
                         Dim myTextBoxCell As New DataGridViewTextBoxCell
-                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                        MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                         MyDGV.Rows(e.RowIndex).Cells(2) = myTextBoxCell
                     End If
                 End If
@@ -869,7 +869,7 @@ weiter:
                     Dim myComboBoxCellJN As New DataGridViewComboBoxCell
                     myComboBoxCellJN.Items.Add(OptionText(4))
                     myComboBoxCellJN.Items.Add(OptionText(5))
-                    MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                    MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                     MyDGV.Rows(e.RowIndex).Cells(2) = myComboBoxCellJN
                     ' Prüfen, ob Wert in Value-Spalte nach Umwandlung in Combobox "passt"
                     With MyDGV.Rows(e.RowIndex)

@@ -414,13 +414,13 @@ Public Class frmPartEasyProperties
                 Dim myCBX As New DataGridViewComboBoxCell
                 myCBX.Items.Add(OptionText(4))
                 myCBX.Items.Add(OptionText(5))
-                dgvMainProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvMainProp.Rows(idxRow), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvMainProp.Rows(idxRow).Cells(2) = myCBX
                 dgvMainProp.Rows(idxRow).Cells(2).Value = MyValue
 
             Else
                 Dim MyNewTextCell As New DataGridViewTextBoxCell
-                dgvMainProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvMainProp.Rows(idxRow), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvMainProp.Rows(idxRow).Cells(2) = MyNewTextCell
             End If
         Next
@@ -575,12 +575,12 @@ Public Class frmPartEasyProperties
                 Dim myCBX As New DataGridViewComboBoxCell
                 myCBX.Items.Add(OptionText(4))
                 myCBX.Items.Add(OptionText(5))
-                dgvCustomProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvCustomProp.Rows(idxRow), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvCustomProp.Rows(idxRow).Cells(2) = myCBX
                 dgvCustomProp.Rows(idxRow).Cells(2).Value = MyValue
             Else
                 Dim MyNewTextCell As New DataGridViewTextBoxCell
-                dgvCustomProp.Rows(idxRow).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                MakeRoomForCell(dgvCustomProp.Rows(idxRow), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                 dgvCustomProp.Rows(idxRow).Cells(2) = MyNewTextCell
             End If
         Next
@@ -823,7 +823,7 @@ Public Class frmPartEasyProperties
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(0) Then         'Text
                     If TypeOf (MyDGV(e.ColumnIndex, e.RowIndex)) Is DataGridViewComboBoxCell Then
                         Dim myNewTextCell As New DataGridViewTextBoxCell
-                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                        MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                         MyDGV.Rows(e.RowIndex).Cells(2) = myNewTextCell
                     End If
                 End If
@@ -831,7 +831,7 @@ Public Class frmPartEasyProperties
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(1) Then         'Datum
                     If TypeOf (MyDGV(e.ColumnIndex, e.RowIndex)) Is DataGridViewComboBoxCell Then
                         Dim myNewTextCell As New DataGridViewTextBoxCell
-                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                        MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                         MyDGV.Rows(e.RowIndex).Cells(2) = myNewTextCell
                     End If
                 End If
@@ -839,7 +839,7 @@ Public Class frmPartEasyProperties
                 If CStr(MyDGV.Rows(e.RowIndex).Cells(1).Value) = OptionText(2) Then         'Zahlendefinition
                     If TypeOf (MyDGV(e.ColumnIndex, e.RowIndex)) Is DataGridViewComboBoxCell Then
                         Dim myNewTextCell As New DataGridViewTextBoxCell
-                        MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                        MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                         MyDGV.Rows(e.RowIndex).Cells(2) = myNewTextCell
                     End If
                 End If
@@ -849,7 +849,7 @@ Public Class frmPartEasyProperties
                     Dim myCBX As New DataGridViewComboBoxCell
                     myCBX.Items.Add(OptionText(4))
                     myCBX.Items.Add(OptionText(5))
-                    MyDGV.Rows(e.RowIndex).Cells.RemoveAt(2)      ' Mono's Cells(2) = cell inserts instead of replacing
+                    MakeRoomForCell(MyDGV.Rows(e.RowIndex), 2)      ' Mono inserts on Cells(2) = cell (UiHelper)
                     MyDGV.Rows(e.RowIndex).Cells(2) = myCBX
 
                     With MyDGV.Rows(e.RowIndex)
