@@ -16,12 +16,12 @@ Public Module UiHelper
 
             Dim ratio = CSng(btn.Image.Width) / CSng(btn.Image.Height)
             Dim newW = maxW
-            Dim newH = CInt(maxW / ratio)
+            Dim newH = Math.Max(1, CInt(maxW / ratio))
             ' If fitting the width makes it too tall, fit the height instead. Example: a 200x100
             ' image in a 100x40 client with padding 4 becomes 64x32.
             If newH > maxH Then
                 newH = maxH
-                newW = CInt(maxH * ratio)
+                newW = Math.Max(1, CInt(maxH * ratio))
             End If
 
             Dim bmp As New Bitmap(newW, newH)
