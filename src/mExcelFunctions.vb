@@ -44,7 +44,7 @@ Module mExcelFunctions
     ''' <summary>
     ''' ByRef, so the caller's variable is set to Nothing even if the release fails.
     ''' </summary>
-    Private Sub ReleaseExcelObject(ByRef comObject As Object)
+    Public Sub ReleaseExcelObject(ByRef comObject As Object)
         If comObject IsNot Nothing Then
             Try
                 If System.Runtime.InteropServices.Marshal.IsComObject(comObject) Then

@@ -393,10 +393,9 @@ Public Class frmInspectionDimensions
                 If swDispDim.Inspection Then
                     Dim dimName As String = swDim.FullName
                     For Each dRow As DataRow In InspectionDimensionDataTable.Rows
-                        ' Dimension rows carry swDim.FullName as Identifier, so EndsWith matches
-                        ' the row's own name. It also matches any identifier that ends with the
-                        ' same text.
-                        If dRow("Identifier").ToString.EndsWith(dimName) Then
+                        ' Dimension rows carry swDim.FullName as Identifier, so only the row with
+                        ' the same full name matches.
+                        If dRow("Identifier").ToString = dimName Then
                             'end of state   "0123FullDimension_Name@5@view_name.SketchPlane"
                             'old text:
                             Dim oldNumber, NewNumber As String
@@ -807,6 +806,7 @@ Public Class frmInspectionDimensions
                             If swDim.GetToleranceType = 7 Then '(ISO limit tolerance)
                                 tmpNominalDimension = HMZ & dimText & "° " & BohrPass & WellPass
                             ElseIf swDim.GetToleranceType = 4 Then 'Symmetric tolerance
+                                Tole(0) = -Tole(1)
                                 tmpNominalDimension = HMZ & dimText & "° " & "±" & Tole(1) & "°"
                             ElseIf Tole(1) > 0 And Tole(0) > 0 Then
                                 tmpNominalDimension = HMZ & dimText & "° " & "+" & Tole(0) & "° " & "+" & Tole(1) & "°"
@@ -935,7 +935,7 @@ Public Class frmInspectionDimensions
                     c = 1                                                       'Merker für Symbolbild
                     '_____________________________ Bilder ablegen ___________________________
                     For textIndex As Integer = 0 To TolWithNotation1.GetTextCount - 1
-                        If Strings.Left(TolWithNotation1.GetTextAtIndex(textIndex), 1) = "<" Then
+                        If Strings.Left(TolWithNotation1.GetTextAtIndex(textIndex), 1) = "<" AndAlso c <= 2 Then
                             SymArr(c) = TolWithNotation1.GetTextAtIndex(textIndex)      'Bild einsortieren
                             c = c + 1
                         End If
@@ -1213,7 +1213,7 @@ Public Class frmInspectionDimensions
         For Each drw As DataRowView In sortsurrogate.DefaultView
             drw.Item("NumbersSortable") = ConvertStringToInt(drw.Item("Number"))
         Next
-        sortsurrogate = sortsurrogate.Select("", "NumbersSortable").CopyToDataTable
+        If sortsurrogate.Rows.Count > 0 Then sortsurrogate = sortsurrogate.Select("", "NumbersSortable").CopyToDataTable
         sortsurrogate.Columns.Remove("NumbersSortable")
 
         ' The table object is replaced and rebound. Any reference to the old table no longer
@@ -1363,6 +1363,7 @@ Public Class frmInspectionDimensions
                 Case System.Windows.Forms.DialogResult.OK       'Alte Tabelle löschen
                     swModelDoc.DeleteSelection(False)           'gefundene Prüfmaßtabelle löschen
                 Case System.Windows.Forms.DialogResult.Cancel 'Abbruch
+                    swActiveView.EnableGraphicsUpdate = True  'redraw
                     frmWait.Close()
                     Me.Show()
                     Exit Sub 'Nutzerabbruch
@@ -1794,6 +1795,7 @@ Public Class frmInspectionDimensions
         '------------------ Neues Tabellenblatt mit definierten Daten versehen ------------------------
         '-------------------------------------------------------------------------
 
+        Try
         With xlApp.ActiveSheet
             'need much memory !!!
             .PageSetup.Orientation = 2
@@ -1900,6 +1902,11 @@ Public Class frmInspectionDimensions
             Me.Activate()
             Me.Show()
             'End watch
+        End Try
+        Finally
+            ReleaseExcelObject(xlWorksheet)
+            ReleaseExcelObject(xlWorkbook)
+            ReleaseExcelObject(xlApp)
         End Try
     End Sub
 
