@@ -152,9 +152,9 @@ Public Class frmASMEasyProperties_CSVexport
         Dim csvLines As New List(Of String)
         ' Optional: Kopfzeile hinzufügen
         If chkCSVWithoutHeader.Checked = False Then
-            ' The separator is inserted as it is. Names and values are not quoted, so a value that
-            ' contains the separator produces an extra column.
-            csvLines.Add(txtPropertyNameHeader.Text & cboSeperator.Text & txtPropertyValueHeader.Text)
+            ' The separator is inserted as it is. Names and values are quoted by CsvEscape when
+            ' they contain a separator, a quote or a line break.
+            csvLines.Add(CsvEscape(txtPropertyNameHeader.Text) & cboSeperator.Text & CsvEscape(txtPropertyValueHeader.Text))
         End If
 
         ' Durchlaufe alle Items in der ListView.
@@ -165,7 +165,7 @@ Public Class frmASMEasyProperties_CSVexport
                 Dim elements As String = ""
                 ' SubItems(0) is the item text itself, so the value is SubItems(1).
                 If item.SubItems.Count > 1 Then elements = item.SubItems(1).Text
-                csvLines.Add(itemText & cboSeperator.Text & elements)
+                csvLines.Add(CsvEscape(itemText) & cboSeperator.Text & CsvEscape(elements))
             End If
         Next
 
@@ -178,9 +178,9 @@ Public Class frmASMEasyProperties_CSVexport
     ' Funktion zum Escaping von CSV-Werten
     Private Function CsvEscape(ByVal value As String) As String
         If value Is Nothing Then Return ""
-        ' Quoting is triggered by a semicolon, a quote, CR or LF, but not by a comma. For example,
+        ' Quoting is triggered by a comma, a semicolon, a quote, CR or LF. For example,
         ' a"b becomes "a""b".
-        If value.Contains(";") OrElse value.Contains("""") OrElse value.Contains(vbCr) OrElse value.Contains(vbLf) Then
+        If value.Contains(",") OrElse value.Contains(";") OrElse value.Contains("""") OrElse value.Contains(vbCr) OrElse value.Contains(vbLf) Then
             value = value.Replace("""", """""")  ' Escape interne Anführungsstriche
             Return """" & value & """"
         End If
@@ -241,12 +241,13 @@ Public Class frmASMEasyProperties_CSVexport
         Dim itemText As String = combo.Items.Item(e.Index).ToString()
 
         ' Standardformatierung (optional, z. B. zentriert)
-        Dim stringFormat As New StringFormat()
-        stringFormat.Alignment = StringAlignment.Center
-        stringFormat.LineAlignment = StringAlignment.Center
+        Using stringFormat As New StringFormat(), textBrush As New SolidBrush(combo.ForeColor)
+            stringFormat.Alignment = StringAlignment.Center
+            stringFormat.LineAlignment = StringAlignment.Center
 
-        ' Text zeichnen
-        e.Graphics.DrawString(itemText, combo.Font, New SolidBrush(combo.ForeColor), CType(e.Bounds, RectangleF), stringFormat)
+            ' Text zeichnen
+            e.Graphics.DrawString(itemText, combo.Font, textBrush, CType(e.Bounds, RectangleF), stringFormat)
+        End Using
 
         ' Fokuskasten immer zeichnen (nur wenn Steuerelement den Fokus hat)
         e.DrawFocusRectangle()
