@@ -31,7 +31,14 @@ Public Class frmASMEasyProperties_CSVimport
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             xfname = dlg.FileName
-            LoadCsvToDataGridView(xfname, dgvCSVImport)
+            Try
+                LoadCsvToDataGridView(xfname, dgvCSVImport)
+            Catch ex As MalformedLineException
+                dgvCSVImport.Rows.Clear()
+                dgvCSVImport.Columns.Clear()
+                MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                xfname = ""
+            End Try
             ' Verhindert Selektion nach dem Laden des CSV
             Me.ActiveControl = Nothing
             ' Brings the freshly loaded grid in line with the checkbox and refills both column
@@ -143,11 +150,12 @@ Public Class frmASMEasyProperties_CSVimport
             Dim text As String = combo.Items(e.Index).ToString()
 
             ' Zentrierung
-            Dim sf As New StringFormat()
-            sf.Alignment = StringAlignment.Center
-            sf.LineAlignment = StringAlignment.Center
+            Using sf As New StringFormat(), br As New SolidBrush(combo.ForeColor)
+                sf.Alignment = StringAlignment.Center
+                sf.LineAlignment = StringAlignment.Center
 
-            e.Graphics.DrawString(text, combo.Font, New SolidBrush(combo.ForeColor), e.Bounds, sf)
+                e.Graphics.DrawString(text, combo.Font, br, e.Bounds, sf)
+            End Using
 
             e.DrawFocusRectangle()
         End If
