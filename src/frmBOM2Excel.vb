@@ -30,6 +30,7 @@ Public Class frmBOM2Excel
     ''' optionally left out.
     ''' </summary>
     Private arrBOMArray(,) As String = New String(0, 0) {}
+    Private PackedRowCount As Integer
     Private arrExcelColumn() As Object
     Private sFilepath As String
     Private msgtext(99) As String
@@ -132,7 +133,7 @@ Public Class frmBOM2Excel
                 CboColumn.Text = Nothing
                 ' Resets the source to the table column with the same index. This needs the box to
                 ' hold at least i+1 titles, which IniComboboxes adds.
-                CboColumn.SelectedIndex = i
+                If CboColumn.Items.Count > i Then CboColumn.SelectedIndex = i
                 TxtColumn.Enabled = False
                 TxtColumn.Text = Nothing
             End If
@@ -252,6 +253,9 @@ Public Class frmBOM2Excel
     Private Sub BuildTransferPanel()
 
         'Delete all existing controls
+        For k As Integer = pnlTransfer.Controls.Count - 1 To 0 Step -1
+            pnlTransfer.Controls(k).Dispose()
+        Next
         pnlTransfer.Controls.Clear()
 
         'Choose one of the many BOMs
@@ -460,7 +464,8 @@ Public Class frmBOM2Excel
         End If
 
         'Check User Input
-        If File.Exists(txtOutputPath.Text & txtBOMFilename.Text & ".xlsx") = True Then
+        Dim OutputExtension As String = If(chkNewFile.Checked = False And (Path.GetExtension(txtExcelFile.Text) = ".xls" Or Path.GetExtension(txtExcelFile.Text) = ".xlt"), ".xls", ".xlsx")
+        If File.Exists(txtOutputPath.Text & txtBOMFilename.Text & OutputExtension) = True Then
 
             Dim reply As DialogResult = MessageBox.Show(msgtext(26), Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
@@ -568,7 +573,7 @@ Public Class frmBOM2Excel
                     ReDim arrExcelColumn(RowCount - 2)
 
                     For j = 0 To RowCount - 2
-                        arrExcelColumn(j) = arrBOMArray(j, CboOriginColumn.SelectedIndex)
+                        If j < PackedRowCount - 1 Then arrExcelColumn(j) = arrBOMArray(j, CboOriginColumn.SelectedIndex)
                     Next
 
                 Else
@@ -838,6 +843,8 @@ Public Class frmBOM2Excel
                     End If
 
                 Next
+
+                PackedRowCount = m
 
             End If
 
