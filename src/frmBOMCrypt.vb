@@ -582,8 +582,8 @@ EndLostDialog:
                 BomTableAcitce = True
                 swBomFeat = swFeat.GetSpecificFeature2
 
-                ' If no feature matches cboBOMList.Text, swBomTable stays Nothing and the code
-                ' after the loop cannot run.
+                ' If no feature matches cboBOMList.Text, swBomTable stays Nothing and the list
+                ' stays empty.
                 If cboBOMList.Text = swBomFeat.Name Then
                     swBomTable = swBomFeat.GetTableAnnotations()(0)
 
@@ -632,6 +632,9 @@ EndLostDialog:
         lstBOMSelect.Clear()
 
         ' First get BOM Table dimensions.
+        If swBomTable Is Nothing Then
+            Exit Sub
+        End If
 
         Dim lngColumnCount As Integer = 0
         Dim lngRowCount As Integer = 0
