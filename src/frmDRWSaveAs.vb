@@ -540,8 +540,8 @@ Public Class frmDRWSaveAs
             End If
             ' This makes the path end in a separator, so it can be joined directly with subfolder
             ' and file names.
-            If Not savePath.EndsWith("/") Then
-                savePath = savePath & "/"
+            If Not savePath.EndsWith("\") Then
+                savePath = savePath & "\"
             End If
             txtFolderPath.Text = savePath
             Return True
