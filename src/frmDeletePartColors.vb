@@ -89,17 +89,22 @@ Public Class frmDeletePartColors
 
     Private Sub DeleteColorsFromFaces()
         swModel.ClearSelection()
-        swBody = swModel.Body
+        Dim swAllBodies As Object = swModel.GetBodies2(swBodyType_e.swAllBodies, False)
+        Dim loopcount As Integer
+        If IsNothing(swAllBodies) Then Exit Sub
 
         'Select all faces
-        swFace = swBody.GetFirstFace
-        ' Select(True) appends, so after the ClearSelection above every face of this body ends up
+        ' Select(True) appends, so after the ClearSelection above every face of these bodies ends up
         ' in one selection. SelectedFaceProperties then applies to all of them at once, and its
         ' True argument sets them back to the part's properties.
-        Do While Not swFace Is Nothing
-            swFace.Select(True)
-            swFace = swFace.GetNextFace
-        Loop
+        For loopcount = 0 To UBound(swAllBodies)
+            swBody = swAllBodies(loopcount)
+            swFace = swBody.GetFirstFace
+            Do While Not swFace Is Nothing
+                swFace.Select(True)
+                swFace = swFace.GetNextFace
+            Loop
+        Next
 
         'Delete Colors
         swModel.SelectedFaceProperties(0, 0, 0, 0, 0, 0, 0, True, "")
