@@ -102,6 +102,7 @@ Public Class frmEasyProperties
     ''' hand here and remembered so AfterSelect can reset it.
     ''' </summary>
     Private Sub tvAssemblyTree_Validating(sender As Object, e As CancelEventArgs) Handles tvAssemblyTree.Validating
+        If tvAssemblyTree.SelectedNode Is Nothing Then Exit Sub
         tvAssemblyTree.SelectedNode.BackColor = SystemColors.Highlight
         tvAssemblyTree.SelectedNode.ForeColor = Color.White
         previousSelectedNode = tvAssemblyTree.SelectedNode
@@ -215,6 +216,7 @@ Public Class frmEasyProperties
             If swBaseComponent Is Nothing Then
                 MessageBox.Show(msgtext(8), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 LogMessage("Cant access to RootComponent", "")
+                MyWaitForm.Close()
                 Exit Sub
             Else
                 LogMessage("Get RootComponent", "")
@@ -251,6 +253,7 @@ Public Class frmEasyProperties
             End If
 
         Else
+            MyWaitForm.Close()
             MessageBox.Show("Cant find the current SOLIDWORKS model, please restart SOLIDWORKS or check your permissions", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -277,6 +280,7 @@ Public Class frmEasyProperties
     Private Sub dgvMainProp_Initialisieren()
 
         dgvMainProp.DataSource = Nothing
+        dgvMainProp.Columns.Clear()
         dgvMainProp.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
 
         Dim column1 As New DataGridViewTextBoxColumn()
@@ -310,6 +314,7 @@ Public Class frmEasyProperties
     Private Sub dgvCustomProp_Initialisieren()
 
         dgvCustomProp.DataSource = Nothing
+        dgvCustomProp.Columns.Clear()
         dgvCustomProp.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
 
         Dim column1 As New DataGridViewTextBoxColumn()
@@ -1022,7 +1027,7 @@ Suppressed:
         If tcProperties.SelectedIndex = 0 Then
             ' Rows.Count includes the new-row placeholder, so a count of 1 means the grid holds no
             ' property.
-            If dgvMainProp.Rows.Count > 1 Then
+            If dgvMainProp.Rows.Count > 1 AndAlso Not dgvMainProp.CurrentRow.IsNewRow Then
                 dgvMainProp.Rows.RemoveAt(dgvMainProp.CurrentRow.Index)
                 lblChangesSaved.Visible = True
             Else
@@ -1032,7 +1037,7 @@ Suppressed:
         End If
 
         If tcProperties.SelectedIndex = 1 Then
-            If dgvCustomProp.Rows.Count > 1 Then
+            If dgvCustomProp.Rows.Count > 1 AndAlso Not dgvCustomProp.CurrentRow.IsNewRow Then
                 dgvCustomProp.Rows.RemoveAt(dgvCustomProp.CurrentRow.Index)
                 lblChangesSaved.Visible = True
             Else
@@ -1123,7 +1128,7 @@ Suppressed:
                 End If
 
             Catch ex As Exception
-                Console.WriteLine("Error CellValueChanged: ", ex.Message)
+                Console.WriteLine("Error CellValueChanged: {0}", ex.Message)
             End Try
 
         End If
@@ -1345,6 +1350,7 @@ Suppressed:
 
                     Case DialogResult.No
                     Case DialogResult.Cancel
+                        e.Cancel = True
                         Exit Sub
                 End Select
             End If
