@@ -161,7 +161,7 @@ Public Class frmEasyProperties_CSVexport
         'add header
         If chkCSVWithoutHeader.Checked = False Then
             ' The header and data rows use the same separator, so both columns line up.
-            lines.Add(txtPropertyNameHeader.Text & cboSeperator.Text & txtPropertyValueHeader.Text)
+            lines.Add(CsvEscape(txtPropertyNameHeader.Text) & cboSeperator.Text & CsvEscape(txtPropertyValueHeader.Text))
         End If
 
         For Each li As ListViewItem In lst.Items
@@ -174,28 +174,33 @@ Public Class frmEasyProperties_CSVexport
 
             If li.SubItems.Count > 1 Then propValue = li.SubItems(1).Text
 
-            ' Names and values are joined as they stand. One line is written per checked item, in
+            ' Names and values are escaped and joined. One line is written per checked item, in
             ' list order.
-            lines.Add(propName & cboSeperator.Text & propValue)
+            lines.Add(CsvEscape(propName) & cboSeperator.Text & CsvEscape(propValue))
 
         Next
 
         ' Datei schreiben (UTF8)
-        IO.File.WriteAllLines(filePath, lines, System.Text.Encoding.UTF8)
+        Try
+            IO.File.WriteAllLines(filePath, lines, System.Text.Encoding.UTF8)
+        Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
+            MessageBox.Show(ex.Message & vbNewLine & filePath, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         MessageBox.Show(msgtext(3) & vbNewLine & filePath, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
 
     ''' <summary>
-    ''' Quotes the value when it holds ";", a double quote, CR or LF, doubling any inner quotes. For
+    ''' Quotes the value when it holds the chosen separator, a double quote, CR or LF, doubling any inner quotes. For
     ''' example, 5"x becomes "5""x".
     ''' </summary>
     Private Function CsvEscape(ByVal value As String) As String
         If value Is Nothing Then Return ""
 
         ' Wenn der Text Trennzeichen oder Sonderzeichen enthält -> in Anführungszeichen packen
-        If value.Contains(";") OrElse value.Contains("""") OrElse value.Contains(Chr(13)) OrElse value.Contains(Chr(10)) Then
+        If value.Contains(cboSeperator.Text) OrElse value.Contains("""") OrElse value.Contains(Chr(13)) OrElse value.Contains(Chr(10)) Then
             ' Anführungszeichen des Textes verdoppeln
             value = value.Replace("""", """""")
             Return """" & value & """"   ' Text in Anführungszeichen einschließen
@@ -259,15 +264,16 @@ Public Class frmEasyProperties_CSVexport
         Dim itemText As String = combo.Items(e.Index).ToString()
 
         ' Text zentriert zeichnen
-        Dim sf As New StringFormat()
-        sf.Alignment = StringAlignment.Center
-        sf.LineAlignment = StringAlignment.Center
+        Using sf As New StringFormat(), br As New SolidBrush(combo.ForeColor)
+            sf.Alignment = StringAlignment.Center
+            sf.LineAlignment = StringAlignment.Center
 
-        e.Graphics.DrawString(itemText,
+            e.Graphics.DrawString(itemText,
                           combo.Font,
-                          New SolidBrush(combo.ForeColor),
+                          br,
                           e.Bounds,
                           sf)
+        End Using
 
         ' Fokusrahmen zeichnen (Top/Bottom Dropdown)
         e.DrawFocusRectangle()
