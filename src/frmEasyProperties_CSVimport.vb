@@ -103,6 +103,10 @@ Public Class frmEasyProperties_CSVimport
                     ' The padded entries stay Nothing, and the import reads them as empty strings.
                     ReDim Preserve fields(dgv.Columns.Count - 1)
                 End If
+                ' Falls mehr Felder als Spalten, überzählige Felder abschneiden
+                If fields.Length > dgv.Columns.Count Then
+                    ReDim Preserve fields(dgv.Columns.Count - 1)
+                End If
 
                 dgv.Rows.Add(fields)
             End While
@@ -136,11 +140,14 @@ Public Class frmEasyProperties_CSVimport
         Dim cbo As ComboBox = CType(sender, ComboBox)
         Dim text As String = cbo.Items(e.Index).ToString()
 
-        Dim sf As New StringFormat()
-        sf.Alignment = StringAlignment.Center ' Horizontales Zentrieren
-        sf.LineAlignment = StringAlignment.Center ' Vertikales Zentrieren
+        Using sf As New StringFormat()
+            sf.Alignment = StringAlignment.Center ' Horizontales Zentrieren
+            sf.LineAlignment = StringAlignment.Center ' Vertikales Zentrieren
 
-        e.Graphics.DrawString(text, cbo.Font, New SolidBrush(cbo.ForeColor), e.Bounds, sf)
+            Using br As New SolidBrush(cbo.ForeColor)
+                e.Graphics.DrawString(text, cbo.Font, br, e.Bounds, sf)
+            End Using
+        End Using
         e.DrawFocusRectangle()
     End Sub
 
@@ -218,6 +225,11 @@ Public Class frmEasyProperties_CSVimport
         If useFirstRowAsHeader Then
             'Check if Rows bigger that 0 and save the tempoarry Column names in the first row as Headername
             If dgv.Rows.Count = 0 Then Exit Sub
+
+            'Only synthetic headers mean row 0 holds the original header line
+            For i As Integer = 0 To dgv.Columns.Count - 1
+                If dgv.Columns(i).HeaderText <> $"Column {i + 1}" Then Exit Sub
+            Next
 
             ' Row 0 is expected to be the header line that the unchecked branch inserted.
             Dim firstRow As DataGridViewRow = dgv.Rows(0)
