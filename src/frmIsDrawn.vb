@@ -126,6 +126,8 @@ Public Class frmIsDrawn
         Dim MyString As String
         Dim FoundInList As Boolean
 
+        If MyPartArrayList Is Nothing Then Exit Sub
+
         swFeat = swDraw.FeatureByName(cmbBOM.Text)
 
         ' Option Compare Text makes this type name check case-insensitive.
@@ -205,6 +207,9 @@ Public Class frmIsDrawn
         End If
         ' The load screen is closed after errors, cancellation and success alike.
         frmLoadScreen.Close()
+        If MyPartArrayList IsNot Nothing AndAlso cmbBOM.SelectedIndex >= 0 Then
+            CompareDrawingAndBOM()
+        End If
     End Sub
 
     Private Sub btnBackToMenu_Click(sender As Object, e As EventArgs) Handles btnBackToMenu.Click
