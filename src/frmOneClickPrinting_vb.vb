@@ -127,12 +127,12 @@ Partial Public Class frmOneClickPrinting
     ''' The A alias selects the ANSI entry point. lpReturnedString must already be a string of at
     ''' least nSize characters, because the function writes its result into that buffer.
     ''' </summary>
-    Private Declare Function GetProfileString Lib "kernel32" Alias "GetProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Long) As Long
+    Private Declare Function GetProfileString Lib "kernel32" Alias "GetProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer) As Integer
     ''' <summary>
     ''' Also the ANSI entry point. When lpOutput is used, it must be preallocated large enough for
     ''' what the requested iIndex returns.
     ''' </summary>
-    Private Declare Function DeviceCapabilities Lib "winspool.drv" Alias "DeviceCapabilitiesA" (ByVal lpDeviceName As String, ByVal lpPort As String, ByVal iIndex As Long, ByVal lpOutput As String, ByVal dev As Long) As Long
+    Private Declare Function DeviceCapabilities Lib "winspool.drv" Alias "DeviceCapabilitiesA" (ByVal lpDeviceName As String, ByVal lpPort As String, ByVal iIndex As Integer, ByVal lpOutput As String, ByVal dev As IntPtr) As Integer
 
     Private NoPrinter As String
 
