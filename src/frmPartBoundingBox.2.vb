@@ -262,7 +262,7 @@ Public Class frmPartBoundingBox
 
     Private Sub Form_initialisieren()
 
-        lblDiameter.Text = Chr(216)
+        lblDiameter.Text = ChrW(216)
         swModel = swApp.ActiveDoc
 
         BoundingBoxFeatureSuchen()
@@ -542,7 +542,7 @@ Public Class frmPartBoundingBox
         If rbFlatFormat.Checked = True Then
             proptexttest = "<" & cbFirstValueFlat.Text & "> x <" & cbSecondValueFlat.Text & "> x <" & cbThirdValueFlat.Text & ">"
         Else
-            proptexttest = Chr(216) & "<" & cbFirstValueDiameter.Text & "> x <" & cbSecondValueDiameter.Text & ">"
+            proptexttest = ChrW(216) & "<" & cbFirstValueDiameter.Text & "> x <" & cbSecondValueDiameter.Text & ">"
         End If
 
         ' Placeholders are replaced after the pattern is built, so any axis can fill any slot, and
@@ -593,7 +593,7 @@ Public Class frmPartBoundingBox
         If rbFlatFormat.Checked Then
             Vorschau = "<" & cbFirstValueFlat.Text & "> x <" & cbSecondValueFlat.Text & "> x <" & cbThirdValueFlat.Text & ">"
         Else
-            Vorschau = Chr(216) & "<" & cbFirstValueDiameter.Text & "> x <" & cbSecondValueDiameter.Text & ">"
+            Vorschau = ChrW(216) & "<" & cbFirstValueDiameter.Text & "> x <" & cbSecondValueDiameter.Text & ">"
         End If
 
         ' The preview uses resolved values. Example: X=100, Y=50, Z=10 with flat X, Y, Z gives
