@@ -230,7 +230,7 @@ Public Class frmPartBoundingBox
 
     Private Sub Form_initialisieren()
 
-        lblDiameter.Text = Chr(216)
+        lblDiameter.Text = ChrW(216)
         swModel = swApp.ActiveDoc
         Call BoundingBoxFeatureSuchen()
         ' The property group is enabled only when a bounding box feature exists, because the $PRP
@@ -601,9 +601,9 @@ Public Class frmPartBoundingBox
 
         Else
 
-            ' This uses the same Chr(216) character as lblDiameter, so the label, preview and
+            ' This uses the same ChrW(216) character as lblDiameter, so the label, preview and
             ' property all match.
-            formel = Chr(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">"
+            formel = ChrW(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">"
 
         End If
 
@@ -659,7 +659,7 @@ Public Class frmPartBoundingBox
 
     ''' <summary>
     ''' This builds the same template as the written formula but fills it with the current resolved
-    ''' values. For example, diameter X, Z with X=10 and Z=5 gives the Chr(216) character followed
+    ''' values. For example, diameter X, Z with X=10 and Z=5 gives the ChrW(216) character followed
     ''' by 10 x 5.
     ''' </summary>
     Private Function PreviewString() As String
@@ -673,7 +673,7 @@ Public Class frmPartBoundingBox
 
         Else
 
-            varString = (Chr(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">")
+            varString = (ChrW(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">")
 
         End If
 
