@@ -118,7 +118,7 @@ Public Class frmPartDestroy
         longstatus = Part.SaveAs3(PartNewName, 0, swSaveAsOptions_e.swSaveAsOptions_Copy)
         Part = swApp.OpenDoc6(PartNewName, 1, 1, "", Errors, Warnings)
         ' Activation is required because Defeature and NewFeatExist work on swApp.ActiveDoc, not
-        ' on Part. From here on Part refers to the copy.
+        ' on Part. Until the copy is closed again, Part refers to the copy.
         Part = swApp.ActivateDoc2(PartNewName, True, longstatus)
 
         Defeature()
@@ -132,6 +132,7 @@ Public Class frmPartDestroy
 
         If chkShowAfterGenerate.Checked = False Then
             swApp.CloseDoc(PartNewName)
+            Part = swApp.ActivateDoc2(CurrPartPath, True, longstatus)
         End If
 
         FrmLadebalken.Close()
