@@ -118,9 +118,10 @@ Public Class frmPartFeatureTranslation
             TraverseFeatures()
             swModelDoc.FeatureManager.EnableFeatureTree = True
         Catch ex As Exception
-            ' Errors are swallowed, but the tree is re-enabled so the FeatureManager does not stay
-            ' frozen.
+            ' Errors are reported to the user, and the tree is re-enabled so the FeatureManager does
+            ' not stay frozen.
             swModelDoc.FeatureManager.EnableFeatureTree = True
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         frmWait.Close()
