@@ -57,11 +57,12 @@ Public Class frmPartSaveAs
 
         FolderBrowserDialog.Description = "Zielordner wählen"
         FolderBrowserDialog.SelectedPath = GetCurrWorkingDir()
-        FolderBrowserDialog.ShowDialog()
+        If FolderBrowserDialog.ShowDialog() <> DialogResult.OK Then
+            Exit Sub
+        End If
         Dim FolderPathString As String = FolderBrowserDialog.SelectedPath
 
-        ' The dialog result is not checked. After Cancel, SelectedPath still holds the working
-        ' folder preset above, and that folder is used.
+        ' After Cancel the folder chosen before is kept.
         If Not FolderPathString = Nothing Then
             FolderPathString = FolderPathString & "\"
         End If
@@ -349,7 +350,7 @@ Public Class frmPartSaveAs
         Dim ConfigurationCount = SwModel0.GetConfigurationCount
 
         ' With only one configuration there is nothing to delete, and this whole branch, including
-        ' Save2 and CloseDoc, is skipped.
+        ' Save2, is skipped. The copy is closed in either case.
         If ConfigurationCount > 1 Then
             Dim ConfigurationName = SwModel0.GetConfigurationNames
             Dim ActiveConfigurationName As String = CType(SwModel0.GetActiveConfiguration(), Configuration).Name
@@ -362,8 +363,8 @@ Public Class frmPartSaveAs
             Next
 
             SwModel0.Save2(True)
-            swApp.CloseDoc(SwModel0.GetTitle)
         End If
+        swApp.CloseDoc(SwModel0.GetTitle)
     End Sub
 
     Private Sub SetFormLanguage()
