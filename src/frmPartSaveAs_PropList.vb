@@ -172,15 +172,17 @@ Public Class frmPartSaveAs_PropList
         Dim DoubleStatus As Boolean
 
         For RowCount = 0 To DataTableData.Rows.Count - 1
-            Dim NameString As String = ""
+            Dim NameString As String = PropertyRawString
 
-            ' Each row's key is its property values joined without a separator. The Name column is
-            ' left out, so two configurations with identical values count as duplicates.
+            ' Each row's key is the file name ExportAs builds from its property values. The Name
+            ' column is left out, so two configurations whose values give one name count as duplicates.
             For ColumnCount = 1 To DataTableData.Columns.Count - 1
-                NameString += DataTableData.Rows(RowCount).Item(ColumnCount)
+                NameString = NameString.Replace("<" + ListOfProperties(ColumnCount - 1) + ">", DataTableData.Rows(RowCount).Item(ColumnCount).ToString)
             Next
 
-            ' List.Contains compares case-sensitively, whatever Option Compare Text says.
+            ' List.Contains compares case-sensitively, whatever Option Compare Text says, so the
+            ' key is upper-cased first: Windows file names ignore case.
+            NameString = CleanFilename(NameString, "_").ToUpperInvariant()
             If ListOfToCheckNames.Contains(NameString) Then
                 FoundDoubleNames = True
             End If
@@ -464,10 +466,14 @@ Public Class frmPartSaveAs_PropList
         ' example, "D:\Export\" & "STEP_AP203\" & "4711_B" & "_AP203.step" gives
         ' "D:\Export\STEP_AP203\4711_B_AP203.step".
         PartNewNAme = txtFolderPathString & "" & FormatFolderName & PropertyOutputString & PartXtension
-        bRet = swModelDoc.SaveAs3(PartNewNAme, 0, 1)
+        Dim SaveErrors As Integer = swModelDoc.SaveAs3(PartNewNAme, 0, 1)
         ' The STEP protocol is restored to OldStep after every save. Each STEP branch must
         ' therefore set its own protocol right before calling ExportAs.
         bRet = swApp.SetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP, OldStep)
+        If SaveErrors <> 0 Then
+            LogMessage("Export failed", PartNewNAme)
+            MessageBox.Show(PartNewNAme, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
 
 #End Region
