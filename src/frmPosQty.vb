@@ -107,7 +107,7 @@ Public Class frmPosQty
         swModelDoc.ActivateSheet(strCurrentSheet)
 
         swView.EnableGraphicsUpdate = True
-        Me.Show()
+        Invoke(Sub() Me.Show())
 
         On Error GoTo 0
 
