@@ -19,7 +19,7 @@ Public Class frmRemoveToolboxFlag
 
 
     Private Sub cmdGetPath_Click(sender As Object, e As EventArgs) Handles cmdGetPath.Click
-        Dim mainfolder As String = Strings.Left(swModel.GetPathName, InStrRev(swModel.GetPathName, "\", , CompareMethod.Text) - 1)
+        Dim mainfolder As String = Strings.Left(swModel.GetPathName, Math.Max(InStrRev(swModel.GetPathName, "\", , CompareMethod.Text) - 1, 0))
 
         FolderBrowserDialog.Description = msgtext(4)
         FolderBrowserDialog.SelectedPath = GetCurrWorkingDir()
@@ -45,7 +45,7 @@ Public Class frmRemoveToolboxFlag
         ' The prefix is cleaned on every change, so the preview only ever shows a name usable as a
         ' file name.
         txtPrefix.Text = CleanFilename(txtPrefix.Text, "_")
-        If chkPrefix.Checked = True Then lblPreview.Text = txtPrefix.Text & ReadFromLanguageFile(Me.Name, "*3400")
+        If chkPrefix.Checked = True Then lblPreview.Text = txtPrefix.Text & ReadFromLanguageFile(Me.Name, "*3400") Else lblPreview.Text = ReadFromLanguageFile(Me.Name, "*3400")
     End Sub
 
     Private Sub SetFormLanguage()
@@ -101,7 +101,8 @@ Public Class frmRemoveToolboxFlag
             ' switched documents since the form loaded.
             swApp = GetTheCurrentSolidworksInstance()
             swModel = swApp.ActiveDoc
-            swAssembly = swModel
+            swAssembly = TryCast(swModel, AssemblyDoc)
+            If swAssembly Is Nothing Then Exit Sub
 
             ' The form is hidden and a wait form is shown for as long as the loop runs.
             Me.Hide()
@@ -114,21 +115,21 @@ Public Class frmRemoveToolboxFlag
             ' not visited.
             vComp = swAssembly.GetComponents(True)
 
-            For ii = 0 To UBound(vComp)
+            For ii = 0 To If(vComp Is Nothing, -1, UBound(vComp))
                 swComp = vComp(ii)
                 swPart = swComp.GetModelDoc2()
                 If Not swPart Is Nothing Then
                     Dim swPartTitle As String = swPart.GetTitle
-                    ' String.Replace is case-sensitive whatever Option Compare Text says, so only
-                    ' a lowercase ".sldprt" is stripped.
-                    swPartTitle = swPartTitle.Replace(".sldprt", "")
+                    ' The ".sldprt" extension is stripped whatever its case.
+                    swPartTitle = Strings.Replace(swPartTitle, ".sldprt", "", , , CompareMethod.Text)
+                    Dim swOrigTitle As String = swPartTitle
 
                     iToolboxType = swPart.Extension.ToolboxPartType
 
                     ' Standard and copied toolbox parts go through the same steps. Every other
                     ' part type is left untouched.
                     If iToolboxType = swToolboxPartType_e.swToolboxStandardPart Then
-                        swApp.OpenDoc6(swPartTitle, 2, 1, "", Err, Warning)
+                        swApp.OpenDoc6(swPartTitle, 1, 1, "", Err, Warning)
                         Dim bSaved As Boolean = False
                         Dim iCounter As Integer = 1
                         If chkPrefix.Checked = True Then swPartTitle = txtPrefix.Text & swPartTitle
@@ -156,10 +157,10 @@ Public Class frmRemoveToolboxFlag
                         ' Closes both the new copy and the original part title. iCounter still
                         ' holds the suffix that was used for the save.
                         swApp.CloseDoc(swPartTitle & CStr(iCounter))
-                        swApp.CloseDoc(swPartTitle)
+                        swApp.CloseDoc(swOrigTitle)
                     Else
                         If iToolboxType = swToolboxPartType_e.swToolboxCopiedPart Then
-                            swApp.OpenDoc6(swPartTitle, 2, 1, "", Err, Warning)
+                            swApp.OpenDoc6(swPartTitle, 1, 1, "", Err, Warning)
                             Dim bSaved As Boolean = False
                             Dim iCounter As Integer = 1
                             If chkPrefix.Checked = True Then swPartTitle = txtPrefix.Text & swPartTitle
@@ -175,7 +176,7 @@ Public Class frmRemoveToolboxFlag
                             swApp.OpenDoc6(AssemblyBaseName, 2, 1, "", Err, Warning)
 
                             swApp.CloseDoc(swPartTitle & CStr(iCounter))
-                            swApp.CloseDoc(swPartTitle)
+                            swApp.CloseDoc(swOrigTitle)
                         End If
                     End If
                 End If
