@@ -280,6 +280,9 @@ Public Class frmRenameSheets
 
                 ' A sheet without a model view still gets a number and a size, with an empty
                 ' middle part: sheet 3 on A3 with "_" gives "03__A3".
+                If strCurrBlatt = vSheetName(i) Then
+                    strCurrBlatt = (Format(i + 1, "00") & strDelimiter & strDelimiter & PaperSize)
+                End If
                 swSheet.SetName(Format(i + 1, "00") & strDelimiter & strDelimiter & PaperSize)
 
             Else
@@ -363,6 +366,10 @@ Public Class frmRenameSheets
 
     Private Sub bgwRenameSheets_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgwRenameSheets.RunWorkerCompleted
         If e.Error IsNot Nothing Then
+            If CurrView IsNot Nothing Then
+                CurrView.EnableGraphicsUpdate = True
+            End If
+            MessageBox.Show(e.Error.Message, "SWXHelper", MessageBoxButtons.OK, MessageBoxIcon.Error)
             GlobalCloseRoutine()
         ElseIf e.Cancelled Then
             GlobalCloseRoutine()
