@@ -231,7 +231,7 @@ Public Class frmSurfaceFinish
 
         sfsList(0).sfsType = SymbolType
         sfsList(0).methodestr = stdSFSMet.Text
-        sfsList(0).maxRoughStr = cmdRType.Text & " " & txtRoughness.Text
+        sfsList(0).maxRoughStr = cmdRType.Text & txtRoughness.Text
         sfsList(0).MaxRoughness = txtMaxRoughness.Text
         sfsList(0).MinRoughness = txtMinRoughness.Text
         sfsList(0).RoughnessSpacing = txtRoughnessSpacing.Text
@@ -443,7 +443,7 @@ Public Class frmSurfaceFinish
         sfsCount = 0
         oldSFScount = 0
 
-        sfsList(0).id = 0
+        sfsList(0).id = StandardID
 
         view = swModelDoc.GetFirstView
         Do While Not view Is Nothing
@@ -473,6 +473,7 @@ Public Class frmSurfaceFinish
                 ' Symbols carrying the SymbolID prefix were placed by this tool. They are stored
                 ' for deletion and kept out of the bracket list.
                 If Microsoft.VisualBasic.Left(sfsName, SymbolID.Length) = SymbolID Then
+                    If oldSFScount > UBound(oldSFS) Then ReDim Preserve oldSFS(oldSFScount)
                     oldSFS(oldSFScount) = sfsAnn
                     oldSFScount = oldSFScount + 1
                     ' The two-digit suffix written by SymbolSetzen is compared with StandardID; a
@@ -599,6 +600,7 @@ Public Class frmSurfaceFinish
 
         Dim newSize As Size
         newSize = System.Windows.Forms.TextRenderer.MeasureText(txt, newFont)
+        newFont.Dispose()
 
         ' Empty text always counts as zero width, whatever MeasureText returns.
         If txt <> "" Then
