@@ -452,6 +452,8 @@ Public Class frmViewManager
         End If
 
         ' The worker closes the whole dialog when it finishes, see RunWorkerCompleted.
+        If bgwConnectAllViews.IsBusy Then Exit Sub
+        Enabled = False
         bgwConnectAllViews.RunWorkerAsync()
     End Sub
 
@@ -546,8 +548,10 @@ Public Class frmViewManager
         ' Two passes are needed. The temporary "tmp" names move every renamed view away from the
         ' final names first, so the second pass does not collide with names that are still held by
         ' views it has yet to process.
+        Dim sSheetName As String = swModelDoc.GetCurrentSheet.GetName
         RenameTempDrawingViews(swModelDoc)
         RenameDrawingViews(swModelDoc)
+        swModelDoc.ActivateSheet(sSheetName)
 
         formWait.Close()
         Enabled = True
