@@ -495,7 +495,7 @@ Public Class frmWatermark
         If Annotation Is Nothing = False Then
             ' Removes the leader so the note is plain text.
             longstatus = Annotation.SetLeader2(False, 0, True, False, False, False)
-            boolstatus = Annotation.SetTextFormat(1, False, swTextFormat)
+            boolstatus = Annotation.SetTextFormat(0, False, swTextFormat)
 
             Annotation.Select3(True, Nothing)
             swSelMgr = swModelDoc.SelectionManager
