@@ -895,7 +895,7 @@ Partial Class frmWorkpieceEdges
         'txtXPos6
         '
         Me.txtXPos6.Location = New System.Drawing.Point(118, 164)
-        Me.txtXPos6.Maximum = New Decimal(New Integer() {295, 0, 0, 0})
+        Me.txtXPos6.Maximum = New Decimal(New Integer() {297, 0, 0, 0})
         Me.txtXPos6.Name = "txtXPos6"
         Me.txtXPos6.Size = New System.Drawing.Size(62, 20)
         Me.txtXPos6.TabIndex = 169
