@@ -386,7 +386,7 @@ Public Class frmWorkpieceEdges
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
-            boolstatus = swAnnotation.SetPosition(0.0085, -0.0135, 0)
+            boolstatus = swAnnotation.SetPosition(0.0085 * scalefactor, -0.0135 * scalefactor, 0)
         End If
 
         mMainModule.swModelDoc.ClearSelection2(True)
@@ -405,7 +405,7 @@ Public Class frmWorkpieceEdges
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
-            boolstatus = swAnnotation.SetPosition(0.0085, -0.0105, 0)
+            boolstatus = swAnnotation.SetPosition(0.0085 * scalefactor, -0.0105 * scalefactor, 0)
         End If
 
         mMainModule.swModelDoc.ClearSelection2(True)
@@ -424,7 +424,7 @@ Public Class frmWorkpieceEdges
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
-            boolstatus = swAnnotation.SetPosition(0.0235, -0.0135, 0)
+            boolstatus = swAnnotation.SetPosition(0.0235 * scalefactor, -0.0135 * scalefactor, 0)
         End If
 
         mMainModule.swModelDoc.ClearSelection2(True)
@@ -443,7 +443,7 @@ Public Class frmWorkpieceEdges
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
-            boolstatus = swAnnotation.SetPosition(0.0235, -0.0105, 0)
+            boolstatus = swAnnotation.SetPosition(0.0235 * scalefactor, -0.0105 * scalefactor, 0)
         End If
 
 
@@ -669,6 +669,7 @@ Public Class frmWorkpieceEdges
 
         ' Looks in the active sketch first and falls back to the sheet's template sketch. Nothing
         ' means neither holds an instance of the definition.
+        swDraw = mMainModule.swModelDoc
         Dim drawSheet As Sheet = swDraw.Item(sheetName)
         Dim sheetSketch As Sketch = mMainModule.swModelDoc.SketchManager.ActiveSketch
 
@@ -927,6 +928,7 @@ Public Class frmWorkpieceEdges
             As SolidWorks.Interop.sldworks.SketchBlockInstance
 
         Dim sheetSkBlockInstances As Object = sheetSketch.GetSketchBlockInstances
+        If IsNothing(sheetSkBlockInstances) Then Return Nothing
         Dim skBlockInst As SketchBlockInstance
         Dim i As Integer
         For i = 0 To UBound(sheetSkBlockInstances)
