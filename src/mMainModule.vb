@@ -138,9 +138,9 @@ Module mMainModule
     End Sub
 
     ''' <summary>
-    ''' The error dialog here only reports a failure of the unlock itself.
+    ''' The error dialog reports a failure of the unlock, then the unhandled exception itself.
     ''' </summary>
-    Private Sub MYExnHandler()
+    Private Sub MYExnHandler(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
         Try
             Dim swDocs = swApp.GetDocuments
             For Each doc In swDocs
@@ -153,6 +153,13 @@ Module mMainModule
             ExceptionMessage = ex.StackTrace
             frmGlobalErrorHandler.ShowDialog()
         End Try
+        LastException = TryCast(e.ExceptionObject, Exception)
+        If LastException IsNot Nothing Then
+            LogMessage("Error: " + LastException.StackTrace, "")
+            LogMessage(LastException.Message, "")
+            ExceptionMessage = LastException.StackTrace
+            frmGlobalErrorHandler.ShowDialog()
+        End If
 
     End Sub
 
