@@ -326,11 +326,11 @@ Module mOpenSubsAndFunctions
                     Select Case System.Windows.Forms.MessageBox.Show(System.Diagnostics.Process.GetCurrentProcess.ProcessName _
                                                                          & " is running!" & vbNewLine & "Do you want to close the running process?",
                                                                          Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-                        ' Both answers end this process. Yes also kills the other instance first.
+                        ' No ends this process. Yes kills the other instance and keeps this one running.
                         ' The name comparison is case-insensitive because of Option Compare Text.
                         Case DialogResult.Yes
                             clsProcess.Kill()
-                            End
+                            Exit Sub
                         Case DialogResult.No
                             End
                     End Select
@@ -627,6 +627,8 @@ Module mOpenSubsAndFunctions
                     Exit For
                 End If
             Next
+        Else
+            lend = Anzahl
         End If
         ReDim strArr(lend - lst)
         F = 0
@@ -720,7 +722,7 @@ Module mOpenSubsAndFunctions
         If docs Is Nothing Then Return False
 
         For Each doc As ModelDoc2 In docs
-            If doc IsNot Nothing AndAlso
+            If doc IsNot Nothing AndAlso doc.GetPathName() <> "" AndAlso
            System.IO.Path.GetFullPath(doc.GetPathName()).ToLowerInvariant() = filePath Then
                 Return True ' Datei ist in einem eigenen Fenster geöffnet
             End If
@@ -736,7 +738,7 @@ Module mOpenSubsAndFunctions
         filePath = IO.Path.GetFullPath(filePath).ToLowerInvariant()
 
         For Each doc As ModelDoc2 In docs
-            If doc IsNot Nothing AndAlso IO.Path.GetFullPath(doc.GetPathName()).ToLowerInvariant() = filePath Then
+            If doc IsNot Nothing AndAlso doc.GetPathName() <> "" AndAlso IO.Path.GetFullPath(doc.GetPathName()).ToLowerInvariant() = filePath Then
                 If doc.Visible Then
                     Return doc
                 End If
@@ -754,7 +756,7 @@ Module mOpenSubsAndFunctions
         filePath = IO.Path.GetFullPath(filePath).ToLowerInvariant()
 
         For Each doc As ModelDoc2 In docs
-            If doc IsNot Nothing AndAlso IO.Path.GetFullPath(doc.GetPathName()).ToLowerInvariant() = filePath Then
+            If doc IsNot Nothing AndAlso doc.GetPathName() <> "" AndAlso IO.Path.GetFullPath(doc.GetPathName()).ToLowerInvariant() = filePath Then
                 If doc.Visible Then
                     Return True
                 End If
