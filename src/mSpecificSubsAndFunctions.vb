@@ -43,6 +43,8 @@ Module mSpecificSubsAndFunctions
                     officeVersionName = "2007"
                 Case "14.0"
                     officeVersionName = "2010"
+                Case "15.0"
+                    officeVersionName = "2013"
                 Case "16.0"
                     officeVersionName = "2016/2019/365"
             End Select
@@ -176,6 +178,7 @@ Module mSpecificSubsAndFunctions
             Directory.Delete(downloads, True)
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -445,9 +448,9 @@ Module mSpecificSubsAndFunctions
                     Dim retVal As Integer
                     retVal = GetPrivateProfileStringW(UFName, c.Name, "", retstr, retstr.Capacity, CurrentFolder)
                     If retVal > 0 Then
-                        If CType(c, ComboBox).FindString(retstr.ToString) Then
+                        If CType(c, ComboBox).FindString(retstr.ToString) >= 0 Then
                             CType(c, ComboBox).Text = retstr.ToString
-                        Else
+                        ElseIf CType(c, ComboBox).Items.Count > 0 Then
                             CType(c, ComboBox).SelectedIndex = 0
                         End If
                     End If
@@ -512,9 +515,9 @@ Module mSpecificSubsAndFunctions
                     retVal = GetPrivateProfileStringW(UFName, c.Name, "", retstr, retstr.Capacity, CurrentFolder)
                     If retVal > 0 Then
                         Dim strValue As String = retstr.ToString()
-                        If CType(c, ComboBox).FindString(strValue) Then
+                        If CType(c, ComboBox).FindString(strValue) >= 0 Then
                             CType(c, ComboBox).Text = strValue
-                        Else
+                        ElseIf CType(c, ComboBox).Items.Count > 0 Then
                             CType(c, ComboBox).SelectedIndex = 0
                         End If
                     Else
@@ -664,7 +667,7 @@ ErrorHandler:
         ReDim Preserve temp3(0)
         While InStr(Rest, trenner) <> 0
             temp3(UBound(temp3)) = Left(Rest, InStr(Rest, trenner) - 1)
-            Rest = Right(Rest, Len(Rest) - InStr(Rest, trenner))
+            Rest = Mid(Rest, InStr(Rest, trenner) + Len(trenner))
             ReDim Preserve temp3(UBound(temp3) + 1)
         End While
         temp3(UBound(temp3)) = Rest
