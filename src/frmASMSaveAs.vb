@@ -57,7 +57,7 @@ Public Class frmASMSaveAs
 
         FolderBrowserDialog.Description = msgtext(3)
         FolderBrowserDialog.SelectedPath = GetCurrWorkingDir()
-        FolderBrowserDialog.ShowDialog()
+        If FolderBrowserDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim PartFolder As String = FolderBrowserDialog.SelectedPath
         ' An empty selection gets no backslash, so the box is cleared instead of holding "\".

@@ -396,13 +396,12 @@ Public Class frmBOM2Excel
 
         fbdOutputFolder.Description = msgtext(10)
         fbdOutputFolder.SelectedPath() = GetCurrWorkingDir()
-        fbdOutputFolder.ShowDialog()
+        If fbdOutputFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim outputPath As String = fbdOutputFolder.SelectedPath
 
         ' The backslash is needed because the save path joins folder, name and extension by plain
-        ' concatenation. SelectedPath is preset, so cancelling the dialog keeps the working
-        ' directory.
+        ' concatenation. Cancelling the dialog keeps the folder chosen before.
         If outputPath <> Nothing Then outputPath = outputPath & "\"
 
         txtOutputPath.Text = outputPath

@@ -22,7 +22,7 @@ Public Class frmCAMPart
         strPath = Strings.Left(swModelDoc.GetPathName, InStrRev(swModelDoc.GetPathName, "\") - 1)
         FolderBrowserDialog.Description = msgtext(2)
         FolderBrowserDialog.SelectedPath = GetCurrWorkingDir()
-        FolderBrowserDialog.ShowDialog()
+        If FolderBrowserDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         strPath = FolderBrowserDialog.SelectedPath
         If Not strPath = vbNullString Then

@@ -110,11 +110,10 @@ Public Class frmDRWSaveAs
     Private Sub cmdGetPath_Click(sender As Object, e As EventArgs) Handles cmdGetPath.Click
         FolderBrowserDialog.Description = msgtext(4)
         FolderBrowserDialog.SelectedPath = GetCurrWorkingDir()
-        FolderBrowserDialog.ShowDialog()
+        If FolderBrowserDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         sFilepath = FolderBrowserDialog.SelectedPath
-        ' A cancelled dialog keeps its SelectedPath, so the working directory set above becomes
-        ' the path. An empty string equals Nothing in VB, so no backslash is added to an empty
-        ' selection.
+        ' A cancelled dialog keeps the folder chosen before. An empty string equals Nothing in VB,
+        ' so no backslash is added to an empty selection.
         If Not sFilepath = Nothing Then
             sFilepath = sFilepath & "\"
         End If

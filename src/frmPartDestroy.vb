@@ -162,7 +162,7 @@ Public Class frmPartDestroy
 
         FolderBrowserDialog.Description = msgtext(1)                    ' "Zielordner festlegen"
         FolderBrowserDialog.SelectedPath = GetCurrWorkingDir()          ' Aktuelles Verzeichnis als Vorgabe wählen
-        FolderBrowserDialog.ShowDialog()
+        If FolderBrowserDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         'Auswahl in einer Variablen speichern
         Dim MeinOrdner As String = FolderBrowserDialog.SelectedPath

@@ -23,7 +23,7 @@ Public Class frmRemoveToolboxFlag
 
         FolderBrowserDialog.Description = msgtext(4)
         FolderBrowserDialog.SelectedPath = GetCurrWorkingDir()
-        Call FolderBrowserDialog.ShowDialog()
+        If FolderBrowserDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         sFilepath = FolderBrowserDialog.SelectedPath
         If sFilepath <> vbNullString Then sFilepath = sFilepath & "\"
 

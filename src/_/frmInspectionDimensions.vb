@@ -1619,7 +1619,7 @@ Public Class frmInspectionDimensions
     Private Sub btnSetDestinationFolder_Click(sender As Object, e As EventArgs) Handles btnSetDestinationFolder.Click
         fbdOutputFolder.Description = msgtext(6)
         fbdOutputFolder.SelectedPath = GetCurrWorkingDir()
-        fbdOutputFolder.ShowDialog()
+        If fbdOutputFolder.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim tmpPathName As String = fbdOutputFolder.SelectedPath
         ' A trailing "\" is added because the export joins folder and file name directly.
         If tmpPathName <> vbNullString Then tmpPathName = tmpPathName & "\"
