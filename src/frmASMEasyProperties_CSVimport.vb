@@ -111,9 +111,10 @@ Public Class frmASMEasyProperties_CSVimport
             While Not parser.EndOfData
                 Dim fields = parser.ReadFields()
                 ' Werte Array auf Spaltenanzahl bringen
-                If fields.Length < dgv.Columns.Count Then
+                If fields.Length <> dgv.Columns.Count Then
                     ' Short lines are padded with Nothing, e.g. three columns and "a;b" give {"a",
-                    ' "b", Nothing}. Nothing later reads as an empty string.
+                    ' "b", Nothing}. Nothing later reads as an empty string. Long lines, such as one
+                    ' with a trailing separator, are cut to the columns.
                     ReDim Preserve fields(dgv.Columns.Count - 1)
                 End If
                 dgv.Rows.Add(fields)
