@@ -30,7 +30,14 @@ Public Class frmEasyProperties_CSVimport
             strTmp = ofd.FileName
             ' The file is read with the current separator, so a new separator only applies to the
             ' next file chosen.
-            LoadCsvToDataGridView(strTmp, dgvCSVImport)
+            Try
+                LoadCsvToDataGridView(strTmp, dgvCSVImport)
+            Catch ex As MalformedLineException
+                dgvCSVImport.Rows.Clear()
+                dgvCSVImport.Columns.Clear()
+                MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                strTmp = ""
+            End Try
 
             'Set Focus off Control so no cell is markt as selected
             Me.ActiveControl = Nothing
