@@ -170,7 +170,12 @@ Public Class frmASMEasyProperties_CSVexport
         Next
 
         ' Schreibe alle Zeilen in die CSV-Datei (überschreibt ggf. bestehende Datei).
-        System.IO.File.WriteAllLines(fullPath, csvLines, System.Text.Encoding.UTF8)
+        Try
+            System.IO.File.WriteAllLines(fullPath, csvLines, System.Text.Encoding.UTF8)
+        Catch ex As Exception When TypeOf ex Is System.IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
+            MessageBox.Show(ex.Message & vbNewLine & fullPath, System.Windows.Forms.Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         MessageBox.Show(msgtext(3) & vbNewLine & fullPath, System.Windows.Forms.Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
