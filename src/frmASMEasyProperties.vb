@@ -803,7 +803,7 @@ weiter:
         If tcProperties.SelectedIndex = 0 Then
             ' Rows.Count includes the empty new-row line the grid shows by default, so a count of
             ' 1 means no property row is left to remove.
-            If dgvMainProp.Rows.Count > 1 Then
+            If dgvMainProp.Rows.Count > 1 AndAlso Not dgvMainProp.CurrentRow.IsNewRow Then
                 ' Deleted in the bound table, as Mono's grid needs (UiHelper).
                 DeleteCurrentRow(dgvMainProp)
                 lblChangesSaved.Visible = True
@@ -813,7 +813,7 @@ weiter:
             End If
         End If
         If tcProperties.SelectedIndex = 1 Then
-            If dgvCustomProp.Rows.Count > 1 Then
+            If dgvCustomProp.Rows.Count > 1 AndAlso Not dgvCustomProp.CurrentRow.IsNewRow Then
                 ' Deleted in the bound table, as Mono's grid needs (UiHelper).
                 DeleteCurrentRow(dgvCustomProp)
                 lblChangesSaved.Visible = True

@@ -607,7 +607,7 @@ Public Class frmPartEasyProperties
         If tcProperties.SelectedIndex = 0 Then
             ' Rows.Count includes the empty row for new entries, so more than 1 means at least one
             ' real property row.
-            If dgvMainProp.Rows.Count > 1 Then
+            If dgvMainProp.Rows.Count > 1 AndAlso Not dgvMainProp.CurrentRow.IsNewRow Then
                 ' Deleted in the bound table, as Mono's grid needs (UiHelper).
                 DeleteCurrentRow(dgvMainProp)
                 lblChangesSaved.Visible = True
@@ -618,7 +618,7 @@ Public Class frmPartEasyProperties
         End If
 
         If tcProperties.SelectedIndex = 1 Then
-            If dgvCustomProp.Rows.Count > 1 Then
+            If dgvCustomProp.Rows.Count > 1 AndAlso Not dgvCustomProp.CurrentRow.IsNewRow Then
                 ' Deleted in the bound table, as Mono's grid needs (UiHelper).
                 DeleteCurrentRow(dgvCustomProp)
                 lblChangesSaved.Visible = True
