@@ -888,7 +888,7 @@ weiter:
                     End With
                 End If
             Catch ex As Exception
-                Console.WriteLine("Error CellValueChanged: ", ex.Message)
+                Console.WriteLine("Error CellValueChanged: {0}", ex.Message)
             End Try
 
         End If
