@@ -152,7 +152,7 @@ Public Class frmSheetBoundingBox
 
     ''' <summary>
     ''' Builds the format template and fills in the current numbers. For example, with X=500, Y=200
-    ''' and Z=2 and the default order, flat gives "500 x 200 x 2". Diameter prefixes Chr(216) and
+    ''' and Z=2 and the default order, flat gives "500 x 200 x 2". Diameter prefixes ChrW(216) and
     ''' uses two values.
     ''' </summary>
     Private Function PreviewString() As String
@@ -161,7 +161,7 @@ Public Class frmSheetBoundingBox
         If rbFlatFormat.Checked = True Then
             VorProperty = "<" + cbFirstValueFlat.Text + "> x <" + cbSecondValueFlat.Text + "> x <" + cbThirdValueFlat.Text + ">"
         Else
-            VorProperty = Chr(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">"
+            VorProperty = ChrW(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">"
         End If
         VorProperty = VorProperty.Replace("<X>", BoundingBoxLengthValue)
         VorProperty = VorProperty.Replace("<Y>", BoundingBoxWidthValue)
@@ -399,7 +399,7 @@ Public Class frmSheetBoundingBox
         If rbFlatFormat.Checked = True Then
             VorEigenschaftsString = "<" + cbFirstValueFlat.Text + "> x <" + cbSecondValueFlat.Text + "> x <" + cbThirdValueFlat.Text + ">"
         Else
-            VorEigenschaftsString = Chr(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">"
+            VorEigenschaftsString = ChrW(216) + "<" + cbFirstValueDiameter.Text + "> x <" + cbSecondValueDiameter.Text + ">"
         End If
 
         ' Placeholders are swapped after the template is built, so the order chosen in the combo
