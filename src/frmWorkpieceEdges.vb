@@ -382,7 +382,7 @@ Public Class frmWorkpieceEdges
             ' The first argument turns the leader off, so the note stands as plain text next to
             ' the symbol.
             longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-            boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+            boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
@@ -401,7 +401,7 @@ Public Class frmWorkpieceEdges
 
         If Not swAnnotation Is Nothing Then
             longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-            boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+            boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
@@ -420,7 +420,7 @@ Public Class frmWorkpieceEdges
 
         If Not swAnnotation Is Nothing Then
             longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-            boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+            boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
@@ -439,7 +439,7 @@ Public Class frmWorkpieceEdges
 
         If Not swAnnotation Is Nothing Then
             longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-            boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+            boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
             'Position setzen
             swAnnotation.Select3(True, Nothing)
@@ -801,7 +801,7 @@ Public Class frmWorkpieceEdges
 
                     If Not swAnnotation Is Nothing Then
                         longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-                        boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+                        boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
                         'Position setzen
                         swAnnotation.Select3(True, Nothing)
@@ -821,7 +821,7 @@ Public Class frmWorkpieceEdges
 
                     If Not swAnnotation Is Nothing Then
                         longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-                        boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+                        boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
                         'Position setzen
                         swAnnotation.Select3(True, Nothing)
@@ -841,7 +841,7 @@ Public Class frmWorkpieceEdges
 
                 If Not swAnnotation Is Nothing Then
                     longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-                    boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+                    boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
                     'Position setzen
                     swAnnotation.Select3(True, Nothing)
@@ -863,7 +863,7 @@ Public Class frmWorkpieceEdges
 
                 If Not swAnnotation Is Nothing Then
                     longstatus = swAnnotation.SetLeader2(False, 0, True, False, False, False)
-                    boolstatus = swAnnotation.SetTextFormat(1, 0, swTextformat)
+                    boolstatus = swAnnotation.SetTextFormat(0, 0, swTextformat)
 
                     'Position setzen
                     swAnnotation.Select3(True, Nothing)
