@@ -103,6 +103,20 @@ Public Class EasyPropertiesTests
     End Sub
 
     <Fact>
+    Sub PartEasyPropertiesWarnsInsteadOfDeletingTheNewRowLine()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim messages = Drive(Of frmPartEasyProperties)(
+            Sub(form)
+                Dim grid = form.dgvMainProp
+                grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells(0)
+                form.btnDeleteSelectedRow.PerformClick()
+                form.btnApply.PerformClick()
+            End Sub)
+        Assert.Equal({ReadFromLanguageFile("frmPartEasyProperties", "*5309")}, messages)
+        Assert.Equal({"Description", "Material"}, Saved(doc).Keys.ToArray)
+    End Sub
+
+    <Fact>
     Sub PartEasyPropertiesNormalisesDatesAndWarnsOfNumbersThatAreNoWholeNumbers()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim cells As New List(Of Object)
@@ -195,6 +209,24 @@ Public Class EasyPropertiesTests
         Assert.Equal({"Property;Value", "Description;Bracket"}, File.ReadAllLines(csv))
     End Sub
 
+    <Fact>
+    Sub CSVExportQuotesAValueThatHoldsTheSeparator()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        doc.Xml.Root.Elements("property").First.SetAttributeValue("value", "Bracket, left")
+        Drive(Of frmPartEasyProperties)(
+            Sub(form) form.btnCSVexport.PerformClick(),
+            Sub(d)
+                Dim export = CType(d, frmASMEasyProperties_CSVexport)
+                export.lstPropertySelection.Items(1).Checked = False
+                export.chkCSVWithoutHeader.Checked = True
+                export.txtFileName.Text = "Bracket-properties"
+                export.btnApplyValues.PerformClick()
+                export.Close()
+            End Sub)
+        Dim csv = Path.Combine(Path.GetDirectoryName(doc.GetPathName.Replace("\"c, "/"c)), "Bracket-properties.csv")
+        Assert.Equal({"Description,""Bracket, left"""}, File.ReadAllLines(csv))
+    End Sub
+
     ''' <summary>Picks a file in Mono's file dialog: its file name box and Open button.</summary>
     Private Shared Sub PickFile(dialog As Form, file As String)
         AllControls(dialog).OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
@@ -230,6 +262,33 @@ Public Class EasyPropertiesTests
         Assert.Equal({"Finish", "Mass"}, props.Keys.ToArray)
         Assert.Equal("30:Painted", props("Finish"))
         Assert.Equal("30:13", props("Mass"))
+    End Sub
+
+    <Fact>
+    Sub CSVImportTakesALineThatEndsInASeparator()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim csv = Path.Combine(Path.GetDirectoryName(doc.GetPathName.Replace("\"c, "/"c)), "props.csv")
+        File.WriteAllLines(csv, {"Name,Value", "Finish,Painted,"})
+        Drive(Of frmPartEasyProperties)(
+            Sub(form)
+                form.btnCSVimport.PerformClick()
+                form.btnApply.PerformClick()
+            End Sub,
+            Sub(d)
+                If TypeOf d IsNot frmASMEasyProperties_CSVimport Then PickFile(d, csv) : Return
+                Dim import = CType(d, frmASMEasyProperties_CSVimport)
+                ' A failure closes the dialog, so that the test ends instead of waiting on it.
+                Try
+                    import.cmdGetCSVFile.PerformClick()
+                    import.chkIgnoreHeader.Checked = True
+                    import.cboPropertyName.SelectedItem = "Name"
+                    import.cboPropertyValue.SelectedItem = "Value"
+                    import.btnApplyValues.PerformClick()
+                Catch
+                    import.Close()
+                End Try
+            End Sub)
+        Assert.Equal("30:Painted", Saved(doc)("Finish"))
     End Sub
 
     <Fact>
