@@ -293,4 +293,19 @@ Public Class DrawingBomToolsTests
         Assert.DoesNotContain(Titles(doc), Function(t) t.EndsWith("'"))
     End Sub
 
+    <Fact>
+    Sub BOMCryptRemoveBeforeABomIsChosenShowsTheFormAgain()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        ' No BOM chosen at an earlier start either.
+        WritePrivateProfileStringA("frmBOMCrypt", "cboBOMList", Nothing, UserINIPath)
+        Dim shown As Boolean
+        DriveTool(Of frmBOMCrypt)(Sub() Call New frmBOMCrypt().ShowDialog(),
+            Sub(frm)
+                frm.cmdDelPartCrypt.PerformClick()
+                shown = frm.Visible
+            End Sub)
+        Assert.True(shown)
+        Assert.Equal({"ITEM NO.", "PART NUMBER", "DESCRIPTION", "MANUFACTURER", "ORDER NO.", "QTY.", "MATERIAL"}, Titles(doc))
+    End Sub
+
 End Class
