@@ -117,6 +117,20 @@ Public Class DrawingToolsIVTests
     End Sub
 
     <Fact>
+    Sub InspectionDimensionsOnADrawingWithoutInspectionDimensionsListsNone()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        doc.Xml.Root.Descendants("gtol").Remove()
+        doc.Xml.Root.Descendants("dimension").Attributes("inspection").Remove()
+        Dim count = -1
+        FromDrawingMenu(Of frmInspectionDimensions)("btnInspectionDimensions",
+            Sub(f)
+                Click(f, "btnSortByNumber")
+                count = CType(f.Controls.Find("dgvDimensions", True).Single, DataGridView).Rows.Count
+            End Sub)
+        Assert.Equal(0, count)
+    End Sub
+
+    <Fact>
     Sub InspectionDimensionsAsksBeforeLeavingAndMakesTheTablesOnTheSheetAndInExcel()
         Dim doc = StartOn("Bracket.SLDDRW")
         Dim folder = TestHost.Folder(doc)
