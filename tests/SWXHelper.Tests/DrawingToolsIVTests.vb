@@ -131,6 +131,21 @@ Public Class DrawingToolsIVTests
     End Sub
 
     <Fact>
+    Sub InspectionDimensionsGivesAnAngleWithASymmetricToleranceBothLimits()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        ' 30° ±0.5°, in radians.
+        Sheet1(doc).Elements("view").First.Add(New XElement("dimension", New XAttribute("name", "D3@Sketch1@Bracket.Part"), New XAttribute("value", Math.PI / 6),
+            New XAttribute("angular", "1"), New XAttribute("inspection", "1"), New XAttribute("tolerance", "4"), New XAttribute("tolmax", Math.PI / 360), New XAttribute("x", "0.12"), New XAttribute("y", "0.12")))
+        Dim limits As String = Nothing
+        FromDrawingMenu(Of frmInspectionDimensions)("btnInspectionDimensions",
+            Sub(f)
+                Dim angle = CType(f.Controls.Find("dgvDimensions", True).Single, DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Nennmaß").Value).StartsWith("30"))
+                limits = CStr(angle.Cells("OberesAbmaß").Value) & " | " & CStr(angle.Cells("UnteresAbmaß").Value)
+            End Sub)
+        Assert.Equal("30.5° | 29.5°", limits)
+    End Sub
+
+    <Fact>
     Sub InspectionDimensionsAsksBeforeLeavingAndMakesTheTablesOnTheSheetAndInExcel()
         Dim doc = StartOn("Bracket.SLDDRW")
         Dim folder = TestHost.Folder(doc)
