@@ -113,6 +113,18 @@ Public Class AssemblyMenuTests
         Assert.Equal({"Bracket.SLDPRT", "Bracket.SLDPRT", "SubFrame.SLDASM", "Screw.sldprt", "Screw.sldprt"}, ComponentFiles(folder))
     End Sub
 
+    <Fact>
+    Sub RemoveToolboxFlagNamesTheCopyWithoutAnUpperCaseExtension()
+        Dim folder = StartOnFrame()
+        File.Move(Path.Combine(folder, "Screw.sldprt"), Path.Combine(folder, "Screw.SLDPRT"))
+        For Each screw In swModelDoc.Xml.Root.Elements("component").Where(Function(c) c.@file = "Screw.sldprt")
+            screw.@file = "Screw.SLDPRT"
+        Next
+        DriveForm(
+            Sub(form As frmRemoveToolboxFlag) ClickUpToEnd(form.cmdSaveFiles))
+        Assert.Equal({"Bracket.SLDPRT", "Bracket.SLDPRT", "SubFrame.SLDASM", "Screw1.sldprt", "Screw1.sldprt"}, ComponentFiles(folder))
+    End Sub
+
     ''' <summary>Starts on a fresh copy of Frame.SLDASM with only it open; returns its folder.</summary>
     Private Shared Function StartOnFrame() As String
         CType(GetTheCurrentSolidworksInstance(), SldWorks).Documents.Clear()
