@@ -193,6 +193,25 @@ Public Class CostingsTests
         Assert.Empty(SubFrameProperties(folder))
     End Sub
 
+    <Fact>
+    Sub AssemblyCostingsWorksBesideADocumentNeverSaved()
+        Dim running = CType(GetTheCurrentSolidworksInstance(), SldWorks)
+        Dim unsaved = Host.NewDocument(".SLDPRT")
+        running.Documents.Add(unsaved)
+        StartOn("Frame.SLDASM")
+        Dim editable As Boolean
+        Try
+            Drive(Function() New frmASMCostings,
+                  Sub(f)
+                      f.tvAssemblyTree.SelectedNode = Node(f, "Bracket-1<Default>")
+                      editable = f.pnlPartProperties.Enabled
+                  End Sub)
+        Finally
+            running.Documents.Remove(unsaved)
+        End Try
+        Assert.True(editable)
+    End Sub
+
     Private Shared Function SubFrameProperties(folder As String) As String()
         Dim subFrame = XDocument.Load(Path.Combine(folder, "SubFrame.SLDASM"))
         Return subFrame.Root.Element("configuration").Elements("property").Select(Function(p) p.@name & "=" & p.@value).ToArray
