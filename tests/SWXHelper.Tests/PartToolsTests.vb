@@ -259,6 +259,24 @@ Public Class PartToolsTests
     End Sub
 
     <Fact>
+    Sub PropListExportsNamesWhoseValuesOnlyRunTogetherAlike()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        ' BR-100 and 1 give BR-100-1, BR-10 and 01 give BR-10-01.
+        For Each configuration In doc.Xml.Root.Elements("configuration")
+            Dim isLong = configuration.@name = "Long"
+            configuration.Elements("property").Single(Function(p) p.@name = "PartNo").@value = If(isLong, "BR-10", "BR-100")
+            configuration.Add(New XElement("property", New XAttribute("name", "Rev"), New XAttribute("type", 30), New XAttribute("value", If(isLong, "01", "1"))))
+        Next
+        Dim enabled As Boolean
+        DrivePropList("<PartNo>-<Rev>",
+            Sub(p)
+                enabled = p.cmdSaveFiles.Enabled
+                TestHost.CloseQuietly(p)
+            End Sub)
+        Assert.True(enabled)
+    End Sub
+
+    <Fact>
     Sub LeavingPropListExportsNothingMore()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim folder = TestHost.Folder(doc)
