@@ -42,6 +42,20 @@ Public Class PartToolsTests
     End Sub
 
     <Fact>
+    Sub DeletePartColorsRemovesTheFaceColoursOfEveryBody()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        doc.Xml.Root.Element("body").AddAfterSelf(<body name="Boss-Extrude2" min="0 0 0.01" max="0.02 0.02 0.03"><face name="Face3" color="0 0 255"/></body>)
+        DriveTool(Of frmDeletePartColors)(Sub() Call New frmDeletePartColors().ShowDialog(),
+            Sub(f)
+                f.chkRemoveFromFaces.Checked = True
+                f.chkRemoveFromFeatures.Checked = False
+                f.chkRemoveFromBody.Checked = False
+                f.btnDeleteColors.PerformClick()
+            End Sub)
+        Assert.Empty(doc.Xml.Root.Descendants("face").Where(Function(e) e.Attribute("color") IsNot Nothing))
+    End Sub
+
+    <Fact>
     Sub DeletePartColorsWithNothingTickedOnlySaysSo()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim before = doc.Xml.ToString
