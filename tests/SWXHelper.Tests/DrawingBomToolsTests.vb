@@ -150,6 +150,27 @@ Public Class DrawingBomToolsTests
     End Sub
 
     <Fact>
+    Sub BOM2ExcelSkipsTheTitleAtTheBottomAlsoWhenHiddenRowsAreLeftOut()
+        Dim doc = StartOn("Bracket.SLDDRW")
+        Dim folder = Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
+        Dim title = Table(doc).Elements("row").First
+        title.Remove()
+        Table(doc).Add(title)
+        Table(doc).@header = "bottom"
+        DriveTool(Of frmBOM2Excel)(Sub() Call New frmBOM2Excel().ShowDialog(),
+            Sub(frm)
+                frm.txtOutputPath.Text = folder & "\"
+                frm.txtBOMFilename.Text = "Bottom"
+                frm.chkNewFile.Checked = True
+                frm.chkSkipTitle.Checked = True
+                frm.cmdSaveBOM2Excel.PerformClick()
+            End Sub)
+        Using wb As New XLWorkbook(Path.Combine(folder, "Bottom.xlsx"))
+            Assert.Equal({"1", "2", ""}, {1, 2, 3}.Select(Function(r) wb.Worksheets.First.Cell(r, "A").GetString).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
     Sub BOM2ExcelStopsOnATargetColumnGivenTwiceAndOnAFileNotToBeOverwritten()
         Dim doc = StartOn("Bracket.SLDDRW")
         Dim folder = Path.GetDirectoryName(doc.GetPathName.Replace("\", "/"))
