@@ -184,6 +184,20 @@ Public Class PartToolsTests
     End Sub
 
     <Fact>
+    Sub PartSaveAsKeepsTheFolderChosenBeforeWhenTheFolderDialogIsCancelled()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        Dim before = WindowsPath(TestHost.Folder(doc)) & "\Out\"
+        Dim kept As String = Nothing
+        DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
+            Sub(f)
+                f.txtFolderPath.Text = before
+                f.cmdGetPath.PerformClick()
+                kept = f.txtFolderPath.Text
+            End Sub, Nothing, Sub(d) AllControls(d).OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick())
+        Assert.Equal(before, kept)
+    End Sub
+
+    <Fact>
     Sub PartSaveAsWithoutAFormatOrConfigurationSaysSoAndWritesNothing()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim messages = PartSaveAsWritingNothing(doc,
