@@ -198,6 +198,21 @@ Public Class PartToolsTests
     End Sub
 
     <Fact>
+    Sub PartSaveAsOfAPartWithOneConfigurationAsPartLeavesThePartActive()
+        Dim doc = StartOn("Bracket.SLDPRT")
+        doc.Xml.Root.Elements("configuration").Skip(1).Remove()
+        DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
+            Sub(f)
+                SetFormats(f, False, f.SldprtCheck)
+                f.btnCurrentConf.PerformClick()
+                f.txtFileName.Text = "Copy"
+                f.cmdSaveFiles.PerformClick()
+            End Sub)
+        Assert.Single(Directory.GetFiles(TestHost.Folder(doc), "Copy*.sldprt"))
+        Assert.Same(doc, swApp.ActiveDoc)
+    End Sub
+
+    <Fact>
     Sub PartSaveAsWithoutAFormatOrConfigurationSaysSoAndWritesNothing()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim messages = PartSaveAsWritingNothing(doc,
