@@ -205,6 +205,9 @@ Public Class DrawingToolsIVTests
         Dim first = block.Element("sketchline")
         Assert.Equal({0.0, -0.04, 0.01, -0.04}, {CDbl(first.@x1), CDbl(first.@y1), CDbl(first.@x2), CDbl(first.@y2)})
         Assert.Equal(-0.05, CDbl(block.@y))
+        ' The first note stands beside the lower outer edge, at (0.0085, -0.0135) at 1:1.
+        Dim note = block.Element("note")
+        Assert.Equal({0.017, -0.027}, {CDbl(note.@x), CDbl(note.@y)})
     End Sub
 
     Private Shared Function WindowsPath(p As String) As String
