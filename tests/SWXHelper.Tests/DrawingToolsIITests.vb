@@ -181,11 +181,13 @@ Public Class DrawingToolsIITests
         Dim doc = StartOn("Bracket.SLDDRW")
         Dim sheet1 = Sheet(doc, "Sheet1")
         Dim placed As XElement() = Nothing, placedAgain As XElement() = Nothing, notes As XElement() = Nothing
+        Dim prefix As String = Nothing
         Dim handler As Action(Of Form) =
             Sub(f)
                 Dim form = TryCast(f, frmSurfaceFinish)
                 If form Is Nothing OrElse placed IsNot Nothing Then Return
                 form.txtRoughness.Text = "6.3"
+                prefix = form.cmdRType.Text
                 form.stdSFSMet.Text = "ground"
                 form.cmdSetSurfaceSymbols.PerformClick()
                 placed = sheet1.Elements("sfsymbol").ToArray
@@ -200,6 +202,10 @@ Public Class DrawingToolsIITests
         Dim general = placed.Single(Function(s) CStr(s.Attribute("method")) = "ground")
         Assert.Equal("1", CStr(general.Attribute("type")))
         Assert.Contains("6.3", CStr(general.Attribute("sampling")))
+        ' The prefix ("", "Rz " or "Ra ") brings its own space; the general symbol carries
+        ' StandardID 99.
+        Assert.Equal(prefix & "6.3", CStr(general.Attribute("sampling")))
+        Assert.Equal("SWXHelperSurfaceFinishSymbol_99", CStr(general.Attribute("name")))
         Dim copies = placed.Except({general}).ToArray
         Assert.Equal({"Ra 3.2", "Rz 25"}, copies.Select(Function(s) CStr(s.Attribute("sampling"))).OrderBy(Function(t) t))
         Assert.All(placed, Sub(s) Assert.StartsWith("SWXHelperSurfaceFinishSymbol_", CStr(s.Attribute("name"))))
