@@ -173,6 +173,8 @@ Public Class PartToolsTests
     <Fact>
     Sub PartSaveAsOfTheCurrentConfigurationAloneUsesTheFileNameOnly()
         Dim doc = StartOn("Bracket.SLDPRT")
+        ' Not in the property mode that an earlier test may have left in the settings.
+        WritePrivateProfileStringA("frmPartSaveAs", "chkFilenameFromProps", Nothing, UserINIPath)
         Dim folder = TestHost.Folder(doc)
         DriveTool(Of frmPartSaveAs)(Sub() Call New frmPartSaveAs().ShowDialog(),
             Sub(f)
