@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports ClosedXML.Excel
 
 ''' <summary>
-''' Issue 10: the drawing menu's BOM tools BOM2Excel (with its profiles), BOMCrypt and IsDrawn on
+''' The drawing menu's BOM tools BOM2Excel (with its profiles), BOMCrypt and IsDrawn on
 ''' the sample drawing's BOM "Bill of Materials1" (stubs/SolidWorks/samples/Bracket.SLDDRW).
 ''' </summary>
 Public Class DrawingBomToolsTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Part menu, tools I: PartSaveAs with PropList, PartDestroy, PartIsFastener, DeletePartColors
+''' Part menu: PartSaveAs with PropList, PartDestroy, PartIsFastener, DeletePartColors
 ''' and CAMPart, each through its form on a copy of the sample part.
 ''' </summary>
 Public Class PartToolsTests

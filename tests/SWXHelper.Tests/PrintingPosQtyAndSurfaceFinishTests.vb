@@ -2,9 +2,9 @@ Imports System.Diagnostics
 Imports System.Reflection
 
 ''' <summary>
-''' Drawing menu, tools II: 1-Click-Printing, Pos|Qty and SurfaceFinish on the sample drawing.
+''' Drawing menu: 1-Click-Printing, Pos|Qty and SurfaceFinish on the sample drawing.
 ''' </summary>
-Public Class DrawingToolsIITests
+Public Class PrintingPosQtyAndSurfaceFinishTests
 
     ''' <summary>
     ''' Runs code that may show message boxes (also from a worker thread), closes each one and

@@ -1,10 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 4, part tools II: PartBoundingBox (and the -partboundingbox switch), SheetBoundingBox,
+''' Part menu: PartBoundingBox (and the -partboundingbox switch), SheetBoundingBox,
 ''' PartConfigurationManager and Part3DPrint, each through its form on a copy of a sample part.
 ''' </summary>
-Public Class PartToolsIITests
+Public Class PartBoundingBoxConfigurationAndPrintTests
 
     Private Shared Function WindowsPath(p As String) As String
         Return p.Replace("/"c, "\"c)

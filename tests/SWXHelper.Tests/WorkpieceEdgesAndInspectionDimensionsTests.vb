@@ -1,8 +1,8 @@
 ''' <summary>
-''' Issue 11, drawing tools IV: WorkpieceEdges and InspectionDimensions, each opened from the
+''' Drawing menu: WorkpieceEdges and InspectionDimensions, each opened from the
 ''' drawing menu on a copy of the sample drawing.
 ''' </summary>
-Public Class DrawingToolsIVTests
+Public Class WorkpieceEdgesAndInspectionDimensionsTests
 
     ''' <summary>
     ''' Opens the drawing menu, clicks the given menu button and drives the tool form it opens
