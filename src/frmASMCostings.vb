@@ -70,8 +70,8 @@ Public Class frmASMCostings
     ''' </summary>
     Private Sub btnBackToMenu_Click(sender As Object, e As EventArgs) Handles btnBackToMenu.Click
         Me.Hide()
-        Dim frmSelectData As New frmAssembly
-        frmSelectData.ShowDialog()
+        Dim assemblyMenu As New frmAssembly
+        assemblyMenu.ShowDialog()
         Dispose()
     End Sub
 

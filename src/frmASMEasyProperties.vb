@@ -142,16 +142,16 @@ Partial Public Class frmASMEasyProperties
     End Sub
 
     Private Sub frmEasyProperties_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim themethread As System.Threading.Thread
+        Dim analyticsThread As System.Threading.Thread
 
         ' when starting a new thread, that evaluates the  current environment, the main thread will jump away
         ' therefor you will experience an behavior like the main thread has crashed..
         ' So be sure you are executing this part in the new thread
-        themethread = New System.Threading.Thread(AddressOf AnalyticDataSender)
+        analyticsThread = New System.Threading.Thread(AddressOf AnalyticDataSender)
         ' As a background thread it does not keep the process alive after the form closes. The
         ' form name is passed as its argument.
-        themethread.IsBackground = True
-        themethread.Start(Me.Name)
+        analyticsThread.IsBackground = True
+        analyticsThread.Start(Me.Name)
         ' now you can begin your initialisation
 
         OptionText(4) = "Yes" '  ' JA
@@ -398,13 +398,13 @@ weiter:
         Dim vTypeArr As Object
         Dim vValArr As Object
         Dim vResValArr As Object
-        Dim javaController As Object
+        Dim propLinks As Object
         Dim preVal As String
         ' The loop bound comes from Count, not from the arrays GetAll3 fills. With zero properties
         ' the loop does not run and the arrays are never indexed.
         numProps = swCustPropMgrMain.Count
         ' N.B. : getAll3 schlägt (nicht meldend) häufig fehl und gibt auch hinten an den returnvaues keine Nummer zurück (nämlich (als Testen) den Status, dann müsste dort eine 0 stehen) ..
-        swCustPropMgrMain.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, javaController)
+        swCustPropMgrMain.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, propLinks)
 
         Dim swPropTypes As Object
         swPropTypes = swCustPropMgrMain.GetNames
@@ -468,11 +468,11 @@ weiter:
         Dim vTypeArr As Object
         Dim vValArr As Object
         Dim vResValArr As Object
-        Dim javaController As Object
+        Dim propLinks As Object
         Dim preVal As String
         numProps = swCustPropMgrConf.Count
         ' N.B. : getAll3 schlägt (nicht meldend) häufig fehl und gibt auch hinten an den returnvaues keine Nummer zurück (nämlich (als Testen) den Status, dann müsste dort eine 0 stehen) ..
-        swCustPropMgrConf.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, javaController)
+        swCustPropMgrConf.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, propLinks)
 
         For byteCount2 As Integer = 0 To numProps - 1
             Dim retValType As Integer
@@ -703,10 +703,10 @@ weiter:
         Dim vTypeArr As Object
         Dim vValArr As Object
         Dim vResValArr As Object
-        Dim javaController As Object
+        Dim propLinks As Object
         numProps = swCustPropMgrMain.Count
         ' N.B. : getAll3 schlägt (nicht meldend) häufig fehl und gibt auch hinten an den returnvaues keine Nummer zurück (nämlich (als Testen) den Status, dann müsste dort eine 0 stehen) ..
-        swCustPropMgrMain.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, javaController)
+        swCustPropMgrMain.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, propLinks)
 
         ' The names are captured by GetAll3 before the first Delete, so deleting does not shift
         ' the indexes the loop walks.
@@ -725,10 +725,10 @@ weiter:
         Dim vTypeArr As Object
         Dim vValArr As Object
         Dim vResValArr As Object
-        Dim javaController As Object
+        Dim propLinks As Object
         numProps = swCustPropMgrConf.Count
         ' N.B. : getAll3 schlägt (nicht meldend) häufig fehl und gibt auch hinten an den returnvaues keine Nummer zurück (nämlich (als Testen) den Status, dann müsste dort eine 0 stehen) ..
-        swCustPropMgrConf.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, javaController)
+        swCustPropMgrConf.GetAll3(vFieldNamesArr, vTypeArr, vValArr, vResValArr, propLinks)
 
         For byteCount As Integer = 0 To numProps - 1
             strType = swCustPropMgrConf.GetType2(vFieldNamesArr(byteCount))

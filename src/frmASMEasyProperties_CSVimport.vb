@@ -27,17 +27,17 @@ Public Class frmASMEasyProperties_CSVimport
         Dim dlg = New OpenFileDialog
         dlg.FileName = "Select an CSV or TXT-file"
         dlg.Filter = "Files (*.csv; *.txt)|*.csv;*.txt"
-        Dim xfname As String
+        Dim csvFileName As String
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            xfname = dlg.FileName
+            csvFileName = dlg.FileName
             Try
-                LoadCsvToDataGridView(xfname, dgvCSVImport)
+                LoadCsvToDataGridView(csvFileName, dgvCSVImport)
             Catch ex As MalformedLineException
                 dgvCSVImport.Rows.Clear()
                 dgvCSVImport.Columns.Clear()
                 MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                xfname = ""
+                csvFileName = ""
             End Try
             ' Verhindert Selektion nach dem Laden des CSV
             Me.ActiveControl = Nothing
@@ -52,12 +52,12 @@ Public Class frmASMEasyProperties_CSVimport
 
             ' Cancelling clears the path but leaves the previous grid content. The empty path then
             ' blocks Apply.
-            xfname = ""
+            csvFileName = ""
 
         End If
 
         ' Gib zurück, ob was geladen wurde
-        txtPathToCSV.Text = xfname
+        txtPathToCSV.Text = csvFileName
 
         ' Setze alle Farbeinstellungen wieder auf Standard zurück
         dgvCSVImport.ClearSelection()

@@ -762,7 +762,7 @@ Suppressed:
                 Debug.Print("TEST: " & Prop_name)
 
                 Dim Prop_Type_int As String
-                Dim xFoutput As Long
+                Dim addResult As Long
 
                 ' Option Compare Text makes this match case-insensitive.
                 Select Case Prop_type_str
@@ -811,7 +811,7 @@ Suppressed:
                 End Select
                 ' Callers delete all properties first, so each name is absent from the model when
                 ' Add2 runs here.
-                xFoutput = swCustPropMgrConf.Add2(Prop_name, Prop_Type_int, Prop_value)
+                addResult = swCustPropMgrConf.Add2(Prop_name, Prop_Type_int, Prop_value)
 
             End If
 
@@ -847,7 +847,7 @@ Suppressed:
                 Debug.Print("TEST: " & Prop_name)
 
                 Dim Prop_Type_int As String
-                Dim xFoutput As Long
+                Dim addResult As Long
 
                 Select Case Prop_type_str
                     Case OptionText(0)
@@ -888,8 +888,8 @@ Suppressed:
                         End If
 
                 End Select
-                xFoutput = swCustPropMgrMain.Add2(Prop_name, Prop_Type_int, Prop_value)
-                Debug.Print(Prop_name & " geschrieben: " & CStr(xFoutput))
+                addResult = swCustPropMgrMain.Add2(Prop_name, Prop_Type_int, Prop_value)
+                Debug.Print(Prop_name & " geschrieben: " & CStr(addResult))
 
             End If
 

@@ -122,27 +122,27 @@ Partial Public Class frmOneClickPrinting
     ''' </summary>
     Private Sub AllesDrucken(ByRef Printer As String, ByRef Papersize As String, ByRef Orientation As String, ByRef PrintArray() As Integer, ByRef Color As Boolean, ByRef ScaleToFit As Boolean)
 
-        Dim swdocument As ModelDocExtension
-        swdocument = swModelDoc.Extension
-        Dim datspec As PrintSpecification
+        Dim docExtension As ModelDocExtension
+        docExtension = swModelDoc.Extension
+        Dim printSpec As PrintSpecification
 
 
-        datspec = CType(swdocument.GetPrintSpecification, PrintSpecification)
-        datspec.Collate = True
-        datspec.ConvertToHighQuality = True
+        printSpec = CType(docExtension.GetPrintSpecification, PrintSpecification)
+        printSpec.Collate = True
+        printSpec.ConvertToHighQuality = True
         ' Equal from and to scales give a 1:1 print scale.
-        datspec.FromScale = 1.0#
-        datspec.ToScale = 1.0#
-        datspec.NumberOfCopies = 1
-        datspec.PrintCrossHatchOnOutOfDateViews = True
-        datspec.PrinterQueue = Printer
-        datspec.ScaleMethod = 0
-        datspec.XOrigin = 0
-        datspec.YOrigin = 0
+        printSpec.FromScale = 1.0#
+        printSpec.ToScale = 1.0#
+        printSpec.NumberOfCopies = 1
+        printSpec.PrintCrossHatchOnOutOfDateViews = True
+        printSpec.PrinterQueue = Printer
+        printSpec.ScaleMethod = 0
+        printSpec.XOrigin = 0
+        printSpec.YOrigin = 0
 
         ' The page setup is changed below and must be in place before PrintOut3, which runs at the
         ' end of this method.
-        swdocument.UsePageSetup = 2
+        docExtension.UsePageSetup = 2
 
         ' Declared As Object, so the page setup properties below bind late. A misspelled property
         ' or a value of the wrong type fails only at runtime.
@@ -167,12 +167,12 @@ Partial Public Class frmOneClickPrinting
 
         ' PrintArray holds from/to sheet pairs. High quality here follows the checkbox, while the
         ' page setup flag above is always set to False.
-        swdocument.PrintOut3(PrintArray, 1, True, Printer, "", chkHighQuality.Checked)
+        docExtension.PrintOut3(PrintArray, 1, True, Printer, "", chkHighQuality.Checked)
 
         ' The specification is reset after every group, so each call starts from defaults and not
         ' from the previous group's values.
-        datspec.RestoreDefaults()
-        datspec.ResetPrintRange()
+        printSpec.RestoreDefaults()
+        printSpec.ResetPrintRange()
 
     End Sub
 

@@ -307,20 +307,20 @@ Public Class frmPartBoundingBox
                 Boolstatus = swModel.Extension.SelectByID2(swModelDoc.GetEntityName(plane), "PLANE", 0, 0, 0, False, 0, Nothing, 0)
                 Dim swPlaneFeat As Feature = swModel.SelectionManager.GetSelectedObject6(1, 0)
                 Dim swRefPlane As RefPlane = swPlaneFeat.GetSpecificFeature2
-                Dim argousint As Object = swRefPlane.GetRefPlaneParams
+                Dim planeParams As Object = swRefPlane.GetRefPlaneParams
                 Dim argValue As Integer = 1
                 ' The plane is matched by which of elements 6, 7 or 8 of the plane parameters
                 ' equals 1. Any other result disables box creation, because the dialog cannot show
                 ' that orientation.
-                If argValue = argousint(6) Then
+                If argValue = planeParams(6) Then
 
                     rbRightPlane.Checked = True
 
-                ElseIf argValue = argousint(7) Then
+                ElseIf argValue = planeParams(7) Then
 
                     rbTopPlane.Checked = True
 
-                ElseIf argValue = argousint(8) Then
+                ElseIf argValue = planeParams(8) Then
 
                     rbFrontPlane.Checked = True
 

@@ -106,8 +106,8 @@ Public Class frmRemoveToolboxFlag
 
             ' The form is hidden and a wait form is shown for as long as the loop runs.
             Me.Hide()
-            Dim falsch As New frmWait
-            falsch.Show()
+            Dim waitForm As New frmWait
+            waitForm.Show()
 
             Dim AssemblyBaseName As String = swModel.GetTitle()
 
@@ -188,7 +188,7 @@ Public Class frmRemoveToolboxFlag
 
             swModel.ForceRebuild3(False)
 
-            falsch.Close()
+            waitForm.Close()
             Call GlobalCloseRoutine()
         End If
     End Sub
@@ -281,9 +281,9 @@ Public Class frmRemoveToolboxFlag
 
     Private Sub btnBackToMenu_Click(sender As Object, e As EventArgs) Handles btnBackToMenu.Click
         Me.Hide()
-        Dim falsch As New frmAssembly()
+        Dim assemblyMenu As New frmAssembly()
         ' ShowDialog blocks until the menu form closes, and only then is this form disposed.
-        falsch.ShowDialog()
+        assemblyMenu.ShowDialog()
         MyBase.Dispose()
     End Sub
 

@@ -457,8 +457,8 @@ Public Class frmSheetBoundingBox
     Private Sub btnBackToMenu_Click(sender As Object, e As EventArgs) Handles btnBackToMenu.Click
         Me.Hide()
         WriteSingleUserSettings(Name, txtNewProperty.Name, txtNewProperty.Text)
-        Dim frmBaugruppeBox As New frmPart
-        frmBaugruppeBox.ShowDialog()
+        Dim partMenu As New frmPart
+        partMenu.ShowDialog()
         Dispose()
     End Sub
 

@@ -627,18 +627,18 @@ Public Class frmSurfaceFinish
 
             Dim rmStrWidth As Double = getTextWidth(sfsList(i).maxRoughStr, SurfaceFinishFont, SurfaceFinishFontSize)
             Dim MethodeStrWidth As Double = getTextWidth(sfsList(i).methodestr, SurfaceFinishFont, SurfaceFinishFontSize)
-            Dim oRaVal As Double = getTextWidth(sfsList(i).OtherRoughnessValue, SurfaceFinishFont, SurfaceFinishFontSize)
-            Dim rSp As Double = getTextWidth(sfsList(i).RoughnessSpacing, SurfaceFinishFont, SurfaceFinishFontSize)
+            Dim otherRoughWidth As Double = getTextWidth(sfsList(i).OtherRoughnessValue, SurfaceFinishFont, SurfaceFinishFontSize)
+            Dim roughSpacingWidth As Double = getTextWidth(sfsList(i).RoughnessSpacing, SurfaceFinishFont, SurfaceFinishFontSize)
             Dim minRoughStrWidth As Double = getTextWidth(sfsList(i).MinRoughness, SurfaceFinishFont, SurfaceFinishFontSize)
             Dim maxRoughStrWidth As Double = getTextWidth(sfsList(i).MaxRoughness, SurfaceFinishFont, SurfaceFinishFontSize)
             Dim materialRemovalAllowanceWidth As Double = getTextWidth(sfsList(i).MaterialRemovalAllowance, SurfaceFinishFont, SurfaceFinishFontSize)
 
-            If rmStrWidth + oRaVal > methodeWidth Then
-                methodeWidth = rmStrWidth + oRaVal
+            If rmStrWidth + otherRoughWidth > methodeWidth Then
+                methodeWidth = rmStrWidth + otherRoughWidth
             End If
 
-            If rSp > methodeWidth Then
-                methodeWidth = rSp
+            If roughSpacingWidth > methodeWidth Then
+                methodeWidth = roughSpacingWidth
             End If
 
             If MethodeStrWidth > methodeWidth Then

@@ -564,10 +564,10 @@ Public Class frmViewManager
         Dim i As Long = 1
         Dim swDrawing As SldWorks.DrawingDoc = swModel
 
-        Dim ass = swDrawing.GetSheetNames()
-        If ass Is Nothing Then Exit Sub
+        Dim sheetNames = swDrawing.GetSheetNames()
+        If sheetNames Is Nothing Then Exit Sub
 
-        For Each sheetName As String In CType(ass, String())
+        For Each sheetName As String In CType(sheetNames, String())
             swDrawing.ActivateSheet(sheetName)
 
             Dim swView As SldWorks.View
@@ -605,10 +605,10 @@ Public Class frmViewManager
         Dim i As Long = 1
         Dim swDrawing As SldWorks.DrawingDoc = swModel
 
-        Dim ass = swDrawing.GetSheetNames()
-        If ass Is Nothing Then Exit Sub
+        Dim sheetNames = swDrawing.GetSheetNames()
+        If sheetNames Is Nothing Then Exit Sub
 
-        For Each sheetName As String In CType(ass, String())
+        For Each sheetName As String In CType(sheetNames, String())
             swDrawing.ActivateSheet(sheetName)
 
             Dim swView As SldWorks.View

@@ -82,8 +82,8 @@ Public Class frmWatermark
 
         ' Background thread, so the analytics send cannot keep the process alive after the form
         ' closes.
-        Dim threada As New Thread(AddressOf AnalyticDataSender) With {.IsBackground = True}
-        threada.Start(CType(Me.Name, Object))
+        Dim analyticsThread As New Thread(AddressOf AnalyticDataSender) With {.IsBackground = True}
+        analyticsThread.Start(CType(Me.Name, Object))
 
         SetFormLanguage()
 
