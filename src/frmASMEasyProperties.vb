@@ -141,7 +141,7 @@ Partial Public Class frmASMEasyProperties
         End If
     End Sub
 
-    Private Sub frmEasyProperties_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmASMEasyProperties_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim analyticsThread As System.Threading.Thread
 
         ' when starting a new thread, that evaluates the  current environment, the main thread will jump away
@@ -1052,7 +1052,7 @@ weiter:
         Me.Dispose()
     End Sub
 
-    Private Sub frmEasyProperties_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmASMEasyProperties_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only a close started by the user prompts and runs GlobalCloseRoutine. Other close
         ' reasons pass straight through.
         If e.CloseReason = CloseReason.UserClosing Then

@@ -9,7 +9,7 @@ Public Class frmASMEasyProperties_CSVexport
     ''' </summary>
     Private msgtext(99) As String
 
-    Private Sub frmEasyProperties_CSVexport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmASMEasyProperties_CSVexport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Add Items to cboSeparators
         cboSeperator.Items.Add(",")
         cboSeperator.Items.Add(";")

@@ -123,7 +123,7 @@ Public Class frmASMEasyProperties_CSVimport
 
     End Sub
 
-    Private Sub frmEasyProperties_CSVimport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmASMEasyProperties_CSVimport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Seperator hinzufügen
         cboSeperator.Items.Add(",")

@@ -108,7 +108,7 @@ Public Class frmPartBoundingBox
 
     End Sub
 
-    Private Sub frmBoundingBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPartBoundingBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim f As New frmWait : f.Show()
         ' The sender thread is a background thread, so it does not keep the process alive after
