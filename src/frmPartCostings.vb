@@ -296,7 +296,7 @@ Public Class frmPartCostings
             'Write name of selected Dimension to the Form
             MyDimensionName = swDispDim.GetNameForSelection                     'Makes the name suitable for an Equatation
 
-            'Use ugly Invoke PlatformInvokeMethod
+            'Use Control.Invoke
             If txtSelectedDimension.InvokeRequired Then
                 ' When the notification arrives on another thread, Invoke runs the update on the
                 ' thread that owns the control.
@@ -916,7 +916,7 @@ Public Class frmPartCostings
         'Delete old Equatation
         DeleteEquatation()
 
-        'get EquationManger Object
+        'get EquationMgr Object
         swEqnMgr = swModelDoc.GetEquationMgr
 
         'Check for Errors
@@ -1159,7 +1159,7 @@ Public Class frmPartCostings
             lblXPerLength.Text = CurrencyUnit + " / "
             lblXPerWeigth.Text = CurrencyUnit + " / "
 
-            'Write to AppSettings for this Form
+            'Write to the user settings for this Form
             WriteSingleUserSettings("frmPartCostings", "CurrencyUnit", txtCurrencyUnit.Text)
             ' Also stored under frmASMCostings so that form shows the same currency.
             WriteSingleUserSettings("frmASMCostings", "CurrencyUnit", txtCurrencyUnit.Text)

@@ -594,7 +594,7 @@ Public Class frmSurfaceFinish
     End Sub
 
 
-    Function getTextWidth(Optional ByVal txt As String = "", Optional ByVal fontName As String = "SWIOSP1", Optional ByVal fontHeight As Long = 14) As Double
+    Function getTextWidth(Optional ByVal txt As String = "", Optional ByVal fontName As String = "SWISOP1", Optional ByVal fontHeight As Long = 14) As Double
         Dim newFont As Font
         newFont = CreateFont(fontName, fontHeight, False, False, False)
 
