@@ -1204,7 +1204,6 @@ Public Class frmInspectionDimensions
 
     Private Sub SortInspectionNumers()
         Dim sortsurrogate As DataTable
-        sortsurrogate = InspectionDimensionDataTable.Clone
         sortsurrogate = InspectionDimensionDataTable.Copy
         ' Sorting uses a copy with an Int32 helper column, because Number is a string column in
         ' which "10" would sort before "9".
@@ -1242,18 +1241,17 @@ Public Class frmInspectionDimensions
 
         ' The first row cannot move up.
         If OldRowIndex > 0 Then
-            Dim localit As DataTable
+            Dim tableCopy As DataTable
 
-            localit = InspectionDimensionDataTable.Clone
-            localit = InspectionDimensionDataTable.Copy
+            tableCopy = InspectionDimensionDataTable.Copy
             'what to do...
-            Dim row As DataRow = localit.Rows(OldRowIndex)
-            Dim rowCopy As DataRow = localit.NewRow()
+            Dim row As DataRow = tableCopy.Rows(OldRowIndex)
+            Dim rowCopy As DataRow = tableCopy.NewRow()
             rowCopy.ItemArray = row.ItemArray
-            localit.Rows.Remove(row)
-            localit.Rows.InsertAt(rowCopy, OldRowIndex - 1)
+            tableCopy.Rows.Remove(row)
+            tableCopy.Rows.InsertAt(rowCopy, OldRowIndex - 1)
             'done...
-            InspectionDimensionDataTable = localit.Copy
+            InspectionDimensionDataTable = tableCopy.Copy
             dgvDimensions.DataSource = InspectionDimensionDataTable
             ' The selection follows the moved row, so repeated clicks keep moving the same row.
             dgvDimensions.CurrentCell = dgvDimensions.Rows(OldRowIndex - 1).Cells(OldColumnIndex)
@@ -1268,18 +1266,17 @@ Public Class frmInspectionDimensions
 
         ' The last row cannot move down.
         If OldRowIndex < InspectionDimensionDataTable.Rows.Count - 1 Then
-            Dim localit As DataTable
+            Dim tableCopy As DataTable
 
-            localit = InspectionDimensionDataTable.Clone
-            localit = InspectionDimensionDataTable.Copy
+            tableCopy = InspectionDimensionDataTable.Copy
             'what to do...
-            Dim row As DataRow = localit.Rows(OldRowIndex)
-            Dim rowCopy As DataRow = localit.NewRow()
+            Dim row As DataRow = tableCopy.Rows(OldRowIndex)
+            Dim rowCopy As DataRow = tableCopy.NewRow()
             rowCopy.ItemArray = row.ItemArray
-            localit.Rows.Remove(row)
-            localit.Rows.InsertAt(rowCopy, OldRowIndex + 1)
+            tableCopy.Rows.Remove(row)
+            tableCopy.Rows.InsertAt(rowCopy, OldRowIndex + 1)
             'done...
-            InspectionDimensionDataTable = localit.Copy
+            InspectionDimensionDataTable = tableCopy.Copy
             dgvDimensions.DataSource = InspectionDimensionDataTable
             dgvDimensions.CurrentCell = dgvDimensions.Rows(OldRowIndex + 1).Cells(OldColumnIndex)
             Call UpdateInUseState()

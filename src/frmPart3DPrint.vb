@@ -161,12 +161,11 @@ Public Class frmPart3DPrint
             Return True
         End If
     End Function
-    Private Sub ExportFileAndOpenSlicer(ByVal MyExportExsension As String,
+    Private Sub ExportFileAndOpenSlicer(ByVal myExtension As String,
                                         ByVal mySavingPath As String,
                                         ByVal mySlicerPath As String)
         SaveSettings()
 
-        Dim myExtension As String = MyExportExsension
         Dim myFileName As String = GetCurrFileName()
         ' No separator is added here, so the folder must already end with "\". With a folder
         ' C:\Parts\3DPrintModels\ and a file name Bracket this gives

@@ -287,7 +287,7 @@ Public Class frmPartEasyProperties
 
                 Dim myInternalTypeConvert As String
 
-                Select Case CStr(Col_MainPropType)
+                Select Case Col_MainPropType
                     Case OptionText(0)
                         myInternalTypeConvert = swCustomInfoType_e.swCustomInfoText
                         If (IsDBNull(DataRows.Item(2))) Then
@@ -466,7 +466,7 @@ Public Class frmPartEasyProperties
 
                 Dim myInternalTypeConvert As String
 
-                Select Case CStr(Col_ConfPropType)
+                Select Case Col_ConfPropType
                     Case OptionText(0)
                         myInternalTypeConvert = swCustomInfoType_e.swCustomInfoText
                         If (IsDBNull(DataRows.Item(2))) Then

@@ -261,7 +261,6 @@ Public Class frmRemoveToolboxFlag
                 If Not NewPart Is Nothing Then
                     swConfig = swModel.GetActiveConfiguration
                     NewPartConfigContent = swConfig.Name
-                    NewPartConfigContent = swConfig.Name
 
                     For DownID = 0 To UBound(ConfigNames)
                         If Not CStr(ConfigNames(UpID)) = NewPartConfigContent Then

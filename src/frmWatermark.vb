@@ -83,7 +83,7 @@ Public Class frmWatermark
         ' Background thread, so the analytics send cannot keep the process alive after the form
         ' closes.
         Dim analyticsThread As New Thread(AddressOf AnalyticDataSender) With {.IsBackground = True}
-        analyticsThread.Start(CType(Me.Name, Object))
+        analyticsThread.Start(Me.Name)
 
         SetFormLanguage()
 
@@ -106,12 +106,6 @@ Public Class frmWatermark
         lblItalicValue.Text = CStr(FontInfo(2))
         lblBoldValue.Text = CStr(FontInfo(3))
 
-        lblFontNameValue.Text = CStr(FontInfo(0))
-        lblFontSizeValue.Text = CStr(FontInfo(1))
-        lblItalicValue.Text = CStr(FontInfo(2))
-        lblBoldValue.Text = CStr(FontInfo(3))
-
-        lblPreview.Font = FontDialog.Font
         lblPreview.Font = CreateFont(CStr(FontInfo(0)), CInt(FontInfo(1)), CBool(FontInfo(3)), CBool(FontInfo(2)), False)
 
     End Sub
@@ -186,7 +180,7 @@ Public Class frmWatermark
             ' SheetNames index.
             Invoke(Sub()
                        lstSheetnames.BeginUpdate()
-                       lstSheetnames.Items.Add(SheetNames(CInt(i)))
+                       lstSheetnames.Items.Add(SheetNames(i))
                        lstSheetnames.EndUpdate()
                    End Sub)
 
@@ -441,7 +435,6 @@ Public Class frmWatermark
 
                 firstView = swModelDoc.GetFirstView
 
-                swNote = firstView.GetFirstNote
                 swNote = swModelDoc.InsertNote(txtWatermark.Text)
                 ' This name must stay in step with the "WM-SWXHelper@" prefix used in every
                 ' SelectByID2 call.
