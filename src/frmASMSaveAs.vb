@@ -112,7 +112,7 @@ Public Class frmASMSaveAs
         StartConfigName = Conf.Name
         ' Preference 75 is set to 203 or 214 before a STEP export. The value read here is what
         ' ExportAs writes back after each non-PDF save, so a STEP setting lasts for one file only.
-        OldStep = swApp.GetUserPreferenceIntegerValue(75)
+        OldStep = swApp.GetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP)
 
     End Sub
 
@@ -149,10 +149,10 @@ Public Class frmASMSaveAs
             Dim swExportPDFData As IExportPdfData = swApp.GetExportFileData(swExportDataFileType_e.swExportPdfData)
             swExportPDFData.ExportAs3D = True
             swApp.SetUserPreferenceToggle(661, False)
-            bRet = swModelDoc.Extension.SaveAs(PartNewName, Version:=0, options:=1, ExportData:=swExportPDFData, errors:=0, warnings:=0)
+            bRet = swModelDoc.Extension.SaveAs(PartNewName, Version:=swSaveAsVersion_e.swSaveAsCurrentVersion, options:=swSaveAsOptions_e.swSaveAsOptions_Silent, ExportData:=swExportPDFData, errors:=0, warnings:=0)
         Else
-            bRet = swModelDoc.Extension.SaveAs(PartNewName, Version:=0, options:=1, ExportData:=Nothing, errors:=0, warnings:=0)
-            bRet = swApp.SetUserPreferenceIntegerValue(75, OldStep)
+            bRet = swModelDoc.Extension.SaveAs(PartNewName, Version:=swSaveAsVersion_e.swSaveAsCurrentVersion, options:=swSaveAsOptions_e.swSaveAsOptions_Silent, ExportData:=Nothing, errors:=0, warnings:=0)
+            bRet = swApp.SetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP, OldStep)
         End If
 
     End Sub
@@ -253,13 +253,13 @@ Public Class frmASMSaveAs
                         FormatFolderName = "STEP_AP203"
                         PartXtension = "_AP203.step"
                         ' Set right before ExportAs, which restores OldStep after the save.
-                        bRet = swApp.SetUserPreferenceIntegerValue(75, 203)
+                        bRet = swApp.SetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP, swStepAP_e.swStepAP203)
                         Call ExportAs()
                     End If
                     If StepCheck214.Checked = True Then
                         FormatFolderName = "STEP_AP214"
                         PartXtension = "_AP214.step"
-                        bRet = swApp.SetUserPreferenceIntegerValue(75, 214)
+                        bRet = swApp.SetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP, swStepAP_e.swStepAP214_CD)
                         Call ExportAs()
                     End If
                     If X_BCheck.Checked = True Then

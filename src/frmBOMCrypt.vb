@@ -279,7 +279,7 @@ HandleError:
 
                             ' Add new column as title
                             ' Nr. 4 means insert at the end.
-                            swBomTable.InsertColumn2(4, swBomTable.ColumnCount, cboManufacturer.Text + "'", 0)
+                            swBomTable.InsertColumn2(swTableItemInsertPosition_e.swTableItemInsertPosition_After, swBomTable.ColumnCount, cboManufacturer.Text + "'", 0)
                             ' Here we must set the font again, if we set text with translated
                             ' characters in Asian languages
                             swBomTable.SetLockColumnWidth(swBomTable.ColumnCount - 1, False)
@@ -349,7 +349,7 @@ HandleError:
 
                             ' Add new column as title
                             ' Nr. 4 means insert at the end.
-                            swBomTable.InsertColumn2(4, swBomTable.ColumnCount, cboOrderNr.Text + "'", dblOrigWidth)
+                            swBomTable.InsertColumn2(swTableItemInsertPosition_e.swTableItemInsertPosition_After, swBomTable.ColumnCount, cboOrderNr.Text + "'", dblOrigWidth)
                             swBomTable.SetColumnWidth(swBomTable.ColumnCount - 1, dblOrigWidth, 0)
                             ' Here we must set the font again, if we set text with translated
                             ' characters in Asian languages

@@ -465,7 +465,7 @@ Public Class frmDRWSaveAs
                                       swModelDocExt = swModelDoc.Extension
                                       ' The export data is set up with SetSheets before the save.
                                       ' Both calls come after the sheet was activated above.
-                                      swExportPDFData = swApp.GetExportFileData(1)
+                                      swExportPDFData = swApp.GetExportFileData(swExportDataFileType_e.swExportPdfData)
                                       bStatus = swExportPDFData.SetSheets(2, Nothing)
                                       bStatus = swModelDocExt.SaveAs(Me.sFilename & ".PDF", swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Copy, swExportPDFData, lPdfErrors, lPdfWarnings)
                                   End If

@@ -110,7 +110,7 @@ Public Class frmPart3DPrint
             MessageBox.Show(msgtext(9), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             GlobalCloseRoutine()
         End Try
-        swApp.SetUserPreferenceIntegerValue(75, 203)
+        swApp.SetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP, swStepAP_e.swStepAP203)
         Dim usersItemChoice As DialogResult
         ' Yes overwrites the file, No saves under a numbered name, and Cancel or closing the box
         ' returns False without exporting.

@@ -947,7 +947,7 @@ Public Class frmPartCostings
             If swModelDoc.GetConfigurationCount = 1 Then
                 swEqnMgr.Add2(0, TxtEQ, True)
             Else
-                swEqnMgr.Add3(0, TxtEQ, True, 2, vbNullString)
+                swEqnMgr.Add3(0, TxtEQ, True, swInConfigurationOpts_e.swAllConfiguration, vbNullString)
             End If
 
         ElseIf rbPricePerUnit.Checked Then
@@ -962,7 +962,7 @@ Public Class frmPartCostings
                 ' index 0.
                 swEqnMgr.Add2(-1, TxtEQ, True)
             Else
-                swEqnMgr.Add3(-1, TxtEQ, True, 2, vbNullString)
+                swEqnMgr.Add3(-1, TxtEQ, True, swInConfigurationOpts_e.swAllConfiguration, vbNullString)
             End If
 
         ElseIf rbPricePerWeigth.Checked Then
@@ -981,7 +981,7 @@ Public Class frmPartCostings
             If swModelDoc.GetConfigurationCount = 1 Then
                 swEqnMgr.Add2(0, TxtEQ, True)
             Else
-                swEqnMgr.Add3(0, TxtEQ, True, 2, vbNullString)
+                swEqnMgr.Add3(0, TxtEQ, True, swInConfigurationOpts_e.swAllConfiguration, vbNullString)
             End If
 
         End If

@@ -115,8 +115,8 @@ Public Class frmPartDestroy
 
         ' Saving as a copy leaves the open document bound to the original file, so the original is
         ' never changed.
-        longstatus = Part.SaveAs3(PartNewName, 0, swSaveAsOptions_e.swSaveAsOptions_Copy)
-        Part = swApp.OpenDoc6(PartNewName, 1, 1, "", Errors, Warnings)
+        longstatus = Part.SaveAs3(PartNewName, swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Copy)
+        Part = swApp.OpenDoc6(PartNewName, swDocumentTypes_e.swDocPART, swOpenDocOptions_e.swOpenDocOptions_Silent, "", Errors, Warnings)
         ' Activation is required because Defeature and NewFeatExist work on swApp.ActiveDoc, not
         ' on Part. Until the copy is closed again, Part refers to the copy.
         Part = swApp.ActivateDoc2(PartNewName, True, longstatus)

@@ -466,7 +466,7 @@ Public Class frmPartSaveAs_PropList
         ' example, "D:\Export\" & "STEP_AP203\" & "4711_B" & "_AP203.step" gives
         ' "D:\Export\STEP_AP203\4711_B_AP203.step".
         PartNewNAme = txtFolderPathString & "" & FormatFolderName & PropertyOutputString & PartXtension
-        Dim SaveErrors As Integer = swModelDoc.SaveAs3(PartNewNAme, 0, 1)
+        Dim SaveErrors As Integer = swModelDoc.SaveAs3(PartNewNAme, swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Silent)
         ' The STEP protocol is restored to OldStep after every save. Each STEP branch must
         ' therefore set its own protocol right before calling ExportAs.
         bRet = swApp.SetUserPreferenceIntegerValue(swUserPreferenceIntegerValue_e.swStepAP, OldStep)

@@ -129,7 +129,7 @@ Public Class frmRemoveToolboxFlag
                     ' Standard and copied toolbox parts go through the same steps. Every other
                     ' part type is left untouched.
                     If iToolboxType = swToolboxPartType_e.swToolboxStandardPart Then
-                        swApp.OpenDoc6(swPartTitle, 1, 1, "", Err, Warning)
+                        swApp.OpenDoc6(swPartTitle, swDocumentTypes_e.swDocPART, swOpenDocOptions_e.swOpenDocOptions_Silent, "", Err, Warning)
                         Dim bSaved As Boolean = False
                         Dim iCounter As Integer = 1
                         If chkPrefix.Checked = True Then swPartTitle = txtPrefix.Text & swPartTitle
@@ -152,7 +152,7 @@ Public Class frmRemoveToolboxFlag
                         boolstatus = swPart.Save3(swSaveAsOptions_e.swSaveAsOptions_Silent, Err, Warning)
                         ' Reopening the assembly by title makes it the active document again
                         ' before the part windows are closed.
-                        swApp.OpenDoc6(AssemblyBaseName, 2, 1, "", Err, Warning)
+                        swApp.OpenDoc6(AssemblyBaseName, swDocumentTypes_e.swDocASSEMBLY, swOpenDocOptions_e.swOpenDocOptions_Silent, "", Err, Warning)
 
                         ' Closes both the new copy and the original part title. iCounter still
                         ' holds the suffix that was used for the save.
@@ -160,7 +160,7 @@ Public Class frmRemoveToolboxFlag
                         swApp.CloseDoc(swOrigTitle)
                     Else
                         If iToolboxType = swToolboxPartType_e.swToolboxCopiedPart Then
-                            swApp.OpenDoc6(swPartTitle, 1, 1, "", Err, Warning)
+                            swApp.OpenDoc6(swPartTitle, swDocumentTypes_e.swDocPART, swOpenDocOptions_e.swOpenDocOptions_Silent, "", Err, Warning)
                             Dim bSaved As Boolean = False
                             Dim iCounter As Integer = 1
                             If chkPrefix.Checked = True Then swPartTitle = txtPrefix.Text & swPartTitle
@@ -173,7 +173,7 @@ Public Class frmRemoveToolboxFlag
                             swPart.Extension.ToolboxPartType = swToolboxPartType_e.swNotAToolboxPart
                             Call DeleteConfigurations(swPart)
                             boolstatus = swPart.Save3(swSaveAsOptions_e.swSaveAsOptions_Silent, Err, Warning)
-                            swApp.OpenDoc6(AssemblyBaseName, 2, 1, "", Err, Warning)
+                            swApp.OpenDoc6(AssemblyBaseName, swDocumentTypes_e.swDocASSEMBLY, swOpenDocOptions_e.swOpenDocOptions_Silent, "", Err, Warning)
 
                             swApp.CloseDoc(swPartTitle & CStr(iCounter))
                             swApp.CloseDoc(swOrigTitle)
