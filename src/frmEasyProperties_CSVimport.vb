@@ -105,13 +105,10 @@ Public Class frmEasyProperties_CSVimport
             ' Restliche Zeilen einlesen
             While Not parser.EndOfData
                 Dim fields As String() = parser.ReadFields()
-                ' Falls weniger Felder als Spalten, Array auf Spaltenanzahl erweitern
-                If fields.Length < dgv.Columns.Count Then
+                ' Falls weniger Felder als Spalten, Array auf Spaltenanzahl erweitern; falls mehr,
+                ' überzählige Felder abschneiden
+                If fields.Length <> dgv.Columns.Count Then
                     ' The padded entries stay Nothing, and the import reads them as empty strings.
-                    ReDim Preserve fields(dgv.Columns.Count - 1)
-                End If
-                ' Falls mehr Felder als Spalten, überzählige Felder abschneiden
-                If fields.Length > dgv.Columns.Count Then
                     ReDim Preserve fields(dgv.Columns.Count - 1)
                 End If
 
