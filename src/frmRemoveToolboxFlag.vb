@@ -135,8 +135,10 @@ Public Class frmRemoveToolboxFlag
                         If chkPrefix.Checked = True Then swPartTitle = txtPrefix.Text & swPartTitle
                         ' Tries "<prefix><title>1.sldprt", then 2, 3 and so on until a SaveAs
                         ' succeeds. For example, prefix "X_" and part "Screw" give
-                        ' "X_Screw1.sldprt", then "X_Screw2.sldprt".
-                        Do Until bSaved = True
+                        ' "X_Screw1.sldprt", then "X_Screw2.sldprt". A higher number only frees the
+                        ' name from a document in memory, so the tries end after one more than
+                        ' there are documents, and a part that could not be saved is left as it is.
+                        Do Until bSaved = True Or iCounter > UBound(swApp.GetDocuments) + 2
                             bSaved = swPart.Extension.SaveAs(txtFolderPath.Text & "\" & swPartTitle & CStr(iCounter) & ".sldprt", swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Silent, Nothing, Err, Warning)
                             ' Also stops once the document's title equals the new name, since
                             ' after SaveAs swPart refers to the saved copy. With Option Compare
@@ -144,6 +146,7 @@ Public Class frmRemoveToolboxFlag
                             If swPart.GetTitle = swPartTitle & CStr(iCounter) Then Exit Do
                             iCounter = iCounter + 1
                         Loop
+                        If bSaved = False Then Continue For
 
                         ' The flag is cleared only after SaveAs, so it is written to the copy and
                         ' not to the toolbox file.
@@ -164,11 +167,12 @@ Public Class frmRemoveToolboxFlag
                             Dim bSaved As Boolean = False
                             Dim iCounter As Integer = 1
                             If chkPrefix.Checked = True Then swPartTitle = txtPrefix.Text & swPartTitle
-                            Do Until bSaved = True
+                            Do Until bSaved = True Or iCounter > UBound(swApp.GetDocuments) + 2
                                 bSaved = swPart.Extension.SaveAs(txtFolderPath.Text & "\" & swPartTitle & CStr(iCounter) & ".sldprt", swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Silent, Nothing, Err, Warning)
                                 If swPart.GetTitle = swPartTitle & CStr(iCounter) Then Exit Do
                                 iCounter = iCounter + 1
                             Loop
+                            If bSaved = False Then Continue For
 
                             swPart.Extension.ToolboxPartType = swToolboxPartType_e.swNotAToolboxPart
                             Call DeleteConfigurations(swPart)
