@@ -1425,6 +1425,12 @@ Public Class frmASMCostings
         Dim newComp As Integer
         Dim MyEquMgr As EquationMgr
 
+        'Check if Dimension selected and quit if not, before the part is opened and its pricing removed
+        If rbPricePerLength.Checked = True And txtSelectedDimension.Text = "" Then
+            MessageBox.Show(msgtext(5), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+
         Dim IsAlreadyOpen As Boolean = IsModelOpenInOwnWindow(swApp, CurrentChildModelDoc.GetPathName)
 
         'Open ChildComp Modeldoc
@@ -1437,8 +1443,8 @@ Public Class frmASMCostings
         DeleteEquatation(CurrentChildModelDoc)
 
         ' Both groups stay disabled until GetCostingsValuesFromPart finds the new equation and
-        ' CheckEquatationExistStatus enables them again. The early exits at 2127 and 2134 leave
-        ' them disabled.
+        ' CheckEquatationExistStatus enables them again. The early exit without an equation
+        ' manager leaves them disabled.
         gbProperties.Enabled = False
         gbRemovePricingInfo.Enabled = False
         'Set EquatationExist to false to prevent possible wrong case...
@@ -1454,11 +1460,6 @@ Public Class frmASMCostings
         End If
 
         If rbPricePerLength.Checked = True Then
-            'Check if Dimension selected and quit if not
-            If txtSelectedDimension.Text = "" Then
-                MessageBox.Show(msgtext(5), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
-            End If
             Dim ConvertationFactor As String
 
             ConvertationFactor = GetLengthUnitConversionFactor()

@@ -881,7 +881,11 @@ Public Class frmPartCostings
 
         Dim swEqnMgr As EquationMgr
 
-        'Check Errors
+        'Check Errors: a price per length needs its dimension before anything is deleted
+        If rbPricePerLength.Checked And txtSelectedDimension.Text = "" Then
+            MessageBox.Show(msgtext(5), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         If EquatationName = "SWXHelper-Costings-PPU" And rbPricePerUnit.Checked = False Then
             ' Changing the pricing type asks first. Yes removes the property from all
             ' configurations, because its value names the old equation. No leaves the part
@@ -927,12 +931,6 @@ Public Class frmPartCostings
 
         'Create PriceEquatation
         If rbPricePerLength.Checked Then
-
-            'Check Errors
-            If txtSelectedDimension.Text = "" Then
-                MessageBox.Show(msgtext(5), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Exit Sub
-            End If
 
             'Set Length Unit
             Dim LengthUnitConversionFactor As String = GetLengthUnitConversionFactor()

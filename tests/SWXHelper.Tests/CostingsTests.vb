@@ -92,7 +92,7 @@ Public Class CostingsTests
     End Sub
 
     <Fact>
-    Sub PricePerLengthWithoutADimensionWritesNothing()
+    Sub PricePerLengthWithoutADimensionKeepsTheEquationThereWas()
         Dim doc = StartOn("Bracket.SLDPRT")
         Drive(Function() New frmPartCostings,
               Sub(f)
@@ -100,9 +100,16 @@ Public Class CostingsTests
                   f.NumPricePerLength.Value = 3D
                   f.btnGenerateEquation.PerformClick()
                   Assert.False(f.gbProperties.Enabled)
+                  f.rbPricePerUnit.Checked = True
+                  f.numPricePerUnit.Value = 5D
+                  f.btnGenerateEquation.PerformClick()
+                  f.rbPricePerLength.Checked = True
+                  f.btnGenerateEquation.PerformClick()
+                  Assert.True(f.gbProperties.Enabled)
               End Sub)
-        Assert.Single(Messages)
-        Assert.Single(Equations(doc))
+        Assert.Equal(2, Messages.Count)
+        Assert.Equal(2, Equations(doc).Length)
+        Assert.Contains("""SWXHelper-Costings-PPU""=5", Equations(doc))
     End Sub
 
     <Fact>
@@ -111,11 +118,17 @@ Public Class CostingsTests
         Drive(Function() New frmASMCostings,
               Sub(f)
                   f.tvAssemblyTree.SelectedNode = Node(f, "Bracket-2<Long>")
+                  f.numPricePerUnit.Value = 5D
+                  f.btnGenerateEquation.PerformClick()
+                  ' Without a dimension the price per unit stays.
                   f.rbPricePerLength.Checked = True
+                  f.btnGenerateEquation.PerformClick()
+                  Assert.True(f.gbProperties.Enabled)
                   f.txtSelectedDimension.Text = "D9@Sketch1"
                   f.btnGenerateEquation.PerformClick()
               End Sub)
         Assert.Contains("The equation could not be created.", Messages.Last)
+        Assert.Equal(4, Messages.Count)
         Dim part = XDocument.Load(Path.Combine(Path.GetDirectoryName(top.PathName.Replace("\"c, "/"c)), "Bracket.SLDPRT"))
         Assert.DoesNotContain(part.Root.Elements("equation"), Function(e) e.Value.Contains("SWXHelper"))
     End Sub
