@@ -493,6 +493,7 @@ Public Class frmPartEasyProperties
 
                     Case OptionText(3)
                         myInternalTypeConvert = swCustomInfoType_e.swCustomInfoYesOrNo
+                        If Not IsDBNull(DataRows.Item(2)) Then Col_ConfPropValue = CStr(DataRows.Item(2))
 
                     Case Else
                         myInternalTypeConvert = swCustomInfoType_e.swCustomInfoText

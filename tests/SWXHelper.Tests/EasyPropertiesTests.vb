@@ -44,6 +44,7 @@ Public Class EasyPropertiesTests
     Sub PartEasyPropertiesEditsBothSetsAndApplyWritesThePart()
         Dim doc = StartOn("Bracket.SLDPRT")
         doc.Xml.Root.Add(New XElement("property", New XAttribute("name", "Checked"), New XAttribute("type", 11), New XAttribute("value", "No")))
+        doc.Xml.Root.Element("configuration").Add(New XElement("property", New XAttribute("name", "Inspected"), New XAttribute("type", 11), New XAttribute("value", "Yes")))
         Dim messages = Drive(Of frmPartEasyProperties)(
             Sub(form)
                 Dim grid = form.dgvMainProp
@@ -66,6 +67,7 @@ Public Class EasyPropertiesTests
         Assert.Equal("3:12", props("Weight"))
         Assert.Equal("11:Yes", props("Painted"))
         Assert.Equal("30:BR-150", Saved(doc, "Default")("PartNo"))
+        Assert.Equal("11:Yes", Saved(doc, "Default")("Inspected"))
         Assert.Equal("30:BR-200", Saved(doc, "Long")("PartNo"))
     End Sub
 
