@@ -1123,9 +1123,9 @@ Public Class frmASMCostings
 
     ''' <summary>
     ''' Adds the resolved price of the component's active configuration to CalculatedPrice, then
-    ''' recurses into its children. ForceResolve errors are ignored, so components that cannot be
-    ''' resolved are still visited. A component without a model document adds nothing, and its
-    ''' children are skipped.
+    ''' recurses into its children, unless its override flag is set: that price stands for them.
+    ''' ForceResolve errors are ignored, so components that cannot be resolved are still visited.
+    ''' A component without a model document adds nothing, and its children are skipped.
     ''' </summary>
     Private Sub TraverseSpecificComponent(ByVal comp As Component2)
         Try
@@ -1163,6 +1163,9 @@ Public Class frmASMCostings
             CalculatedPrice = CalculatedPrice + ParseDoubleMitKomma(CostingsValue)
 
             Dim children As Object() = comp.GetChildren()
+            Dim ChildStateValue As String = ""
+            swModel.Extension.CustomPropertyManager(_config.Name).Get2(PropertyIgnoreChildState, EvalCostingsValue, ChildStateValue)
+            If ChildStateValue = "1" Then children = {}
 
             ' Rekursiver Aufruf für die Kindkomponenten
             For Each childComp As Component2 In children

@@ -196,6 +196,10 @@ Public Class CostingsTests
                   f.btnASMApply.PerformClick()
                   Assert.Empty(Node(f, "SubFrame-1<Default>").Nodes)
                   Assert.Equal({"SWXHelper-Price=20", "SWXHelper-IgnoreChildPrice=1"}, SubFrameProperties(folder))
+                  ' The override stands for the sub-assembly's bracket.
+                  f.tvAssemblyTree.SelectedNode = f.tvAssemblyTree.Nodes(0)
+                  Assert.Equal("35", f.txtCalculatedPrice.Text)
+                  f.tvAssemblyTree.SelectedNode = Node(f, "SubFrame-1<Default>")
                   f.rbDelFromAllConfigurationsASM.Checked = True
                   f.btnDelPriceInfoASM.PerformClick()
                   Assert.Equal(Color.LightYellow, Node(f, "SubFrame-1<Default>").BackColor)
