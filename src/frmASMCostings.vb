@@ -1311,6 +1311,9 @@ Public Class frmASMCostings
 
         'Found Equatationstring match case with SelectCase.. 
         If EquString = "" Then
+            ' A part without equations never enters the scan, so both are reset here.
+            EquatationExist = False
+            EquatationName = ""
             rbPricePerUnit.Checked = True
             numPricePerUnit.Value = Val(0)
         ElseIf EquString.Contains("SWXHelper-Costings-PPU") Then

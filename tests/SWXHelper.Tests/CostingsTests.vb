@@ -187,6 +187,8 @@ Public Class CostingsTests
                   f.rbAddAllConfigurations.Checked = True
                   f.btnSetProperties.PerformClick()
                   Assert.Equal(Color.LightGreen, Node(f, "Bracket-2<Long>").BackColor)
+                  f.tvAssemblyTree.SelectedNode = Node(f, "Screw-1<M8x20>")
+                  Assert.False(f.gbProperties.Enabled)
                   f.tvAssemblyTree.SelectedNode = f.tvAssemblyTree.Nodes(0)
                   Assert.Equal("22.5", f.txtCalculatedPrice.Text)
                   f.tvAssemblyTree.SelectedNode = Node(f, "SubFrame-1<Default>")
