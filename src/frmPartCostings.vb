@@ -719,7 +719,7 @@ Public Class frmPartCostings
                 cbWeightUnit.SelectedItem = "g"
             ElseIf FoundValue = "1" Then
                 cbWeightUnit.SelectedItem = "Kg"
-            ElseIf FoundValue = 2.2046223 Then
+            ElseIf FoundValue = "2.2046223" Then
                 cbWeightUnit.SelectedItem = "lb"
             End If
         ElseIf DocWeightUnitInt = 4 Then  'pounds

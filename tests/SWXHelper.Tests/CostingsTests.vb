@@ -92,6 +92,37 @@ Public Class CostingsTests
     End Sub
 
     <Fact>
+    Sub PoundsAreReadBackForAKilogramPartUnderACommaCulture()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim doc = StartOn("Bracket.SLDPRT")
+            doc.Xml.Root.Add(<preference name="swUnitsMassPropMass" value="3"/>)
+            Drive(Function() New frmPartCostings,
+                  Sub(f)
+                      f.rbPricePerWeigth.Checked = True
+                      f.cbWeightUnit.SelectedItem = "lb"
+                      f.btnGenerateEquation.PerformClick()
+                  End Sub)
+            Drive(Function() New frmPartCostings, Sub(f) Assert.Equal("lb", f.cbWeightUnit.Text))
+            Dim top = StartOn("Frame.SLDASM")
+            CType(CType(CType(top, AssemblyDoc).GetComponents(True)(0), Component2).GetModelDoc2, ModelDoc2).Xml.Root.Add(<preference name="swUnitsMassPropMass" value="3"/>)
+            Drive(Function() New frmASMCostings,
+                  Sub(f)
+                      f.tvAssemblyTree.SelectedNode = Node(f, "Bracket-1<Default>")
+                      f.rbPricePerWeigth.Checked = True
+                      f.cbWeightUnit.SelectedItem = "lb"
+                      f.btnGenerateEquation.PerformClick()
+                      f.cbWeightUnit.SelectedItem = "g"
+                      f.tvAssemblyTree.SelectedNode = Node(f, "Bracket-2<Long>")
+                      Assert.Equal("lb", f.cbWeightUnit.Text)
+                  End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Sub PricePerLengthWithoutADimensionKeepsTheEquationThereWas()
         Dim doc = StartOn("Bracket.SLDPRT")
         Drive(Function() New frmPartCostings,
