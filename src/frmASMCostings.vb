@@ -828,7 +828,7 @@ Public Class frmASMCostings
             'Get RootComponent back
             rootComp = swModelDoc.ConfigurationManager.ActiveConfiguration.GetRootComponent
             rootConfig = swModelDoc.GetActiveConfiguration.Name
-            rootString = $"{rootComp.Name2}<{rootConfig}>"
+            rootString = $"{rootComp?.Name2}<{rootConfig}>"
 
             If rootComp Is Nothing Then
                 MessageBox.Show(msgtext(17), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -262,6 +262,20 @@ Public Class CostingsTests
         Assert.True(editable)
     End Sub
 
+    <Fact>
+    Sub AssemblyCostingsReportsAnActivePartWhenItRebuildsTheTree()
+        Dim top = StartOn("Frame.SLDASM")
+        Drive(Function() New frmASMCostings,
+              Sub(f)
+                  ' The user has brought a part's window to the front in SolidWorks.
+                  swApp.OpenDoc6(Path.Combine(Folder(top), "Bracket.SLDPRT"), swDocumentTypes_e.swDocPART, 0, "", 0, 0)
+                  f.rbDelFromThisConfigurationASM.Checked = True
+                  f.btnDelPriceInfoASM.PerformClick()
+                  Assert.Empty(f.tvAssemblyTree.Nodes)
+              End Sub)
+        Assert.Equal({ReadFromLanguageFile("frmASMCostings", "*5040")}, Messages)
+    End Sub
+
     Private Shared Function SubFrameProperties(folder As String) As String()
         Dim subFrame = XDocument.Load(Path.Combine(folder, "SubFrame.SLDASM"))
         Return subFrame.Root.Element("configuration").Elements("property").Select(Function(p) p.@name & "=" & p.@value).ToArray
