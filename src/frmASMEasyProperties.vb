@@ -87,7 +87,8 @@ Partial Public Class frmASMEasyProperties
 
     Private Sub tvAssemblyTree_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tvAssemblyTree.Validating
         ' Colors the selected node so it stays visible when focus leaves the tree. The node is
-        ' remembered so AfterSelect can restore its colors.
+        ' remembered so AfterSelect can restore its colors. A tree left empty by a failed load has none.
+        If Me.tvAssemblyTree.SelectedNode Is Nothing Then Return
         Me.tvAssemblyTree.SelectedNode.BackColor = SystemColors.Highlight
         Me.tvAssemblyTree.SelectedNode.ForeColor = Color.White
         Me.previousSelectedNode = Me.tvAssemblyTree.SelectedNode

@@ -189,6 +189,25 @@ Public Class EasyPropertiesTests
     End Sub
 
     <Fact>
+    Sub ASMEasyPropertiesReportsAnActivePartAndTheFocusLeavesItsEmptyTree()
+        Dim asm = StartOn("Frame.SLDASM")
+        ' The user has brought a part's window to the front in SolidWorks.
+        swApp.OpenDoc6(Path.Combine(Folder(asm), "Bracket.SLDPRT"), SolidWorks.Interop.swconst.swDocumentTypes_e.swDocPART, 0, "", 0, 0)
+        ' Shown without ShowDialog: its load ends in a message box, which the driver answers.
+        Dim form As New frmASMEasyProperties
+        Dim messages As New List(Of String)
+        DriveModal(Sub() form.Show(), Sub(f) If f IsNot form Then messages.Add(MessageText(f)) : Answer(f, DialogResult.OK))
+        Try
+            form.tvAssemblyTree.Focus()
+            form.btnEnd.Focus()
+            Assert.True(form.btnEnd.Focused)
+        Finally
+            CloseQuietly(form)
+        End Try
+        Assert.Equal({ReadFromLanguageFile("frmASMEasyProperties", "*4123")}, messages)
+    End Sub
+
+    <Fact>
     Sub CSVExportWritesTheCheckedRowsOfTheGridWithSeparatorAndHeader()
         Dim doc = StartOn("Bracket.SLDPRT")
         Dim defaults As String = Nothing
