@@ -563,7 +563,7 @@ Public Class frmASMCostings
         rootName = CType(assy, Object).GetTitle
         'remove extension ".sldasm"
         Dim position As Long = InStr(rootName, ".", CompareMethod.Text)
-        If position <> -1 Then
+        If position > 0 Then
             rootName = Strings.Left(rootName, position - 1)
         End If
 
